@@ -1,0 +1,203 @@
+Imports System.IO
+Imports System.Text
+
+
+Friend NotInheritable Class FileHelper
+
+#Region "Methods"
+
+    '------------------------------------------------------------------------------
+    ' Filesystem
+    '------------------------------------------------------------------------------
+    Friend Shared Sub DeleteFile(ByVal path As String)
+        ' Any error from the delete is ignored, so the caller cannot tell whether the file is
+        ' gone.
+        On Error Resume Next
+        Dim file As New FileInfo(path)
+        file.Delete()
+    End Sub
+
+    Friend Shared Function EnsureDirectory(ByVal path As String, ByVal create As Boolean) As Boolean
+        On Error Resume Next
+        If path.Trim() = String.Empty Then Return False
+
+        ' Returns True only when the folder already existed. A folder created by this call still
+        ' returns False.
+        If Directory.Exists(path) Then
+            Return True
+        End If
+
+        If create = True Then
+            Directory.CreateDirectory(path)
+        End If
+
+        Return False
+    End Function
+
+    Friend Shared Function GetExtension(ByVal path As String, ByVal hasName As Boolean) As String
+        On Error Resume Next
+        If hasName = True Then
+            ' The extension starts after the first match of the looked-up separator, not the last.
+            ' If there is no match, IndexOf gives -1 and the whole path is returned. hasName only
+            ' controls lowercasing.
+            Return path.Substring(path.IndexOf(StringLookup.bqj(1323634903)) + 1, path.Length - (path.IndexOf(StringLookup.bqj(1323634903)) + 1)).ToLower()
+        Else
+            Return path.Substring(path.IndexOf(StringLookup.bqj(1323634903)) + 1, path.Length - (path.IndexOf(StringLookup.bqj(1323634903)) + 1))
+        End If
+    End Function
+
+    Friend Shared Function GetFileName(ByVal path As String) As String
+        On Error Resume Next
+        If path.Trim() = String.Empty Then Return String.Empty
+
+        Dim fileData As String = path
+
+        ' Splits on backslashes only. "C:\a\b.txt" gives "b.txt", and a path ending in a backslash
+        ' gives an empty name.
+        Dim dataSplit As String() = fileData.Split(New [Char]() {"\"c})
+
+        Return dataSplit(dataSplit.Count() - 1)
+    End Function
+
+    Friend Shared Function GetDirectoryName(ByVal path As String) As String
+        On Error Resume Next
+        If path.Trim() = String.Empty Then Return String.Empty
+
+        ' The trailing backslash is kept: "C:\a\b.txt" gives "C:\a\".
+        Return path.Substring(0, path.Length - GetFileName(path).Length)
+    End Function
+
+    Friend Shared Sub WriteBytes(ByVal path As String, ByVal data As Byte())
+        On Error Resume Next
+        File.WriteAllBytes(path, data)
+    End Sub
+
+    Friend Shared Function ReadBytes(ByVal path As String) As Byte()
+        On Error Resume Next
+        Return File.ReadAllBytes(path)
+    End Function
+
+    Friend Shared Function IsFile(ByVal path As String) As Boolean
+        On Error Resume Next
+        ' GetAttr fails on a missing path. The error is skipped and False is returned.
+        Return (GetAttr(path) And FileAttribute.Directory) = 0
+    End Function
+
+    Friend Shared Function WriteText(ByVal path As String, ByRef storage As String) As Boolean
+        On Error Resume Next
+        ' Open a file to write line-by-line to it.
+        Dim td As Integer = FreeFile()
+        ' Output mode truncates an existing file. PrintLine adds a line break after storage.
+        FileOpen(td, path, OpenMode.Output)
+
+        Application.DoEvents()
+
+        ' Now write a line to the open file.
+        PrintLine(td, storage)
+        FileClose(td)
+    End Function
+
+#Region "Read per line"
+
+    Friend Shared Function ReadText(ByVal path As String) As String
+        Dim fileReader As String
+        Dim returnDataStore As String = String.Empty
+
+        Try
+            Dim sw As New StreamReader(path)
+            fileReader = sw.ReadToEnd()
+            sw.Close()
+
+            returnDataStore = fileReader
+        Catch ex As Exception
+
+        End Try
+
+        Return returnDataStore
+    End Function
+
+#End Region
+
+#Region "Old - Read per sturcture"
+
+    ''' <summary>
+    ''' Lines are joined with addEOF in place of the file's own line breaks. A path that is not a
+    ''' file returns Nothing.
+    ''' </summary>
+    Friend Shared Function ReadLinesJoined(ByRef path As String, ByVal addEOF As String) As String
+        On Error Resume Next
+
+        If IsFile(path) = True Then
+            Dim fileStructure As FileInfo = AppHost.amz().FileSystem.GetFileInfo(path)
+
+            ' Only used as the starting capacity. Files over 2,147,483,647 bytes overflow CInt
+            ' here.
+            Dim lngth As Integer = CInt(fileStructure.Length)
+            Dim binReader As Integer = FreeFile()
+            Dim storage As New StringBuilder(lngth)
+
+            FileOpen(binReader, path, OpenMode.Input)
+            storage.Append(LineInput(binReader))
+
+            Do While Not EOF(binReader)
+                storage.Append(addEOF)
+
+                storage.Append(LineInput(binReader))
+                Application.DoEvents()
+            Loop
+
+            FileClose(binReader)
+
+            Return storage.ToString()
+        Else
+
+        End If
+    End Function
+
+#End Region
+
+    Friend Shared Function CountLines(ByVal path As String) As Integer
+        On Error Resume Next
+        On Error Resume Next
+
+        Dim fileReader As Integer
+
+        Dim SR As New FileStream(path, FileMode.Open, FileAccess.Read, FileShare.Read)
+        Dim MyReader As New StreamReader(SR)
+
+        ' A last line without a line break still counts, and an empty file gives 0.
+        Do While Not MyReader.ReadLine() Is Nothing
+            fileReader += 1
+        Loop
+
+        SR.Close()
+        Return fileReader
+    End Function
+
+    Friend Shared Function GetFileSize(ByVal path As String) As Integer
+        On Error Resume Next
+
+        Dim fileReader As Integer
+
+        Dim fileStructure As FileInfo = AppHost.amz().FileSystem.GetFileInfo(path)
+        ' Above 2,147,483,647 bytes CInt overflows. The error is skipped and 0 is returned.
+        fileReader = CInt(fileStructure.Length)
+
+        Return fileReader
+    End Function
+
+    Friend Shared Function GetLastWriteTime(ByVal path As String) As Date
+        On Error Resume Next
+
+        Dim fileReader As Date
+
+        Dim fileStructure As FileInfo = AppHost.amz().FileSystem.GetFileInfo(path)
+        ' If the lookup fails, Date's default value is returned.
+        fileReader = fileStructure.LastWriteTime
+
+        Return fileReader
+    End Function
+
+#End Region
+
+End Class

@@ -1,0 +1,12 @@
+Friend NotInheritable Class LocaleHelper
+    Friend Shared Function GetDecimalSeparator() As String
+        On Error Resume Next
+
+        Dim db As Double = 1.5
+        ' Under the current culture 1.5 formats as "1", separator, "5", so the middle character is
+        ' taken.
+        Dim symbol As String = db.ToString().Substring(1, 1)
+
+        Return symbol
+    End Function
+End Class

@@ -1,0 +1,626 @@
+Partial Friend NotInheritable Class MainForm
+    Inherits Form
+
+    ''' <summary>
+    ''' Sets every caption on this form and its dialogs from ResourceStrings, then redraws both
+    ''' charts so their titles and labels use the same strings. It can run again after a language
+    ''' change: combo lists are cleared before refilling, list headers are overwritten rather than
+    ''' added, and the charts are rebuilt.
+    ''' </summary>
+    Private Sub ApplyLocalizedText()
+        ' Resume Next means a failing assignment, such as a missing string index or a control not
+        ' yet created, leaves that caption unchanged and the next line still runs, so one bad
+        ' entry never stops the rest of the captions.
+        On Error Resume Next
+        UpdateTitle()
+        GetInfo1Button.Text = ResourceStrings.Strings(23)
+        GetInfo2Button.Text = ResourceStrings.Strings(24)
+        GetInfo3Button.Text = ResourceStrings.Strings(25)
+        GetInfo4Button.Text = ResourceStrings.Strings(26)
+        GetInfo5Button.Text = ResourceStrings.Strings(27)
+        MenuItem13.Text = ResourceStrings.Strings(28)
+        FromAddress_ComboBox.Text = ResourceStrings.Strings(29)
+        ToAddress_TextBox.Text = ResourceStrings.Strings(30)
+        ReplyTo_TextBox.Text = ResourceStrings.Strings(31)
+        Subject_TextBox.Text = ResourceStrings.Strings(32)
+        SaveEmailer_Label.Text = ResourceStrings.Strings(33)
+        SaveEmailerGroups_Label.Text = ResourceStrings.Strings(34)
+        SaveEmailerName_Label.Text = ResourceStrings.Strings(35)
+        SaveEmailerTable_Label.Text = ResourceStrings.Strings(36)
+        MenuItem12.Text = ResourceStrings.Strings(37)
+        SaveEmailerSchedulers_Label.Text = ResourceStrings.Strings(38)
+        ClearSendToOfEmailerCheckBox.Text = ResourceStrings.Strings(39)
+        ClearAttachmentsOfEmailerCheckBox.Text = ResourceStrings.Strings(40)
+        ClearSchedulersOfEmailerCheckBox.Text = ResourceStrings.Strings(41)
+        CreatePlaceholdersInCaseCheckBox.Text = ResourceStrings.Strings(42)
+        CreatePlaceholdersInCaseCheckBoxes_Label.Text = ResourceStrings.Strings(43)
+        UseAsPlaceholdersCheckBox_Label.Text = ResourceStrings.Strings(44)
+        IsHTMLmessage_CheckBox.Text = ResourceStrings.Strings(45)
+        ' The caption follows the checkbox state only at the moment this runs, so it changes with
+        ' the checkbox only when this method runs again.
+        If IgnoreUnsubscribe_CheckBox.Checked Then
+            MenuItem22.Text = ResourceStrings.Strings(347)
+            ToolButton5.Text = ResourceStrings.Strings(347)
+        Else
+            MenuItem22.Text = ResourceStrings.Strings(348)
+            ToolButton5.Text = ResourceStrings.Strings(348)
+        End If
+        MenuItem14.Text = ResourceStrings.Strings(342)
+        CreatePlaceholdersForEmailerCheckBox_Label.Text = ResourceStrings.Strings(342)
+        IsHTML_Label.Text = ResourceStrings.Strings(49)
+        MenuItem6.Text = ResourceStrings.Strings(248)
+        FullDomain_TextBox.Text = ResourceStrings.Strings(249)
+        MenuItem11.Text = ResourceStrings.Strings(250)
+        Subject_Label.Text = ResourceStrings.Strings(251)
+        MenuItem8.Text = ResourceStrings.Strings(253)
+        MenuItem9.Text = ResourceStrings.Strings(254)
+        EmailerWizard_Button.Text = ResourceStrings.Strings(50)
+        ClearEmailerButton2.Text = ResourceStrings.Strings(51)
+        SendToAdd_TextBox.Text = ResourceStrings.Strings(42)
+        SendToPickGroup_Label.Text = ResourceStrings.Strings(43)
+        SendToPickEditButton.Text = ResourceStrings.Strings(44)
+        FullDomain2_TextBox.Text = ResourceStrings.Strings(24)
+        RelativePath2_TextBox.Text = ResourceStrings.Strings(25)
+        UnsubscribeURL_TextBox.Text = ResourceStrings.Strings(26)
+        FieldNamesURL_TextBox.Text = ResourceStrings.Strings(27)
+        WebsiteCodes_TextBox.Text = ResourceStrings.Strings(28)
+        IsHTML_Label2.Text = ResourceStrings.Strings(36)
+        Timeout_Label.Text = ResourceStrings.Strings(32)
+        WebsiteCode_TextBox.Text = ResourceStrings.Strings(33)
+        AllowExternalEmail_TextBox.Text = ResourceStrings.Strings(34)
+        EndIndicatedDomains_Label.Text = ResourceStrings.Strings(35)
+        AllowExternalEmail_Label.Text = ResourceStrings.Strings(37)
+        BodyHTMLColumn_Label.Text = ResourceStrings.Strings(40)
+        BodyTextColumn_Label.Text = ResourceStrings.Strings(39)
+        ToolButton3.Text = ResourceStrings.Strings(31)
+        ToolButton1.Text = ResourceStrings.Strings(249)
+        SaveTemplateSqlTable_TextBox.Text = ResourceStrings.Strings(250)
+        BodyTemplate_Button.Text = ResourceStrings.Strings(49)
+        ConnectionString_Label.Text = ResourceStrings.Strings(29)
+        CreateEmailRelation_ColumnHeader2.Text = ResourceStrings.Strings(30)
+        LinkToEmailers_TextBox.Text = ResourceStrings.Strings(52)
+        AttachFile_Button.Text = ResourceStrings.Strings(53)
+        HTMLPaste_Button.Text = ResourceStrings.Strings(54)
+        HTMLAttachFile_TextBox.Text = ResourceStrings.Strings(55)
+        SendToPickGroup_TextBox.Text = ResourceStrings.Strings(61)
+        ' This caption is built from two resource strings joined by a lookup string. A translation
+        ' has to fit into that sentence shape.
+        ActivateMassEmailOut_Label.Text = ResourceStrings.Strings(62) & StringLookup.GetString(1323642314) & ResourceStrings.Strings(243)
+        SelectAllAttachments_Button.Text = ResourceStrings.Strings(56)
+        ExportEmailerWizardToExcel_Button.Text = ResourceStrings.Strings(57)
+        ClearEmailerWizardAttachments_Button.Text = ResourceStrings.Strings(58)
+        AttachmentsFolder_TextBox.Text = ResourceStrings.Strings(63) & StringLookup.GetString(1323642314) & ResourceStrings.Strings(243)
+        ShowAttachment_Button.Text = ResourceStrings.Strings(134)
+        ' A lookup string inside the resource text is replaced with another before display. The
+        ' same replacement is applied to every caption that uses it below.
+        InfoLabel.Text = ResourceStrings.Strings(323).Replace(StringLookup.GetString(1323643066), StringLookup.GetString(1323643060))
+        AttachFilesManually_Button.Text = ResourceStrings.Strings(64)
+        AttachmentWizardRemove_Button.Text = ResourceStrings.Strings(65)
+        ClearSendToEmailList_Button.Text = ResourceStrings.Strings(66)
+        SelectAllEmailList_Button.Text = ResourceStrings.Strings(67)
+        ' Clearing first keeps a second run from doubling the entries. It also drops the current
+        ' selection, so the position of each added item is what decides its meaning, not its text.
+        PickAllowedSmtpServers_ComboBox.Items.Clear()
+        PickAllowedSmtpServers_ComboBox.Items.Add(ResourceStrings.Strings(68))
+        PickAllowedSmtpServers_ComboBox.Items.Add(ResourceStrings.Strings(69))
+        PickAllowedSmtpServers_ComboBox.Items.Add(ResourceStrings.Strings(70))
+        PickAllowedSmtpServers_CheckBox.Text = ResourceStrings.Strings(71)
+        PickScheduleType_ComboBox.Items.Clear()
+        PickScheduleType_ComboBox.Items.Add(ResourceStrings.Strings(72))
+        PickScheduleType_ComboBox.Items.Add(ResourceStrings.Strings(73))
+        PickScheduleType_ComboBox.Items.Add(ResourceStrings.Strings(74))
+        PickScheduleType_ComboBox.Items.Add(ResourceStrings.Strings(75))
+        IgnoreUnsubscribe_CheckBox.Text = ResourceStrings.Strings(76)
+        OptionCheckBox5.Text = ResourceStrings.Strings(341)
+        CustomizeTemplate_Button.Text = ResourceStrings.Strings(77)
+        RandomizeTemplate_Button.Text = ResourceStrings.Strings(78)
+        SaveTemplateColumn_Label.Text = ResourceStrings.Strings(79)
+        SaveTemplateColumn_TextBox.Text = ResourceStrings.Strings(80)
+        ContinueButton.Text = ResourceStrings.Strings(56)
+        BackButton.Text = ResourceStrings.Strings(58)
+        CancelButton.Text = ResourceStrings.Strings(81)
+        SelectAllTools_Button.Text = ResourceStrings.Strings(57)
+        CancelButton2.Text = ResourceStrings.Strings(56)
+        ClearToolsList_Button.Text = ResourceStrings.Strings(58)
+        ClearToolsListSelection_Button.Text = ResourceStrings.Strings(82)
+        ToolsListName_TextBox.Text = ResourceStrings.Strings(59)
+        SelectAllToolsList_Button.Text = ResourceStrings.Strings(83)
+        SendToClearFromBody_Button.Text = ResourceStrings.Strings(84)
+        SendToPickFromBody_Button.Text = ResourceStrings.Strings(85).Replace(StringLookup.GetString(1323643066), StringLookup.GetString(1323643060))
+        OptionCheckBox3.Text = ResourceStrings.Strings(314)
+        RandomizeEmailer_Button.Text = ResourceStrings.Strings(86)
+        ClearEmailer_Button.Text = ResourceStrings.Strings(87)
+        SendMassEmail_Button.Text = ResourceStrings.Strings(177)
+        ShowSendToPanel_Button.Text = ResourceStrings.Strings(88)
+        ShowEmailBuilderPanel_Button.Text = ResourceStrings.Strings(89)
+        ShowAttachmentsPanel_Button.Text = ResourceStrings.Strings(90)
+        ShowExtractDataPanel_Button.Text = ResourceStrings.Strings(91)
+        ShowAllowedSmtpServersPanel_Button.Text = ResourceStrings.Strings(92)
+        ShowSchedulePanel_Button.Text = ResourceStrings.Strings(93)
+        ActionButton4.Text = ResourceStrings.Strings(310)
+        ActionButton5.Text = ResourceStrings.Strings(315)
+        AttachmentWizardLoad_Button.Text = ResourceStrings.Strings(94)
+        EmailFormTips_Button.Text = ResourceStrings.Strings(95).Replace(StringLookup.GetString(1323643066), StringLookup.GetString(1323643060))
+        URLAdvancedOptions_Label.Text = ResourceStrings.Strings(96).Replace(StringLookup.GetString(1323643066), StringLookup.GetString(1323643060))
+        URLAdvanced_Label.Text = ResourceStrings.Strings(97)
+        WebsiteCodeText_Label.Text = ResourceStrings.Strings(98)
+        WebsiteCodeColumn_Label.Text = ResourceStrings.Strings(99)
+        Call SetSQLtips()
+        DeleteGroupPick_Button.Text = ResourceStrings.Strings(102)
+        DeleteGroup_Button.Text = ResourceStrings.Strings(103)
+        CreateNewGroup_Button.Text = ResourceStrings.Strings(104)
+        AddEmailersToGroup_Label.Text = ResourceStrings.Strings(105)
+        SaveGroup_Button.Text = ResourceStrings.Strings(106)
+        GroupNamePick_TextBox.Text = ResourceStrings.Strings(107)
+        GroupNameEdit_TextBox.Text = ResourceStrings.Strings(59)
+        CancelEditedGroup_Button.Text = ResourceStrings.Strings(56)
+        SaveEditedGroup_Button.Text = ResourceStrings.Strings(57)
+        DeleteEditedGroup_Button.Text = ResourceStrings.Strings(58)
+        ClearGroupEditFields_Button.Text = ResourceStrings.Strings(83)
+        ClearGroupEditFields_Button2.Text = ResourceStrings.Strings(84)
+        GroupEditAddCode_Button.Text = ResourceStrings.Strings(108)
+        GroupEditRemoveCode_Button.Text = ResourceStrings.Strings(109)
+        PickGroupEditWebsiteCodes_ComboBox.Items.Clear()
+        PickGroupEditWebsiteCodes_ComboBox.Items.Add(ResourceStrings.Strings(110))
+        PickGroupEditWebsiteCodes_ComboBox.Items.Add(ResourceStrings.Strings(111))
+        ActionButton2.Text = ResourceStrings.Strings(288)
+        ActionButton3.Text = ResourceStrings.Strings(291)
+        OptionCheckBox1.Text = ResourceStrings.Strings(292)
+        OptionCheckBox2.Text = ResourceStrings.Strings(293)
+        UseOtherRelationTab_CheckBox.Text = ResourceStrings.Strings(112)
+        RelationTab_Label.Text = ResourceStrings.Strings(113)
+        RelationWebsiteCodeText_Label.Text = ResourceStrings.Strings(98)
+        RelationWebsiteCodeColumn_Label.Text = ResourceStrings.Strings(99)
+
+        SetEmailDistnoteTAB()
+        CreateTriggers_Button.Text = ResourceStrings.Strings(119)
+        DatabaseDatatableResults_Button.Text = ResourceStrings.Strings(120)
+        OptionCheckBox4.Text = ResourceStrings.Strings(324)
+        DeleteDatabaseDatatableTable_Button.Text = ResourceStrings.Strings(188)
+        ExtractToDatatable_ComboBox.Text = ResourceStrings.Strings(122)
+        ScanForSerialAutofill_Button.Text = ResourceStrings.Strings(123)
+        ScanForMaxMin_Button.Text = ResourceStrings.Strings(124)
+        DeleteColumnData_Button.Text = ResourceStrings.Strings(125)
+        GetFieldLengths_Button.Text = ResourceStrings.Strings(126)
+        ExtractFilePathsColumn_Label.Text = ResourceStrings.Strings(127)
+        ExtractColumnsMax_Label.Text = ResourceStrings.Strings(128)
+        ExtractColumnsMin_Label.Text = ResourceStrings.Strings(129)
+        ExtractColumnsIncrement_Label.Text = ResourceStrings.Strings(130)
+        FileNameFilter_Label.Text = ResourceStrings.Strings(131)
+        ResultsNumber_Label.Text = ResourceStrings.Strings(132)
+        ShowExtractResults_Button.Text = ResourceStrings.Strings(133)
+        DisplayResultsAs_Button.Text = ResourceStrings.Strings(134)
+        TakeActionOnResults_Label.Text = ResourceStrings.Strings(135)
+        DownloadFromFTP_Button.Text = ResourceStrings.Strings(15)
+        UploadToFTP_Button.Text = ResourceStrings.Strings(16)
+        DownloadConfigurations_Button.Text = ResourceStrings.Strings(17)
+        UploadConfigurations_Button.Text = ResourceStrings.Strings(18)
+        EditConfigurations_Button.Text = ResourceStrings.Strings(19)
+        DownloadScripts_Button.Text = ResourceStrings.Strings(20)
+        EditScripts_Button.Text = ResourceStrings.Strings(21)
+
+        ' The dialogs reached through AppHost.Forms are relabelled in this same pass, not by their
+        ' own code.
+        AppHost.Forms.ScheduleForm.Text = ResourceStrings.Strings(136)
+        AppHost.Forms.ScheduleForm.CustomScheduleFrequency_Button.Text = ResourceStrings.Strings(137)
+        AppHost.Forms.ScheduleForm.CustomScheduleConnectionString_TextBox.Text = ResourceStrings.Strings(140) & StringLookup.GetString(1323642091) & ResourceStrings.Strings(273)
+        AppHost.Forms.ScheduleForm.CustomScheduleParameters_TextBox.Text = ResourceStrings.Strings(139)
+        AppHost.Forms.ScheduleForm.CustomScheduleInfo_TextBox.Text = ResourceStrings.Strings(138)
+        AppHost.Forms.ScheduleForm.CustomScheduleType_Label.Text = ResourceStrings.Strings(141)
+        AppHost.Forms.ScheduleForm.CustomScheduleOK_Button.Text = ResourceStrings.Strings(142)
+        AppHost.Forms.ScheduleForm.CustomScheduleEnterInterval_TextBox.Text = ResourceStrings.Strings(143)
+        AppHost.Forms.ScheduleForm.CustomScheduleOKinterval_Button.Text = ResourceStrings.Strings(144)
+        AppHost.Forms.ScheduleForm.CustomSchedulerCancel_Button.Text = ResourceStrings.Strings(60)
+
+        AppHost.Forms.IntervalForm.Text = ResourceStrings.Strings(145)
+        AppHost.Forms.IntervalForm.IntervalAmountLabel.Text = ResourceStrings.Strings(146)
+        AppHost.Forms.IntervalForm.IntervalTypeLabel.Text = ResourceStrings.Strings(147)
+        AppHost.Forms.IntervalForm.OK_Button.Text = ResourceStrings.Strings(56)
+        AppHost.Forms.IntervalForm.Cancel_Button.Text = ResourceStrings.Strings(60)
+
+        AppHost.Forms.DatabasePickForm.Text = ResourceStrings.Strings(148)
+        AppHost.Forms.DatabasePickForm.GroupBox1.Text = ResourceStrings.Strings(149)
+        AppHost.Forms.DatabasePickForm.OK_Button.Text = ResourceStrings.Strings(56)
+        AppHost.Forms.DatabasePickForm.Cancel_Button.Text = ResourceStrings.Strings(60)
+
+        AppHost.Forms.WebsitesForm.AeraCombo_Label.Text = ResourceStrings.Strings(150)
+        AppHost.Forms.WebsitesForm.Text = ResourceStrings.Strings(151)
+        AppHost.Forms.WebsitesForm.Description_Label.Text = ResourceStrings.Strings(152)
+        AppHost.Forms.WebsitesForm.SearchHits_Label.Text = ResourceStrings.Strings(153)
+        AppHost.Forms.WebsitesForm.SearchComboBox_Button.Text = ResourceStrings.Strings(154)
+        AppHost.Forms.WebsitesForm.SearchAll_Button.Text = ResourceStrings.Strings(155)
+
+        AppHost.Forms.WebsitesForm.Sites_Label.Text = ResourceStrings.Strings(156)
+        AppHost.Forms.WebsitesForm.Terms_Label.Text = ResourceStrings.Strings(157)
+        AppHost.Forms.WebsitesForm.Websites_Label.Text = ResourceStrings.Strings(158)
+        AppHost.Forms.WebsitesForm.OK_Button.Text = ResourceStrings.Strings(56)
+        AppHost.Forms.WebsitesForm.Cancel_Button.Text = ResourceStrings.Strings(60)
+
+        Dim j As System.Windows.Forms.ListViewItem
+        With SendToPickGroups_ListView
+            ' Each header block checks the column count first. If this runs before
+            ' ConfigureListViews has added the columns, the headers are skipped instead of raising
+            ' an error.
+            If .Columns.Count > 0 Then
+                .Columns(0).Text = ResourceStrings.Strings(62)
+            End If
+        End With
+
+        With SendToList_ListView
+            If .Columns.Count > 1 Then
+                .Columns(0).Text = ResourceStrings.Strings(164)
+                .Columns(1).Text = ResourceStrings.Strings(165)
+            End If
+        End With
+
+        With LinkToEmailer_ListView
+            If .Columns.Count > 2 Then
+                .Columns(0).Text = ResourceStrings.Strings(152)
+                .Columns(1).Text = ResourceStrings.Strings(153)
+                .Columns(2).Text = ResourceStrings.Strings(163)
+            End If
+        End With
+
+        With CustomizeEmailerTool_ListView
+            If .Columns.Count > 1 Then
+                .Columns(0).Text = ResourceStrings.Strings(147)
+                .Columns(1).Text = ResourceStrings.Strings(146)
+            End If
+        End With
+
+        With SchedulersList_ListView
+            If .Columns.Count > 3 Then
+                .Columns(0).Text = ResourceStrings.Strings(138)
+                .Columns(1).Text = ResourceStrings.Strings(140)
+                .Columns(2).Text = ResourceStrings.Strings(137)
+                .Columns(3).Text = ResourceStrings.Strings(143)
+            End If
+        End With
+
+        ' Both charts are rebuilt here because their titles and mode labels are drawn into
+        ' bitmaps. Changing the strings alone would not change the images.
+        Call RenderHistogram()
+        Call InitializeChart()
+
+        ' BeginUpdate and SuspendLayout hold repainting until the loop ends, so only the final
+        ' texts are drawn.
+        With LinkToEmailer_ListView
+            .BeginUpdate()
+            .SuspendLayout()
+
+            Dim myString As String
+            For Each j In LinkToEmailer_ListView.Items
+                With j
+                    ' The item text is passed through EnsureDelimiters before it is used as the
+                    ' key. Items with no entry in NameRecords keep whatever text their second
+                    ' column already has.
+                    myString = ListHelpers.EnsureDelimiters(.Text)
+
+                    If SharedState.NameRecords.ContainsKey(myString) Then
+                        If SharedState.NameRecords.Item(myString).Owner = NameRecord.Account.frequently Then
+                            ' This needs a second subitem on the row. A row without one fails
+                            ' here, and the error is skipped.
+                            .SubItems(1).Text = ResourceStrings.Strings(168)
+                        Else
+                            .SubItems(1).Text = ResourceStrings.Strings(169)
+                        End If
+                    End If
+
+                End With
+                ' DoEvents lets queued messages, including user input, run in the middle of the
+                ' loop, so other handlers can run before all rows are relabelled.
+                System.Windows.Forms.Application.DoEvents()
+            Next
+            .EndUpdate()
+            .ResumeLayout()
+        End With
+
+        MenuItem18.Text = ResourceStrings.Strings(359)
+        MenuItem23.Text = ResourceStrings.Strings(360)
+        MenuItem24.Text = ResourceStrings.Strings(361)
+        MenuItem27.Text = ResourceStrings.Strings(362)
+        MenuItem25.Text = ResourceStrings.Strings(363)
+        MenuItem17.Text = ResourceStrings.Strings(364)
+        MenuItem19.Text = ResourceStrings.Strings(365)
+        MenuItem24.Text = ResourceStrings.Strings(366)
+        MenuItem26.Text = ResourceStrings.Strings(367)
+        MenuItem21.Text = ResourceStrings.Strings(368)
+        CommandSet1.Text = ResourceStrings.Strings(22)
+        MenuItem15.Text = ResourceStrings.Strings(369)
+        MenuItem16.Text = ResourceStrings.Strings(370)
+
+        SetEmailDistnoteTAB()
+        SetWebsiteComboBoxes()
+        SetWebsiteSearchListView()
+        RefreshTabLayout()
+
+    End Sub
+
+    ''' <summary>
+    ''' Returns the list itself, not a copy. Changes a caller makes reach the next histogram render.
+    ''' </summary>
+    Friend Function GetValues() As List(Of Double)
+        Return _valueHistory
+    End Function
+
+    Friend Function GetLabels() As List(Of String)
+        Return _emailQueue
+    End Function
+
+    ''' <summary>
+    ''' Builds a new histogram bitmap at the picture box's current size. After a resize or a change
+    ''' to the data, this must run again before the image matches.
+    ''' </summary>
+    Private Sub RenderHistogram()
+        On Error Resume Next
+        Dim myChart As New ChartRenderer(Histogram_PictureBox.Width, Histogram_PictureBox.Height)
+        ' ToArray copies the values, so later changes to the lists show only after the next
+        ' render.
+        myChart.SetValues(_valueHistory.ToArray)
+        myChart.SetCategories(_emailQueue.ToArray)
+        myChart.SetLeftMargin(40)
+        myChart.SetRightMargin(20)
+        myChart.SetBottomMargin(40)
+        myChart.SetTopMargin(45)
+        myChart.SetShowPoints(DownloadScripts_Button.Checked)
+        myChart.SetTickLength(7)
+        myChart.SetShowZeroLine(False)
+        myChart.SetAxisFont(New Font(StringLookup.GetString(1323641224), 7.0F, FontStyle.Regular))
+        myChart.SetDecimalPlaces(0)
+        myChart.SetGridDivisions(7)
+        myChart.SetMinSpacing(_highlightIndex)
+        myChart.SetTitle(ResourceStrings.Strings(5))
+        myChart.SetTitleFont(New Font(StringLookup.GetString(1323641224), 10.0F, FontStyle.Bold))
+        myChart.SetTitleBoxPaddingY(1)
+        myChart.SetTitleBoxPaddingX(3)
+        myChart.SetTitleBoxPen(New Pen(Color.Black, 1.0F))
+        myChart.SetTitleBoxBrush(Brushes.White)
+        myChart.SetPointerWidth(3)
+        myChart.SetPointerOffsetY(2)
+        myChart.SetPointerOffsetX(2)
+        myChart.SetPointerPen(New Pen(Color.Gray, 1.0F))
+        myChart.SetModeLabel2(ResourceStrings.Strings(6))
+        myChart.SetModeLabel1(ResourceStrings.Strings(7))
+        myChart.SetModeLabel3(ResourceStrings.Strings(8))
+        myChart.SetDefaultModeLabel(ResourceStrings.Strings(9))
+        myChart.SetLabelFont(New Font(StringLookup.GetString(1323641224), 7.0F, FontStyle.Regular))
+        ' The first checked button of the first three sets the mode. If none of them is checked,
+        ' the fourth button is forced on and mode 4 is used, so one mode button always ends up
+        ' checked.
+        If DownloadFromFTP_Button.Checked Then
+            myChart.SetAggregationMode(1)
+        ElseIf UploadToFTP_Button.Checked Then
+            myChart.SetAggregationMode(2)
+        ElseIf DownloadConfigurations_Button.Checked Then
+            myChart.SetAggregationMode(3)
+        Else
+            If Not UploadConfigurations_Button.Checked Then
+                UploadConfigurations_Button.Checked = True
+            End If
+            myChart.SetAggregationMode(4)
+        End If
+        myChart.SetShowLabelBox(False)
+        myChart.ComputeLayout()
+        ' Read after ComputeLayout, and this order is kept here.
+        _queueIndex = myChart.GetLabelCount()
+        Histogram_PictureBox.Image = myChart.GetBitmap()
+        ' Count - 1 >= _queueIndex is the same as Count > _queueIndex. With 10 labels, 10 values
+        ' disable the mode buttons and 11 enable them. Each setter runs only when the state
+        ' actually changes.
+        If _valueHistory.Count - 1 >= _queueIndex Then
+            If Not DownloadFromFTP_Button.Enabled Then
+                DownloadFromFTP_Button.Enabled = True
+            End If
+            If Not DownloadConfigurations_Button.Enabled Then
+                DownloadConfigurations_Button.Enabled = True
+            End If
+            If Not UploadToFTP_Button.Enabled Then
+                UploadToFTP_Button.Enabled = True
+            End If
+            If Not UploadConfigurations_Button.Enabled Then
+                UploadConfigurations_Button.Enabled = True
+            End If
+        Else
+            If DownloadFromFTP_Button.Enabled Then
+                DownloadFromFTP_Button.Enabled = False
+            End If
+            If DownloadConfigurations_Button.Enabled Then
+                DownloadConfigurations_Button.Enabled = False
+            End If
+            If UploadToFTP_Button.Enabled Then
+                UploadToFTP_Button.Enabled = False
+            End If
+            If UploadConfigurations_Button.Enabled Then
+                UploadConfigurations_Button.Enabled = False
+            End If
+        End If
+    End Sub
+
+    Friend Function GetDataValues() As Double()
+        Return _chartValues
+    End Function
+
+    ''' <summary>
+    ''' Builds the pie chart painter and keeps it in _backupSettings. RefreshChart relies on it, so
+    ''' this must run first; otherwise RefreshChart's calls fail and are skipped under Resume Next.
+    ''' </summary>
+    Private Sub InitializeChart()
+        On Error Resume Next
+        Dim Graphics As Drawing.Graphics
+        Graphics = ChartListBox.CreateGraphics
+        _backupSettings = New ChartPainter(ChartListBox.Width, ChartListBox.Height)
+
+        ' Margins and legend positions are fixed pixel values. They do not scale with the size of
+        ' ChartListBox.
+        _backupSettings.SetMarginLeft(214)
+        _backupSettings.SetMarginTop(137)
+        _backupSettings.SetMarginBottom(35)
+        _backupSettings.SetSpacing(22)
+        _backupSettings.SetFillBrush(Drawing.Brushes.LightCyan)
+        _backupSettings.SetLegendBounds(New Drawing.Rectangle(239, 70, 99, 97))
+        _backupSettings.SetLegendX(250)
+        _backupSettings.SetLegendY(81)
+        _backupSettings.SetTitleText(ResourceStrings.Strings(10))
+        ' Labels, colors and brushes are three index-aligned arrays, one entry per slice of
+        ' _chartValues. A change to one needs the same change, at the same position, in the
+        ' others.
+        Dim mylabels() As String = {ResourceStrings.Strings(11), ResourceStrings.Strings(12), ResourceStrings.Strings(13)}
+        _backupSettings.SetSliceLabels(mylabels)
+        Dim mycolors() As Color = {Color.White, Color.Yellow, Color.Black}
+        ' The array itself is passed, so the painter and GetDataValues share the same slice
+        ' values.
+        _backupSettings.SetSliceValues(_chartValues)
+        _backupSettings.SetSliceColors(mycolors)
+        Dim mybrushes() As Brush = {Brushes.White, Brushes.Yellow, Brushes.Black}
+        _backupSettings.SetPieBrushes(mybrushes)
+        _backupSettings.Render()
+        ChartListBox.Image = _backupSettings.GetCanvas()
+
+    End Sub
+
+    ''' <summary>
+    ''' Only the slices are redrawn with the current values. The title, labels and legend stay as
+    ''' InitializeChart set them, so new text needs InitializeChart instead.
+    ''' </summary>
+    Private Sub RefreshChart()
+        On Error Resume Next
+
+        _backupSettings.SetSliceValues(GetDataValues())
+        _backupSettings.DrawPieSlices()
+        ChartListBox.Image = _backupSettings.GetCanvas()
+    End Sub
+
+    ''' <summary>
+    ''' Columns.Add appends, so this is meant to run once. A second call would add another set of
+    ''' columns. There is no error trap here: a sorter left as Nothing throws at its Order line.
+    ''' </summary>
+    Private Sub ConfigureListViews()
+        With SendToPickGroups_ListView
+            .BeginUpdate()
+            .AutoArrange = False
+            .ListViewItemSorter = _nameSorter
+            .View = View.Details
+            .LabelEdit = False
+            .AllowColumnReorder = True
+            .CheckBoxes = False
+            .FullRowSelect = True
+            .GridLines = False
+            _nameSorter.Order = SortOrder.None
+            .Dock = DockStyle.None
+            .Columns.Add(ResourceStrings.Strings(62))
+            ' The single column fills the control width minus 4 pixels.
+            If .Columns.Count > 0 Then .Columns(0).Width = .Width - 4
+            .HideSelection = False
+            .EndUpdate()
+        End With
+
+        With SendToList_ListView
+            .BeginUpdate()
+            .AutoArrange = False
+            .ListViewItemSorter = _barConfig
+            .View = View.Details
+            .LabelEdit = False
+            .AllowColumnReorder = True
+            .CheckBoxes = False
+            .FullRowSelect = True
+            .GridLines = False
+            _barConfig.Order = SortOrder.None
+            .Dock = DockStyle.None
+            .Columns.Add(ResourceStrings.Strings(164))
+            .Columns.Add(ResourceStrings.Strings(165))
+            If .Columns.Count > 1 Then
+                ' The Double product is rounded to a whole pixel width. The last column takes the
+                ' remainder, so the two always total Width - 4. Example: width 304 with ratio 0.6
+                ' gives 180 and 120.
+                .Columns(0).Width = (.Width - 4) * _meanValue
+                .Columns(1).Width = .Width - 4 - .Columns(0).Width
+            End If
+
+            .HideSelection = False
+            .EndUpdate()
+        End With
+
+        With LinkToEmailer_ListView
+            .BeginUpdate()
+            .AutoArrange = False
+            .ListViewItemSorter = _exportConfig
+            .View = View.Details
+            .LabelEdit = False
+            .AllowColumnReorder = True
+            .CheckBoxes = False
+            .FullRowSelect = True
+            .GridLines = False
+            _exportConfig.Order = SortOrder.None
+            .Dock = DockStyle.None
+            .Columns.Add(ResourceStrings.Strings(152))
+            .Columns.Add(ResourceStrings.Strings(153))
+            .Columns.Add(ResourceStrings.Strings(163))
+            If .Columns.Count > 2 Then
+                ' Example: width 404 with ratios 0.5 and 0.3 gives 200, 120 and a remainder of 80.
+                ' If the two ratios add up to more than 1, the remainder column gets a negative
+                ' width.
+                .Columns(0).Width = (.Width - 4) * _listColumnRatioPrimary
+                .Columns(1).Width = (.Width - 4) * _listColumnRatioSecondary
+                .Columns(2).Width = .Width - 4 - .Columns(0).Width - .Columns(1).Width
+            End If
+
+            .HideSelection = False
+            .EndUpdate()
+        End With
+
+        With CustomizeEmailerTool_ListView
+            .BeginUpdate()
+            .AutoArrange = False
+            .ListViewItemSorter = _detailSorter
+            .View = View.Details
+            .LabelEdit = False
+            .AllowColumnReorder = True
+            .CheckBoxes = False
+            .FullRowSelect = True
+            .GridLines = False
+            _detailSorter.Order = SortOrder.None
+            .Dock = DockStyle.None
+            .Columns.Add(ResourceStrings.Strings(146))
+            .Columns.Add(ResourceStrings.Strings(147))
+            If .Columns.Count > 1 Then
+                ' Same pattern as above: the first column is a fraction of Width - 4, and the
+                ' second takes whatever is left.
+                .Columns(0).Width = (.Width - 4) * _detailColumnRatio
+                .Columns(1).Width = .Width - .Columns(0).Width - 4
+            End If
+
+            .HideSelection = False
+            .EndUpdate()
+        End With
+
+        With SchedulersList_ListView
+            .BeginUpdate()
+            .AutoArrange = False
+            .ListViewItemSorter = _quadSorter
+            .View = View.Details
+            .LabelEdit = False
+            .AllowColumnReorder = True
+            .CheckBoxes = False
+            .FullRowSelect = True
+            .GridLines = False
+            _quadSorter.Order = SortOrder.None
+            .Dock = DockStyle.None
+            .Columns.Add(ResourceStrings.Strings(138))
+            .Columns.Add(ResourceStrings.Strings(140))
+            .Columns.Add(ResourceStrings.Strings(137))
+            .Columns.Add(ResourceStrings.Strings(143))
+            If .Columns.Count > 3 Then
+                ' In this list the fractions are taken of the full Width, with no 4 pixels held
+                ' back.
+                .Columns(0).Width = (.Width * _quadColumnRatioFirst)
+                .Columns(1).Width = (.Width * _averageValue)
+                .Columns(2).Width = (.Width * _elapsedSeconds)
+                .Columns(3).Width = .Width - 4 - .Columns(0).Width * 3
+            End If
+
+            .HideSelection = False
+            .EndUpdate()
+        End With
+    End Sub
+
+End Class

@@ -1,0 +1,1247 @@
+''' <summary>
+''' Gathers the schedule settings from the main window into one delimited text, builds log entries
+''' and restores controls from saved text. All state lives in module fields, so overlapping calls
+''' would overwrite each other's values.
+''' </summary>
+Module SettingsSerializer
+
+    ''' <summary>
+    ''' These fields are filled by CaptureSettings or CaptureEscapedSettings and read by
+    ''' BuildSettingsString. They keep their values between calls until overwritten.
+    ''' </summary>
+    Dim sendToContacts As String
+    Dim contactText As String
+    Dim contactIndex1 As String
+    Dim contactIndex2 As String
+    Dim contactOption1 As String
+    Dim contactOption2 As String
+    Dim contactOption3 As String
+    Dim contactOption4 As String
+    Dim contactNote As String
+    Dim contactFields As String
+    Dim contactColumns As String
+    Dim conditionText As String
+    Dim conditions As String
+    Dim emailOption1 As String
+    Dim emailOption2 As String
+    Dim emailOption3 As String
+    Dim emailOption4 As String
+    Dim messageFieldText As String
+    Dim messageFields As String
+    Dim messageOption1 As String
+    Dim messageOption2 As String
+    Dim messageSortIndex As String
+    Dim messageOption3 As String
+    Dim logText1 As String
+    Dim logText2 As String
+    Dim logText3 As String
+    Dim logOption1 As String
+    Dim logOption2 As String
+    Dim logOption3 As String
+    Dim logText4 As String
+    Dim logOption4 As String
+    Dim logOption5 As String
+    Dim logOption6 As String
+    Dim logText5 As String
+    Dim logText6 As String
+    Dim logOption7 As String
+    Dim logOption8 As String
+    Dim logText7 As String
+    Dim scheduleText6 As String
+    Dim logText8 As String
+    Dim scheduleText1 As String
+    Dim scheduleText2 As String
+    Dim scheduleText3 As String
+    Dim scheduleText4 As String
+    Dim scheduleText5 As String
+    Dim scheduleOption1 As String
+    Dim scheduleOption2 As String
+    Dim scheduleOption3 As String
+    Dim scheduleOption4 As String
+    Dim scheduleOption5 As String
+    Dim scheduleOption6 As String
+    Dim scheduleOption7 As String
+    Dim scheduleNumbers As String
+    Dim scheduleNames As String
+    Dim scheduleValues As String
+    ''' <summary>
+    ''' Both start as Nothing. After that they hold the marks chosen by the most recent
+    ''' GetSerializedSettings call.
+    ''' </summary>
+    Dim escapeToken As String
+    Dim delimiterToken As String
+
+
+    Private Sub CaptureSettings()
+
+        ' Any failing statement is skipped and the next one runs. A control read that throws
+        ' leaves its module field with the value from the previous call instead of clearing it.
+        On Error Resume Next
+
+        '=============================================
+        '
+        '   GET SEND TO CONTACTS
+        '
+        '=============================================
+        Dim keyParts As List(Of String)
+        Dim key As String
+        keyParts = New List(Of String)
+        Dim builder As Text.StringBuilder
+        builder = New Text.StringBuilder
+        Dim contactItem As ListViewItem
+        ' Only the first column of each row is kept. With no rows the value is an empty string.
+        For Each contactItem In AppHost.btb().btl().__ne503a78780fa41249b204b20().Items
+
+            If builder.Length > 0 Then
+                builder.Append(",")
+            End If
+
+            builder.Append(contactItem.SubItems(0).Text)
+
+        Next
+        sendToContacts = builder.ToString
+
+        contactText = AppHost.btb().btl().__n471455c9bc89840f494cccad.Text
+        ' SelectedIndex is -1 when nothing is selected, so "-1" is stored in that case.
+        contactIndex1 = AppHost.btb().btl().__n028d05aad0700e45d04cbfe3.SelectedIndex.ToString
+        contactIndex2 = AppHost.btb().btl().__n349b78baa09a2cb24cc43e46.SelectedIndex.ToString
+
+        ' Boolean.ToString writes "True" or "False".
+        contactOption1 = AppHost.btb().btl().__nc6d1ef03a4c6407939ef3084.Checked.ToString
+        contactOption2 = AppHost.btb().btl().__n622663ff56b0a44291587a7c.Checked.ToString
+        contactOption3 = AppHost.btb().btl().__n9f60bf48159a56d7553f3189.Checked.ToString
+        contactOption4 = AppHost.btb().btl().__ndfa1ad608ff8c6ea74fecc4c.Checked.ToString
+
+
+        contactNote = AppHost.btb().btl().__n45d92eb5cbc129b0701b4012.Text
+
+        '=============================================
+        '
+        '   GET CONTACT FIELDS
+        '
+        '=============================================
+        Dim fieldItem As ListViewItem
+        Dim contactField As KeyValueItem
+        Dim fieldKey As String
+
+        builder = New Text.StringBuilder
+
+        For Each fieldItem In AppHost.btb().btl().__n07eab67d0b91c4ef4ad551ce().Items
+
+            keyParts = New List(Of String)
+
+            keyParts.Add(fieldItem.SubItems(0).Text)
+            keyParts.Add(fieldItem.SubItems(1).Text)
+
+            ' Rows are matched by a hash of their first two columns, so a row is written only if
+            ' SharedState.bpk holds that exact pair. Each match adds key and value as two items.
+            fieldKey = ListHelpers.JoinAndHash(keyParts)
+
+            If SharedState.bpk.ContainsKey(fieldKey) = True Then
+
+                contactField = SharedState.bpk.Item(fieldKey)
+
+                If builder.Length > 0 Then
+                    builder.Append(",")
+                End If
+
+                builder.Append(contactField.Key())
+
+                builder.Append(",")
+
+                builder.Append(contactField.Value())
+
+                contactField = Nothing
+
+            End If
+
+        Next
+
+        contactFields = builder.ToString
+
+        '=============================================
+        '
+        '   GET CONTACT COLUMNS
+        '
+        '=============================================
+        Dim columnItem As ListViewItem
+        Dim column As NameRecord
+
+        builder = New Text.StringBuilder
+
+        For Each columnItem In AppHost.btb().btl().__n198988e0e272a06b7dc0da97().Items
+
+            ' Each matching column adds three items: the name, one of two fixed lookup strings
+            ' depending on whether Owner is Account.ak, and the alias.
+            key = ListHelpers.EnsureDelimiters(columnItem.SubItems(0).Text)
+
+            If SharedState.bpm.ContainsKey(ListHelpers.EnsureDelimiters(key)) = True Then
+
+                column = SharedState.bpm.Item(key)
+
+                If builder.Length > 0 Then
+                    builder.Append(",")
+                End If
+
+                builder.Append(column.Name())
+
+                builder.Append(",")
+
+                If column.Owner = NameRecord.Account.ak Then
+                    builder.Append(StringLookup.bqj(1323641374))
+                Else
+                    builder.Append(StringLookup.bqj(1323641365))
+                End If
+
+                builder.Append(",")
+
+                builder.Append(column.Alias())
+
+                column = Nothing
+
+            End If
+
+        Next
+
+        contactColumns = builder.ToString
+
+        conditionText = AppHost.btb().btl().__necae3922fef51885fe26cc78.Text
+
+        '=============================================
+        '
+        '   GET CONDITIONS
+        '
+        '=============================================
+        If AppHost.btb().btl().__necae3922fef51885fe26cc78.Text <> String.Empty Then
+
+            ' When condition text is present, every entry of SharedState.bpq is written in
+            ' dictionary enumeration order and the list view is ignored. Each entry adds two
+            ' comma-separated items, key then value.
+            builder = New Text.StringBuilder
+
+            '   Running from Condition-->Condition string
+            Dim condition As NamePair
+            For Each key In SharedState.bpq.Keys
+                condition = SharedState.bpq.Item(key)
+
+                If builder.Length > 0 Then
+                    builder.Append(",")
+                End If
+
+                builder.Append(condition.Key)
+
+                builder.Append(",")
+
+                builder.Append(condition.Value)
+
+                condition = Nothing
+            Next
+
+        Else
+
+            ' When condition text is empty, only list rows whose first column is a key of
+            ' SharedState.bpq are written, in list order. Rows without a match are skipped without
+            ' notice.
+            builder = New Text.StringBuilder
+
+            '   Running from Condition string-->Variable string
+            Dim listedCondition As NamePair
+            Dim conditionItem As ListViewItem
+            For Each conditionItem In AppHost.btb().btl().__ncf7f85a4ea2004c88f328ea7.Items
+                If SharedState.bpq.ContainsKey(conditionItem.SubItems(0).Text) = True Then
+                    listedCondition = SharedState.bpq.Item(conditionItem.SubItems(0).Text)
+
+                    If builder.Length > 0 Then
+                        builder.Append(",")
+                    End If
+
+                    builder.Append(listedCondition.Key)
+
+                    builder.Append(",")
+
+                    builder.Append(listedCondition.Value)
+
+                    listedCondition = Nothing
+
+                End If
+            Next
+
+        End If
+
+        conditions = builder.ToString
+
+        '=============================================
+        '
+        '   GET EMAIL TAB
+        '
+        '=============================================
+        emailOption1 = AppHost.btb().btl().__nadf5ba200d79b841b4384991.Checked.ToString
+        emailOption2 = AppHost.btb().btl().__n01d2961e18753e03c54f9641.Checked.ToString
+        emailOption3 = AppHost.btb().btl().__n3b574959f9515a3873d62c03.Checked.ToString
+        emailOption4 = AppHost.btb().btl().__n5788180f02f6e30ff31172e8.Checked.ToString
+
+        messageFieldText = AppHost.btb().btl().__n39ff906c07ff863ea5e25a87.Text
+
+        '=============================================
+        '
+        '   GET MESSAGE FIELDS
+        '
+        '=============================================
+        If AppHost.btb().btl().__n39ff906c07ff863ea5e25a87.Text <> String.Empty Then
+
+            ' Same split as for conditions: non-empty message field text takes all of
+            ' SharedState.bpo, otherwise only matching list rows. Each entry adds seven items:
+            ' Source, Text, Label, Notes, Hint, IsEnabled and Tag.
+            builder = New Text.StringBuilder
+
+            '   Running from Message Field-->Message Field string
+            Dim messageField As ProfileData
+            For Each key In SharedState.bpo.Keys
+                messageField = SharedState.bpo.Item(key)
+
+                If builder.Length > 0 Then
+                    builder.Append(",")
+                End If
+
+                builder.Append(messageField.Source())
+
+                builder.Append(",")
+
+                builder.Append(messageField.Text())
+
+                builder.Append(",")
+
+                builder.Append(messageField.Label())
+
+                builder.Append(",")
+
+                builder.Append(messageField.Notes())
+
+                builder.Append(",")
+
+                builder.Append(messageField.Hint())
+
+                builder.Append(",")
+
+                builder.Append(messageField.IsEnabled.ToString)
+
+                builder.Append(",")
+
+                builder.Append(messageField.Tag())
+
+                messageField = Nothing
+
+            Next
+
+        Else
+
+            builder = New Text.StringBuilder
+
+            '   Running from Message Field string-->Message Field string
+            Dim listedMessageField As ProfileData
+            Dim messageFieldItem As ListViewItem
+            For Each messageFieldItem In AppHost.btb().btl().__n4e5215652433bb4014077ead.Items
+                ' The lookup key is built from the first four columns of the row. A row whose
+                ' columns do not form a key of SharedState.bpo is left out.
+                key = ListHelpers.BuildDelimitedList(messageFieldItem.SubItems(0).Text, messageFieldItem.SubItems(1).Text, messageFieldItem.SubItems(2).Text, messageFieldItem.SubItems(3).Text)
+                If SharedState.bpo.ContainsKey(key) = True Then
+                    listedMessageField = SharedState.bpo.Item(key)
+
+                    If builder.Length > 0 Then
+                        builder.Append(",")
+                    End If
+
+                    builder.Append(listedMessageField.Source())
+
+                    builder.Append(",")
+
+                    builder.Append(listedMessageField.Text())
+
+                    builder.Append(",")
+
+                    builder.Append(listedMessageField.Label())
+
+                    builder.Append(",")
+
+                    builder.Append(listedMessageField.Notes())
+
+                    builder.Append(",")
+
+                    builder.Append(listedMessageField.Hint())
+
+                    builder.Append(",")
+
+                    builder.Append(listedMessageField.IsEnabled.ToString)
+
+                    builder.Append(",")
+
+                    builder.Append(listedMessageField.Tag())
+
+                    listedMessageField = Nothing
+
+                End If
+            Next
+
+        End If
+
+        messageFields = builder.ToString
+
+        messageOption1 = AppHost.btb().btl().__ndcb0d22459e391258ac0214c.Checked.ToString
+        messageOption2 = AppHost.btb().btl().__nb2b97a0ab5de942164d98a6e.Checked.ToString
+
+        messageSortIndex = AppHost.btb().btl().__naac1d6a8f37c4f34d5d7b269.SelectedIndex.ToString
+
+        messageOption3 = AppHost.btb().btl().__n2f23e12b4bc76b030330140b.Checked.ToString
+
+        '=============================================
+        '
+        '   GET LOG TAB
+        '
+        '=============================================
+
+        logText1 = AppHost.btb().btl().__n7097a0807a8577395febf1f2.Text
+        logText2 = AppHost.btb().btl().__n0f6015bef394ef8f12125563.Text
+        logText3 = AppHost.btb().btl().__n32748c0dab148d579b14b5b6.Text
+
+        logOption1 = AppHost.btb().btl().__n065c75d31f920d2efe076a69.Checked.ToString
+        logOption2 = AppHost.btb().btl().__n1cbd96d3300c53bbc45ce78b.Checked.ToString
+        logOption3 = AppHost.btb().btl().__n722f90e08ed5413e0a6cddda.Checked.ToString
+
+        logText4 = AppHost.btb().btl().__n359afa0e48084238db759f0c.Text
+
+        logOption4 = AppHost.btb().btl().__n8328f4e8964de82f4005b4b1.Checked.ToString
+        logOption5 = AppHost.btb().btl().__n601d025714cf6d10cbf7354a.Checked.ToString
+        logOption6 = AppHost.btb().btl().__n308c713338ff199556a4017c.Checked.ToString
+
+        logText5 = AppHost.btb().btl().__n92746566810ea0687f43cc6b.Text
+        logText6 = AppHost.btb().btl().__n34e466504947c043fbceb846.Text
+
+        logOption7 = AppHost.btb().btl().__ne33631f29ccf58be954d1cce.Checked.ToString
+        logOption8 = AppHost.btb().btl().__nf6eddb86a3043b50d8b15b32.Checked.ToString
+
+        logText7 = AppHost.btb().btl().__nb8808387461ad352d76de671.Text
+        logText8 = AppHost.btb().btl().__n6e92b401d605c6e2ee1b4e3a.Text
+
+        scheduleText1 = AppHost.btb().btl().bgy.Text
+        scheduleText2 = AppHost.btb().btl().__n07d890e97a0fb2b0e1897aab.Text
+
+        scheduleText3 = AppHost.btb().btl().__n9ffbe418c909a6a9cdc5fa09.Text
+        scheduleText4 = AppHost.btb().btl().__n51047d81f4e8cca2a378bb62.Text
+        scheduleText5 = AppHost.btb().btl().__na1d0c3a14871f712738685cb.Text
+
+        scheduleText6 = AppHost.btb().btl().__n705a1768ecbbaf15dee7a22d.Text
+
+        scheduleOption1 = AppHost.btb().btl().__ne4e0cb7b93f9c39f25330754.Checked.ToString
+        scheduleOption2 = AppHost.btb().btl().__n6384e1346431813e1c4f8bb0.Checked.ToString
+        scheduleOption3 = AppHost.btb().btl().__nedc388ce2372082fb438bef8.Checked.ToString
+        scheduleOption4 = AppHost.btb().btl().__nec03168cca4a169c66cb9896.Checked.ToString
+        scheduleOption5 = AppHost.btb().btl().__nfb8fc8adc0b4068eaa6eaf07.Checked.ToString
+        scheduleOption6 = AppHost.btb().btl().__n84d2109d3edcaaafbdfeaba5.Checked.ToString
+        scheduleOption7 = AppHost.btb().btl().__n6401d045a0edaa2c62b4ee99.Checked.ToString
+
+        ' Each of the three schedule lists becomes one comma-joined value, and an empty list gives
+        ' an empty string.
+        builder = New Text.StringBuilder
+
+        Dim numberList As New List(Of Double)
+        numberList = AppHost.btb().btl().btr()
+        Dim numberItem As Double
+        For Each numberItem In numberList
+
+            If builder.Length > 0 Then
+                builder.Append(",")
+            End If
+
+            builder.Append(numberItem.ToString)
+
+        Next
+
+        scheduleNumbers = builder.ToString
+
+        builder = New Text.StringBuilder
+
+        Dim nameList As New List(Of String)
+        nameList = AppHost.btb().btl().bts()
+        Dim nameItem As String
+        For Each nameItem In nameList
+
+            If builder.Length > 0 Then
+                builder.Append(",")
+            End If
+
+            builder.Append(nameItem.ToString)
+
+        Next
+
+        scheduleNames = builder.ToString
+
+        builder = New Text.StringBuilder
+
+        Dim valueArray = AppHost.btb().btl().btt()
+        Dim valueItem As Double
+        For Each valueItem In valueArray
+
+            If builder.Length > 0 Then
+                builder.Append(",")
+            End If
+
+            builder.Append(valueItem.ToString)
+
+        Next
+
+        scheduleValues = builder.ToString
+
+    End Sub
+
+
+    ''' <summary>
+    ''' Writes two headers, each a lookup label, "=" and a mark (escape first, then delimiter), then
+    ''' labelled values separated by delimiterToken. It reads only module fields, so a capture
+    ''' procedure must run first. The result uses whatever escapeToken and delimiterToken hold at
+    ''' that moment.
+    ''' </summary>
+    Private Function BuildSettingsString() As String
+
+        On Error Resume Next
+
+        Dim builder As Text.StringBuilder
+        builder = New Text.StringBuilder
+
+        With builder
+            .Append(StringLookup.bqj(1323641377))
+            .Append("="c)
+            .Append(escapeToken)
+            .Append(StringLookup.bqj(1323641395))
+            .Append("="c)
+            .Append(delimiterToken)
+            ' The same lookup string also ends every entry built by FormatLogEntry.
+            .Append(StringLookup.bqj(1323641411))
+            .Append(StringLookup.bqj(1323641475))
+            .Append(sendToContacts)
+            .Append(delimiterToken)
+            .Append(StringLookup.bqj(1323641518))
+            .Append(contactText)
+            .Append(delimiterToken)
+            .Append(StringLookup.bqj(1323641523))
+            .Append(contactIndex1)
+            .Append(delimiterToken)
+            .Append(StringLookup.bqj(1323641562))
+            .Append(contactIndex2)
+            .Append(delimiterToken)
+            .Append(StringLookup.bqj(1323641570))
+            .Append(contactOption1)
+            .Append(delimiterToken)
+            .Append(StringLookup.bqj(1323641588))
+            .Append(contactOption2)
+            .Append(delimiterToken)
+            .Append(StringLookup.bqj(1323641617))
+            .Append(contactOption3)
+            .Append(delimiterToken)
+            .Append(StringLookup.bqj(1323641648))
+            .Append(contactOption4)
+            .Append(delimiterToken)
+            .Append(StringLookup.bqj(1323641683))
+            .Append(contactNote)
+            .Append(delimiterToken)
+            .Append(StringLookup.bqj(1323641727))
+            .Append(contactFields)
+            .Append(delimiterToken)
+            .Append(StringLookup.bqj(1323641731))
+            .Append(contactColumns)
+            .Append(delimiterToken)
+            .Append(StringLookup.bqj(1323641749))
+            .Append(conditionText)
+            .Append(delimiterToken)
+            .Append(StringLookup.bqj(1323641778))
+            .Append(conditions)
+            .Append(delimiterToken)
+            .Append(StringLookup.bqj(1323641818))
+            .Append(emailOption1)
+            .Append(delimiterToken)
+            .Append(StringLookup.bqj(1323641851))
+            .Append(emailOption2)
+            .Append(delimiterToken)
+            .Append(StringLookup.bqj(1323635740))
+            .Append(emailOption3)
+            .Append(delimiterToken)
+            .Append(StringLookup.bqj(1323635769))
+            .Append(emailOption4)
+            .Append(delimiterToken)
+            .Append(StringLookup.bqj(1323635794))
+            .Append(messageFieldText)
+            .Append(delimiterToken)
+            .Append(StringLookup.bqj(1323635834))
+            .Append(messageFields)
+            .Append(delimiterToken)
+            .Append(StringLookup.bqj(1323635842))
+            .Append(messageOption1)
+            .Append(delimiterToken)
+            .Append(StringLookup.bqj(1323635881))
+            .Append(messageOption2)
+            .Append(delimiterToken)
+            .Append(StringLookup.bqj(1323635892))
+            .Append(messageSortIndex)
+            .Append(delimiterToken)
+            .Append(StringLookup.bqj(1323635926))
+            .Append(messageOption3)
+            .Append(delimiterToken)
+            .Append(StringLookup.bqj(1323635954))
+            .Append(logText1)
+            .Append(delimiterToken)
+            ' Written order does not follow capture order: logOption5 and logOption6 come right
+            ' after logText1, and logOption1 to logOption3 come after logText3. Adding a field
+            ' means adding its label, value and delimiter here as well as in both capture
+            ' procedures.
+            .Append(StringLookup.bqj(1323635993))
+            .Append(logOption5)
+            .Append(delimiterToken)
+            .Append(StringLookup.bqj(1323636028))
+            .Append(logOption6)
+            .Append(delimiterToken)
+            .Append(StringLookup.bqj(1323636061))
+            .Append(logText2)
+            .Append(delimiterToken)
+            .Append(StringLookup.bqj(1323636092))
+            .Append(logText3)
+            .Append(delimiterToken)
+            .Append(StringLookup.bqj(1323636124))
+            .Append(logOption1)
+            .Append(delimiterToken)
+            .Append(StringLookup.bqj(1323636145))
+            .Append(logOption2)
+            .Append(delimiterToken)
+            .Append(StringLookup.bqj(1323636180))
+            .Append(logOption3)
+            .Append(delimiterToken)
+            .Append(StringLookup.bqj(1323636210))
+            .Append(logText4)
+            .Append(delimiterToken)
+            .Append(StringLookup.bqj(1323636251))
+            .Append(logOption4)
+            .Append(delimiterToken)
+            .Append(StringLookup.bqj(1323636261))
+            .Append(logText5)
+            .Append(delimiterToken)
+            .Append(StringLookup.bqj(1323636291))
+            .Append(logText6)
+            .Append(delimiterToken)
+            .Append(StringLookup.bqj(1323636334))
+            .Append(logOption7)
+            .Append(delimiterToken)
+            .Append(StringLookup.bqj(1323636350))
+            .Append(logOption8)
+            .Append(delimiterToken)
+            .Append(StringLookup.bqj(1323636379))
+            .Append(logText7)
+            .Append(delimiterToken)
+            .Append(StringLookup.bqj(1323636391))
+            .Append(logText8)
+            .Append(delimiterToken)
+            .Append(StringLookup.bqj(1323636420))
+            .Append(scheduleText1)
+            .Append(delimiterToken)
+            .Append(StringLookup.bqj(1323636453))
+            .Append(scheduleText2)
+            .Append(delimiterToken)
+            .Append(StringLookup.bqj(1323636485))
+            .Append(scheduleText3)
+            .Append(delimiterToken)
+            .Append(StringLookup.bqj(1323636518))
+            .Append(scheduleText4)
+            .Append(delimiterToken)
+            .Append(StringLookup.bqj(1323636546))
+            .Append(scheduleText5)
+            .Append(delimiterToken)
+            .Append(StringLookup.bqj(1323636585))
+            .Append(scheduleText6)
+            .Append(delimiterToken)
+            .Append(StringLookup.bqj(1323636605))
+            .Append(scheduleOption1)
+            .Append(delimiterToken)
+            .Append(StringLookup.bqj(1323636612))
+            .Append(scheduleOption2)
+            .Append(delimiterToken)
+            .Append(StringLookup.bqj(1323636655))
+            .Append(scheduleOption3)
+            .Append(delimiterToken)
+            .Append(StringLookup.bqj(1323636662))
+            .Append(scheduleOption4)
+            .Append(delimiterToken)
+            .Append(StringLookup.bqj(1323636697))
+            .Append(scheduleOption5)
+            .Append(delimiterToken)
+            .Append(StringLookup.bqj(1323636734))
+            .Append(scheduleOption6)
+            .Append(delimiterToken)
+            .Append(StringLookup.bqj(1323634718))
+            .Append(scheduleOption7)
+            .Append(delimiterToken)
+            .Append(StringLookup.bqj(1323634751))
+            .Append(scheduleNumbers)
+            .Append(delimiterToken)
+            .Append(StringLookup.bqj(1323634755))
+            .Append(scheduleNames)
+            .Append(delimiterToken)
+            .Append(StringLookup.bqj(1323634774))
+            ' No delimiter follows the last value, so the text ends with the schedule values
+            ' themselves.
+            .Append(scheduleValues)
+
+        End With
+
+        Return builder.ToString
+
+    End Function
+
+    ''' <summary>
+    ''' Makes the same reads as CaptureSettings, but each value passes through Replace, which maps
+    ''' one fixed lookup string to escapeToken. escapeToken must be set before this runs, and
+    ''' GetSerializedSettings does that.
+    ''' </summary>
+    Private Sub CaptureEscapedSettings()
+
+        On Error Resume Next
+
+        '=============================================
+        '
+        '   GET SEND TO CONTACTS
+        '
+        '=============================================
+        Dim keyParts As List(Of String)
+        Dim key As String
+        keyParts = New List(Of String)
+        Dim builder As Text.StringBuilder
+        builder = New Text.StringBuilder
+        Dim contactItem As ListViewItem
+        For Each contactItem In AppHost.btb().btl().__ne503a78780fa41249b204b20().Items
+
+            If builder.Length > 0 Then
+                builder.Append(",")
+            End If
+
+            ' Replacement is done per value before the joining commas are added, so those commas
+            ' are never replaced.
+            builder.Append(contactItem.SubItems(0).Text.Replace(StringLookup.bqj(1323643028), escapeToken))
+
+        Next
+        sendToContacts = builder.ToString
+
+        contactText = AppHost.btb().btl().__n471455c9bc89840f494cccad.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
+        contactIndex1 = AppHost.btb().btl().__n028d05aad0700e45d04cbfe3.SelectedIndex.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        contactIndex2 = AppHost.btb().btl().__n349b78baa09a2cb24cc43e46.SelectedIndex.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+
+        contactOption1 = AppHost.btb().btl().__nc6d1ef03a4c6407939ef3084.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        contactOption2 = AppHost.btb().btl().__n622663ff56b0a44291587a7c.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        contactOption3 = AppHost.btb().btl().__n9f60bf48159a56d7553f3189.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        contactOption4 = AppHost.btb().btl().__ndfa1ad608ff8c6ea74fecc4c.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+
+
+        contactNote = AppHost.btb().btl().__n45d92eb5cbc129b0701b4012.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
+
+        '=============================================
+        '
+        '   GET CONTACT FIELDS
+        '
+        '=============================================
+        Dim fieldItem As ListViewItem
+        Dim contactField As KeyValueItem
+        Dim fieldKey As String
+
+        builder = New Text.StringBuilder
+
+        For Each fieldItem In AppHost.btb().btl().__n07eab67d0b91c4ef4ad551ce().Items
+
+            keyParts = New List(Of String)
+
+            keyParts.Add(fieldItem.SubItems(0).Text)
+            keyParts.Add(fieldItem.SubItems(1).Text)
+
+            fieldKey = ListHelpers.JoinAndHash(keyParts)
+
+            If SharedState.bpk.ContainsKey(fieldKey) = True Then
+
+                contactField = SharedState.bpk.Item(fieldKey)
+
+                If builder.Length > 0 Then
+                    builder.Append(",")
+                End If
+
+                builder.Append(contactField.Key().Replace(StringLookup.bqj(1323643028), escapeToken))
+
+                builder.Append(",")
+
+                builder.Append(contactField.Value().Replace(StringLookup.bqj(1323643028), escapeToken))
+
+                contactField = Nothing
+
+            End If
+
+        Next
+
+        contactFields = builder.ToString
+
+        '=============================================
+        '
+        '   GET CONTACT COLUMNS
+        '
+        '=============================================
+        Dim columnItem As ListViewItem
+        Dim column As NameRecord
+
+        builder = New Text.StringBuilder
+
+        For Each columnItem In AppHost.btb().btl().__n198988e0e272a06b7dc0da97().Items
+
+            key = ListHelpers.EnsureDelimiters(columnItem.SubItems(0).Text)
+
+            If SharedState.bpm.ContainsKey(ListHelpers.EnsureDelimiters(key)) = True Then
+
+                column = SharedState.bpm.Item(key)
+
+                If builder.Length > 0 Then
+                    builder.Append(",")
+                End If
+
+                builder.Append(column.Name().Replace(StringLookup.bqj(1323643028), escapeToken))
+
+                builder.Append(",")
+
+                If column.Owner = NameRecord.Account.ak Then
+                    builder.Append(StringLookup.bqj(1323641374))
+                Else
+                    builder.Append(StringLookup.bqj(1323641365))
+                End If
+
+                builder.Append(",")
+
+                builder.Append(column.Alias().Replace(StringLookup.bqj(1323643028), escapeToken))
+
+                column = Nothing
+
+            End If
+
+        Next
+
+        contactColumns = builder.ToString
+
+        conditionText = AppHost.btb().btl().__necae3922fef51885fe26cc78.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
+
+        '=============================================
+        '
+        '   GET CONDITIONS
+        '
+        '=============================================
+        If AppHost.btb().btl().__necae3922fef51885fe26cc78.Text <> String.Empty Then
+
+            builder = New Text.StringBuilder
+
+            '   Running from Condition-->Condition string
+            Dim condition As NamePair
+            For Each key In SharedState.bpq.Keys
+                condition = SharedState.bpq.Item(key)
+
+                If builder.Length > 0 Then
+                    builder.Append(",")
+                End If
+
+                builder.Append(condition.Key.Replace(StringLookup.bqj(1323643028), escapeToken))
+
+                builder.Append(",")
+
+                builder.Append(condition.Value.Replace(StringLookup.bqj(1323643028), escapeToken))
+
+                condition = Nothing
+            Next
+
+        Else
+
+            builder = New Text.StringBuilder
+
+            '   Running from Condition string-->Variable string
+            Dim listedCondition As NamePair
+            Dim conditionItem As ListViewItem
+            For Each conditionItem In AppHost.btb().btl().__ncf7f85a4ea2004c88f328ea7.Items
+                If SharedState.bpq.ContainsKey(conditionItem.SubItems(0).Text) = True Then
+                    listedCondition = SharedState.bpq.Item(conditionItem.SubItems(0).Text)
+
+                    If builder.Length > 0 Then
+                        builder.Append(",")
+                    End If
+
+                    builder.Append(listedCondition.Key.Replace(StringLookup.bqj(1323643028), escapeToken))
+
+                    builder.Append(",")
+
+                    builder.Append(listedCondition.Value.Replace(StringLookup.bqj(1323643028), escapeToken))
+
+                    listedCondition = Nothing
+
+                End If
+            Next
+
+        End If
+
+        conditions = builder.ToString
+
+        '=============================================
+        '
+        '   GET EMAIL TAB
+        '
+        '=============================================
+        emailOption1 = AppHost.btb().btl().__nadf5ba200d79b841b4384991.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        emailOption2 = AppHost.btb().btl().__n01d2961e18753e03c54f9641.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        emailOption3 = AppHost.btb().btl().__n3b574959f9515a3873d62c03.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        emailOption4 = AppHost.btb().btl().__n5788180f02f6e30ff31172e8.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+
+        messageFieldText = AppHost.btb().btl().__n39ff906c07ff863ea5e25a87.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
+
+        '=============================================
+        '
+        '   GET MESSAGE FIELDS
+        '
+        '=============================================
+        If AppHost.btb().btl().__n39ff906c07ff863ea5e25a87.Text <> String.Empty Then
+
+            builder = New Text.StringBuilder
+
+            '   Running from Message Field-->Message Field string
+            Dim messageField As ProfileData
+            For Each key In SharedState.bpo.Keys
+                messageField = SharedState.bpo.Item(key)
+
+                If builder.Length > 0 Then
+                    builder.Append(",")
+                End If
+
+                builder.Append(messageField.Source().Replace(StringLookup.bqj(1323643028), escapeToken))
+
+                builder.Append(",")
+
+                builder.Append(messageField.Text().Replace(StringLookup.bqj(1323643028), escapeToken))
+
+                builder.Append(",")
+
+                builder.Append(messageField.Label().Replace(StringLookup.bqj(1323643028), escapeToken))
+
+                builder.Append(",")
+
+                builder.Append(messageField.Notes().Replace(StringLookup.bqj(1323643028), escapeToken))
+
+                builder.Append(",")
+
+                builder.Append(messageField.Hint().Replace(StringLookup.bqj(1323643028), escapeToken))
+
+                builder.Append(",")
+
+                builder.Append(messageField.IsEnabled.ToString.Replace(StringLookup.bqj(1323643028), escapeToken))
+
+                builder.Append(",")
+
+                builder.Append(messageField.Tag().Replace(StringLookup.bqj(1323643028), escapeToken))
+
+                messageField = Nothing
+
+            Next
+
+        Else
+
+            builder = New Text.StringBuilder
+
+            '   Running from Message Field string-->Message Field string
+            Dim listedMessageField As ProfileData
+            Dim messageFieldItem As ListViewItem
+            For Each messageFieldItem In AppHost.btb().btl().__n4e5215652433bb4014077ead.Items
+                key = ListHelpers.BuildDelimitedList(messageFieldItem.SubItems(0).Text, messageFieldItem.SubItems(1).Text, messageFieldItem.SubItems(2).Text, messageFieldItem.SubItems(3).Text)
+                If SharedState.bpo.ContainsKey(key) = True Then
+                    listedMessageField = SharedState.bpo.Item(key)
+
+                    If builder.Length > 0 Then
+                        builder.Append(",")
+                    End If
+
+                    builder.Append(listedMessageField.Source().Replace(StringLookup.bqj(1323643028), escapeToken))
+
+                    builder.Append(",")
+
+                    builder.Append(listedMessageField.Text().Replace(StringLookup.bqj(1323643028), escapeToken))
+
+                    builder.Append(",")
+
+                    builder.Append(listedMessageField.Label().Replace(StringLookup.bqj(1323643028), escapeToken))
+
+                    builder.Append(",")
+
+                    builder.Append(listedMessageField.Notes().Replace(StringLookup.bqj(1323643028), escapeToken))
+
+                    builder.Append(",")
+
+                    builder.Append(listedMessageField.Hint().Replace(StringLookup.bqj(1323643028), escapeToken))
+
+                    builder.Append(",")
+
+                    builder.Append(listedMessageField.IsEnabled.ToString.Replace(StringLookup.bqj(1323643028), escapeToken))
+
+                    builder.Append(",")
+
+                    builder.Append(listedMessageField.Tag().Replace(StringLookup.bqj(1323643028), escapeToken))
+
+                    listedMessageField = Nothing
+
+                End If
+            Next
+
+        End If
+
+        messageFields = builder.ToString
+
+        messageOption1 = AppHost.btb().btl().__ndcb0d22459e391258ac0214c.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        messageOption2 = AppHost.btb().btl().__nb2b97a0ab5de942164d98a6e.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+
+        messageSortIndex = AppHost.btb().btl().__naac1d6a8f37c4f34d5d7b269.SelectedIndex.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+
+        messageOption3 = AppHost.btb().btl().__n2f23e12b4bc76b030330140b.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+
+        '=============================================
+        '
+        '   GET LOG TAB
+        '
+        '=============================================
+
+        logText1 = AppHost.btb().btl().__n7097a0807a8577395febf1f2.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
+        logText2 = AppHost.btb().btl().__n0f6015bef394ef8f12125563.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
+        logText3 = AppHost.btb().btl().__n32748c0dab148d579b14b5b6.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
+
+        logOption1 = AppHost.btb().btl().__n065c75d31f920d2efe076a69.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        logOption2 = AppHost.btb().btl().__n1cbd96d3300c53bbc45ce78b.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        logOption3 = AppHost.btb().btl().__n722f90e08ed5413e0a6cddda.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+
+        logText4 = AppHost.btb().btl().__n359afa0e48084238db759f0c.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
+
+        logOption4 = AppHost.btb().btl().__n8328f4e8964de82f4005b4b1.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        logOption5 = AppHost.btb().btl().__n601d025714cf6d10cbf7354a.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        logOption6 = AppHost.btb().btl().__n308c713338ff199556a4017c.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+
+        logText5 = AppHost.btb().btl().__n92746566810ea0687f43cc6b.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
+        logText6 = AppHost.btb().btl().__n34e466504947c043fbceb846.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
+
+        logOption7 = AppHost.btb().btl().__ne33631f29ccf58be954d1cce.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        logOption8 = AppHost.btb().btl().__nf6eddb86a3043b50d8b15b32.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+
+        logText7 = AppHost.btb().btl().__nb8808387461ad352d76de671.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
+        logText8 = AppHost.btb().btl().__n6e92b401d605c6e2ee1b4e3a.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
+
+        scheduleText1 = AppHost.btb().btl().bgy.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
+        scheduleText2 = AppHost.btb().btl().__n07d890e97a0fb2b0e1897aab.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
+
+        scheduleText3 = AppHost.btb().btl().__n9ffbe418c909a6a9cdc5fa09.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
+        scheduleText4 = AppHost.btb().btl().__n51047d81f4e8cca2a378bb62.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
+        scheduleText5 = AppHost.btb().btl().__na1d0c3a14871f712738685cb.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
+
+        scheduleText6 = AppHost.btb().btl().__n705a1768ecbbaf15dee7a22d.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
+
+        scheduleOption1 = AppHost.btb().btl().__ne4e0cb7b93f9c39f25330754.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        scheduleOption2 = AppHost.btb().btl().__n6384e1346431813e1c4f8bb0.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        scheduleOption3 = AppHost.btb().btl().__nedc388ce2372082fb438bef8.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        scheduleOption4 = AppHost.btb().btl().__nec03168cca4a169c66cb9896.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        scheduleOption5 = AppHost.btb().btl().__nfb8fc8adc0b4068eaa6eaf07.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        scheduleOption6 = AppHost.btb().btl().__n84d2109d3edcaaafbdfeaba5.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        scheduleOption7 = AppHost.btb().btl().__n6401d045a0edaa2c62b4ee99.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+
+        builder = New Text.StringBuilder
+
+        Dim numberList As New List(Of Double)
+        numberList = AppHost.btb().btl().btr()
+        Dim numberItem As Double
+        For Each numberItem In numberList
+
+            If builder.Length > 0 Then
+                builder.Append(",")
+            End If
+
+            builder.Append(numberItem.ToString.Replace(StringLookup.bqj(1323643028), escapeToken))
+
+        Next
+
+        scheduleNumbers = builder.ToString
+
+        builder = New Text.StringBuilder
+
+        Dim nameList As New List(Of String)
+        nameList = AppHost.btb().btl().bts()
+        Dim nameItem As String
+        For Each nameItem In nameList
+
+            If builder.Length > 0 Then
+                builder.Append(",")
+            End If
+
+            builder.Append(nameItem.ToString.Replace(StringLookup.bqj(1323643028), escapeToken))
+
+        Next
+
+        scheduleNames = builder.ToString
+
+        builder = New Text.StringBuilder
+
+        Dim valueArray = AppHost.btb().btl().btt()
+        Dim valueItem As Double
+        For Each valueItem In valueArray
+
+            If builder.Length > 0 Then
+                builder.Append(",")
+            End If
+
+            builder.Append(valueItem.ToString.Replace(StringLookup.bqj(1323643028), escapeToken))
+
+        Next
+
+        scheduleValues = builder.ToString
+
+    End Sub
+
+
+    Friend Function GetSerializedSettings() As String
+
+        On Error Resume Next
+
+        Dim settingsText As String
+        Dim excludedCodes(4) As Integer
+
+        ' The raw capture comes first so the escape mark can be picked from characters that are
+        ' absent from the unescaped values.
+        CaptureSettings()
+
+        ' This first build is unescaped. The module fields still hold the escape and delimiter
+        ' marks from any earlier call, so those old marks are part of the text being measured too.
+        settingsText = BuildSettingsString()
+
+        excludedCodes(0) = 10
+        excludedCodes(1) = 13
+        excludedCodes(2) = 44
+        excludedCodes(3) = 39
+        excludedCodes(4) = 61
+
+        ' Picks an escape mark from characters 32 to 255 that occurs nowhere in the raw text just
+        ' built. Codes 10, 13, 44, 39 and 61 are excluded: line feed, carriage return, comma,
+        ' apostrophe and equals sign. Commas join list items, "=" follows each header label and an
+        ' apostrophe closes a log entry, so the mark can never be mistaken for one of them.
+        escapeToken = SuffixGenerator.GenerateUniqueSuffix(settingsText, 32, 255, String.Empty, excludedCodes)
+
+        ' Reads every control again rather than reusing the values from CaptureSettings. Both
+        ' capture procedures must read the same controls in the same way, or the measured text and
+        ' the written text will differ.
+        CaptureEscapedSettings()
+
+        settingsText = BuildSettingsString()
+
+        excludedCodes(0) = 10
+        excludedCodes(1) = 13
+        excludedCodes(2) = 44
+        excludedCodes(3) = 39
+        excludedCodes(4) = 61
+
+        ' The delimiter is chosen only after escaping and is measured against the escaped text. So
+        ' it occurs in no value and is not the escape mark, which the header of that text already
+        ' holds.
+        delimiterToken = SuffixGenerator.GenerateUniqueSuffix(settingsText, 32, 255, String.Empty, excludedCodes)
+
+        ' Only this third build uses the new delimiter. The two earlier builds only show which
+        ' characters are already in use.
+        settingsText = BuildSettingsString()
+
+        Return settingsText
+
+    End Function
+
+
+    ''' <summary>
+    ''' Builds one log entry from four labelled parts joined by commas, closed by an apostrophe and
+    ''' the same closing string as the settings header. No escape or delimiter marks are chosen
+    ''' here.
+    ''' </summary>
+    Friend Function FormatLogEntry(ByVal entryType As Integer, ByVal details As String, ByVal information As String) As String
+
+        On Error Resume Next
+
+        Dim builder As New Text.StringBuilder()
+        With builder
+            .Append(StringLookup.bqj(1323634827))
+            .Append(ResourceStrings.bot)
+            .Append(",")
+            .Append(StringLookup.bqj(1323634821))
+            ' Pads the type to at least two digits: 5 gives "05", 12 stays "12", and 123 stays
+            ' "123" because PadLeft never truncates.
+            .Append(entryType.ToString.PadLeft(2, "0"c))
+            .Append(",")
+            .Append(StringLookup.bqj(1323634858))
+            ' Here the fixed lookup string is removed from details and information rather than
+            ' escaped, so it cannot be recovered from the entry.
+            .Append(details.Replace(StringLookup.bqj(1323643028), String.Empty))
+            .Append(",")
+            .Append(StringLookup.bqj(1323634875))
+            .Append(information.Replace(StringLookup.bqj(1323643028), String.Empty))
+            .Append("'"c)
+            .Append(StringLookup.bqj(1323641411))
+        End With
+
+        Return builder.ToString
+
+    End Function
+
+
+    ''' <summary>
+    ''' Returns True when the parsed index fits the list and was assigned. Returns False when it is
+    ''' too large, leaving the current selection unchanged.
+    ''' </summary>
+    Friend Function SetComboFromText(ByVal target As ComboBox, ByVal value As String) As Boolean
+
+        On Error Resume Next
+
+        Dim index As Integer
+        index = IntParser.bpa(value)
+
+        With target
+            ' Only the upper bound is checked. An index of -1 passes and clears the selection, and
+            ' with an empty list -1 is the only value that passes.
+            If index <= target.Items.Count - 1 Then
+                target.SelectedIndex = index
+                Return True
+            Else
+                Return False
+            End If
+        End With
+
+    End Function
+
+    ''' <summary>
+    ''' Returns True when the box was set from the text, False when the text was not one of the
+    ''' accepted forms.
+    ''' </summary>
+    Friend Function SetCheckFromText(ByVal target As CheckBox, ByVal value As String) As Boolean
+
+        On Error Resume Next
+
+        ' The value is lower-cased before it is compared with two fixed lookup strings. Anything
+        ' else returns False and leaves the box unchanged.
+        If value.ToLower <> StringLookup.bqj(1323634892) AndAlso value.ToLower <> StringLookup.bqj(1323634907) Then
+            Return False
+        End If
+
+        Dim isChecked As Boolean
+        ' Conversion happens only after that check, so btz only ever receives one of the two
+        ' accepted forms, in any letter case.
+        isChecked = IntParser.btz(value)
+
+        With target
+            If isChecked = True Then
+                target.Checked = True
+            Else
+                target.Checked = False
+            End If
+        End With
+
+        Return True
+
+    End Function
+
+End Module

@@ -1,0 +1,74 @@
+Friend NotInheritable Class SortComparer
+    Implements IComparer
+
+    Private m_Order As SortOrder
+    Private m_SortType As String
+    Private m_Comparer As New CaseInsensitiveComparer()
+
+    ''' <summary>
+    ''' Any order other than Ascending, Descending or None falls back to Ascending.
+    ''' </summary>
+    Friend Sub New(ByVal order As SortOrder, Optional ByVal sortType As String = "")
+        On Error Resume Next
+
+        m_Order = order
+        m_SortType = sortType
+
+        ' // If sort order is unknown, then set it to ascending
+        If Not m_Order = SortOrder.Ascending And Not m_Order = SortOrder.Descending And Not m_Order = SortOrder.None Then
+            m_Order = SortOrder.Ascending
+        End If
+    End Sub
+
+    '// (1): Compare the key.
+    Friend Function Compare(ByVal x As Object, ByVal y As Object) As Integer Implements IComparer.Compare
+
+        ' If a conversion fails, the comparison stays zero and the two items count as equal.
+        On Error Resume Next
+
+        Dim result As Integer
+        Dim m_ObjectCompare As Integer
+
+        ' Both keys are lowercased, so text order ignores case.
+        Dim xText As String = LCase(x.ToString())
+        Dim yText As String = LCase(y.ToString())
+
+        Select Case m_SortType
+            Case "WholeNumber"
+                ' An empty cell counts as zero, so blank entries sort with zeros.
+                If xText = String.Empty Then
+                    xText = "0"
+                End If
+                If yText = String.Empty Then
+                    yText = "0"
+                End If
+                ' // Number is a whole number
+                m_ObjectCompare = m_Comparer.Compare(Int(xText), Int(yText))
+            Case "Size"
+                ' Size is represented by numbers + a string. We want to sort by the numbers
+                m_ObjectCompare = m_Comparer.Compare(Int(xText.Replace(" KB", String.Empty)), Int(yText.Replace(" KB", String.Empty)))
+            Case Else
+                ' // Text is fine
+                m_ObjectCompare = m_Comparer.Compare(xText, yText)
+        End Select
+
+        ' // If we're ascending, return the item
+        If m_Order = SortOrder.Ascending Then
+            result = m_ObjectCompare
+
+            ' // If we're descending, return the item reversed
+        ElseIf m_Order = SortOrder.Descending Then
+            ' Descending negates the result: comparing 3 with 7 gives a positive value, so 7 sorts
+            ' first.
+            result = -m_ObjectCompare
+
+        Else
+            'Return zero if the sort order is none
+            result = 0
+
+        End If
+
+        ' With None, every pair returns zero, so all items are treated as equal.
+        Return result
+    End Function
+End Class

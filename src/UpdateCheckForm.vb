@@ -1,0 +1,259 @@
+Friend NotInheritable Class UpdateCheckForm
+
+#Region " Constructor Code "
+
+  ''' <summary>
+  ''' Inner Constructor Code
+  ''' </summary>
+  ''' <remarks></remarks>
+  Public Sub New()
+
+    ' Chamada necessária pelo Windows Form Designer.
+    InitializeComponent()
+  End Sub
+
+#End Region
+
+  Private _silent As Boolean
+  ''' <summary>
+  ''' Holds the date stamp written to the info file; a parsed response replaces it with today's
+  ''' date.
+  ''' </summary>
+  Private _email As String
+  Private _email_serial As Integer
+  Private VersionDownloadLocation As String = StringLookup.GetString(1323644828) & ResourceStrings.Items(255) & StringLookup.GetString(1323644890)
+  Private infoLocation As String = StringLookup.GetString(1323644882)
+  ''' <summary>
+  ''' Number of one-second pauses the form stays open after a check that showed no message.
+  ''' </summary>
+  Private max_info_check As Integer = 3
+
+#Region "Vars"
+
+  Private th As Threading.Thread
+  Private _working As Boolean
+  Private _canceled As Boolean
+  Private _latestVersionInstalled As Boolean
+
+#End Region
+
+#Region "Custom Properties"
+
+  Friend Sub SetQuietMode(ByVal value As Boolean)
+    _silent = value
+  End Sub
+
+  Friend Sub SetDateStamp(ByVal value As String)
+    _email = value
+  End Sub
+
+  Friend Sub SetReportCode(ByVal value As Integer)
+    _email_serial = value
+  End Sub
+#End Region
+
+#Region " Functions "
+
+  ''' <summary>
+  ''' Boton Cancelar
+  ''' </summary>
+  ''' <param name="sender"></param>
+  ''' <param name="e"></param>
+  ''' <remarks></remarks>
+  Private Sub BotCancelar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BotCancelar.Click
+    On Error Resume Next
+    Me.DialogResult = Windows.Forms.DialogResult.Cancel
+    Me._canceled = True
+  End Sub
+
+  ''' <summary>
+  ''' Waits for the worker while pumping messages so its message boxes stay responsive, then aborts
+  ''' it.
+  ''' </summary>
+  Private Sub Formulario_FinsComando(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+    On Error Resume Next
+    Me._canceled = True
+    While Me._working
+      Threading.Thread.Sleep(20)
+      Windows.Forms.Application.DoEvents()
+    End While
+    ' If Load never started the worker, th is Nothing and the error is skipped.
+    Me.th.Abort()
+  End Sub
+
+  Private Sub Form_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    On Error Resume Next
+
+    ' Kept hidden while texts are set, then raised to the front once and released from TopMost.
+    Me.Visible = False
+    Me.TopMost = True
+    With Me
+      .BotCancelar.Text = ResourceStrings.Items(60)
+      .Text = ResourceStrings.Items(22) & StringLookup.GetString(1323643038) & ResourceStrings.Items(264)
+      .LabProcurarActualizacoes.Text = ResourceStrings.Items(265)
+    End With
+    Me.Visible = True
+    Me.TopLevel = True
+    Me.TopMost = True
+    Application.DoEvents()
+    Me.TopMost = False
+    ' Set before the worker starts, so the wait loop below cannot end early.
+    Me._working = True
+
+    Dim th1 As New System.Threading.ThreadStart(AddressOf cerca_actualizacoes)
+    th = New System.Threading.Thread(th1)
+    th.Priority = Threading.ThreadPriority.Normal
+    th.IsBackground = True
+    ' STA because the worker shows message boxes; background so it cannot keep the process alive.
+    th.SetApartmentState(Threading.ApartmentState.STA)
+    th.Start()
+    ' Load blocks here until the worker clears _working; DoEvents keeps the form painting and
+    ' Cancel clickable.
+    While Me._working
+      Threading.Thread.Sleep(20)
+      Windows.Forms.Application.DoEvents()
+    End While
+
+    ' _latestVersionInstalled is set only right after a message box, so the pause happens only
+    ' when no message appeared.
+    If Not Me._canceled And Not Me._latestVersionInstalled Then
+      Me.TopLevel = True
+      Me.TopMost = True
+      Windows.Forms.Application.DoEvents()
+      Me.TopMost = False
+      ' With max_info_check = 3 this lasts about three seconds, cut short by Cancel.
+      For i As Integer = 1 To max_info_check
+        Threading.Thread.Sleep(1000)
+        Windows.Forms.Application.DoEvents()
+        If Me._canceled Then Exit For
+      Next
+    End If
+    ' Close raises FormClosing, which finds the worker already finished.
+    Me.Close()
+  End Sub
+
+  ''' <summary>
+  ''' Method that checks the assembly version agains a version hosted  remotly
+  ''' </summary>
+  ''' <remarks></remarks>
+  Private Sub cerca_actualizacoes()
+    'define and create an empty stream reader object
+    Dim get_version_result As System.IO.StreamReader
+    'define a web request object
+    Dim version_request As System.Net.WebRequest
+    'define a web response object
+    Dim version_response As System.Net.WebResponse
+    'define a string that will contain the version information
+    Dim version_info As String
+    'definr a set of variables that will be loaded with version numbers
+    Dim each_version_number As String
+    'definr a set of variables that will be loaded with version numbers
+    Dim last_version_number As String
+
+    Dim RspLock As New Object()
+    Dim e As New EventArgs
+
+    'create the web request object
+    version_request = System.Net.WebRequest.Create(Me.VersionDownloadLocation)
+    Dim reader As New TripleDesCipher
+
+    Try
+      'get the web response from the server
+      version_response = version_request.GetResponse
+      'load the stream reader object with the web response stream
+      get_version_result = New System.IO.StreamReader(version_response.GetResponseStream)
+      'read the version container file from the stream
+      Dim filecontents As String = get_version_result.ReadToEnd
+
+      ' A cancel during the download shows nothing and writes no file.
+      If Not Me._canceled Then
+        'if the file contents has length at least of 18 characters
+        If filecontents.Length >= 18 And filecontents.Contains(StringLookup.GetString(1323643028)) Then
+          ' A<sep>B<sep>C gives s = A (compared with the installed version), last_version_number =
+          ' B, version_info = C; the +1 skips a one-character separator.
+          Dim s As String = filecontents.Substring(0, filecontents.IndexOf(StringLookup.GetString(1323643028)))
+          version_info = filecontents.Substring(filecontents.IndexOf(StringLookup.GetString(1323643028)) + 1, filecontents.Length - filecontents.IndexOf(StringLookup.GetString(1323643028)) - 1)
+
+          'define a variable that will be loaded with a string that describes the hosted version
+          If version_info.Contains(StringLookup.GetString(1323643028)) Then
+            last_version_number = version_info.Substring(0, version_info.IndexOf(StringLookup.GetString(1323643028)))
+            'remove the current version string from the info string
+            version_info = version_info.Substring(version_info.IndexOf(StringLookup.GetString(1323643028)) + 1, version_info.Length - version_info.IndexOf(StringLookup.GetString(1323643028)) - 1)
+          Else
+            ' Without a second separator the whole remainder is the last version and the info text
+            ' is empty.
+            last_version_number = version_info
+            'remove the current version string from the info string
+            version_info = String.Empty
+          End If
+
+          'load the each_version_number with the current version number
+          each_version_number = AppHost.GetApplication().Info.Version.ToString
+          'call the class that will handle the version check
+          If VersionComparer(s, each_version_number) Then
+            ' An empty info text falls back to a fixed lookup string.
+            If version_info = String.Empty Then
+              version_info = StringLookup.GetString(1323643052)
+            End If
+            ' Template placeholders are filled with the installed version, s, the last version and
+            ' the info text.
+            System.Windows.Forms.MessageBox.Show(ResourceStrings.Items(262).Replace(StringLookup.GetString(1323643066), StringLookup.GetString(1323643060)).Replace(StringLookup.GetString(1323643085), each_version_number).Replace(StringLookup.GetString(1323643092), s).Replace(StringLookup.GetString(1323643131), last_version_number).Replace(StringLookup.GetString(1323643144), version_info), ResourceStrings.Items(263), MessageBoxButtons.OK, MessageBoxIcon.Information)
+            'set the variable indicating we won't do anything else on this thread
+            Me._latestVersionInstalled = True
+            sitio_web()
+
+            ' When not silent, the old stamp is stored before the date update below.
+            If Not Me._silent Then
+              reader = New TripleDesCipher
+              FileHelper.WriteBytes(Me.infoLocation, reader.EncryptString(SettingsSerializer.FormatLogEntry(Me._email_serial, Me._email, AppHost.GetMainForm().GetOptionsForm().GetUpdateCheckBox().Checked.ToString)))
+            End If
+          ElseIf Me._silent Then
+            'Alert only if there's no new update available
+            System.Windows.Forms.MessageBox.Show(ResourceStrings.Items(260).Replace(StringLookup.GetString(1323643066), StringLookup.GetString(1323643060)).Replace(StringLookup.GetString(1323643085), each_version_number).Replace(StringLookup.GetString(1323643092), s).Replace(StringLookup.GetString(1323643131), last_version_number), ResourceStrings.Items(261), MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Me._latestVersionInstalled = True
+          Else
+            reader = New TripleDesCipher
+            FileHelper.WriteBytes(Me.infoLocation, reader.EncryptString(SettingsSerializer.FormatLogEntry(Me._email_serial, Me._email, AppHost.GetMainForm().GetOptionsForm().GetUpdateCheckBox().Checked.ToString)))
+          End If
+          ' Year, then month and day padded to two digits (March gives 03), joined by a separator.
+          Me._email = (String.Concat(Date.Now.Year.ToString, StringLookup.GetString(1323643167), Date.Now.Month.ToString.PadLeft(2, "0"c), StringLookup.GetString(1323643167), Date.Now.Day.ToString.PadLeft(2, "0"c)))
+          'write the email status info to the file to avoid future warnings
+          reader = New TripleDesCipher
+          ' Every parsed response ends with the file rewritten using today's stamp and the current
+          ' checkbox state.
+          FileHelper.WriteBytes(Me.infoLocation, reader.EncryptString(SettingsSerializer.FormatLogEntry(Me._email_serial, Me._email, AppHost.GetMainForm().GetOptionsForm().GetUpdateCheckBox().Checked.ToString)))
+        Else
+          ' A short or separator-free response is reported only in silent mode.
+          If Me._silent Then
+            System.Windows.Forms.MessageBox.Show(ResourceStrings.Items(258), ResourceStrings.Items(259), MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Me._latestVersionInstalled = True
+          End If
+        End If
+      End If
+      ' Cleared on every path so the wait loops in Load and FormClosing end.
+      Me._working = False
+      'this catch is to catch some kind of errors that might occur wile trying to read the remote version file.
+    Catch
+      ' Any exception from the request, parsing or file writes lands here.
+      If Me._silent Then
+        System.Windows.Forms.MessageBox.Show(ResourceStrings.Items(256), ResourceStrings.Items(257), MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        Me._latestVersionInstalled = True
+      End If
+      Me._working = False
+    End Try
+    'set the working state to false
+    Me._working = False
+  End Sub
+
+  ''' <summary>
+  ''' Opens the download page in the default browser; a failed start is ignored.
+  ''' </summary>
+  Private Sub sitio_web()
+    On Error Resume Next
+    'open the web page in the default web browser
+    System.Diagnostics.Process.Start(StringLookup.GetString(1323643159) & ResourceStrings.Items(207) & ResourceStrings.Items(242))
+  End Sub
+
+#End Region
+
+End Class
