@@ -53,7 +53,7 @@ Friend Class ChangeWatcher
         ' labels.
         If Not FeatureFlags.DoubleTaskWinOpen Then
             FeatureFlags.DoubleTaskWinOpen = True
-            AppHost.Forms.NEmailerPlus_Main.VarsSubWin_ReWriteLabels()
+            AppHost.Forms.MainForm.VarsSubWin_ReWriteLabels()
             Exit Sub
         End If
 
@@ -61,12 +61,12 @@ Friend Class ChangeWatcher
         ' focus are ignored; afterwards every change refreshes.
         If FeatureFlags.BoolConfirmDados = False Then
             'Se ainda não passou por aqui
-            If AppHost.Forms.NEmailerPlus_Main.ActiveControl.Name = AppHost.Forms.NEmailerPlus_Main.btnSubstVar.Name Then Exit Sub
-            If AppHost.Forms.NEmailerPlus_Main.ActiveControl.Name = AppHost.Forms.NEmailerPlus_Main.DescartesVarSubstInput.Name Then Exit Sub
+            If AppHost.Forms.MainForm.ActiveControl.Name = AppHost.Forms.MainForm.btnSubstVar.Name Then Exit Sub
+            If AppHost.Forms.MainForm.ActiveControl.Name = AppHost.Forms.MainForm.DescartesVarSubstInput.Name Then Exit Sub
             FeatureFlags.BoolConfirmDados = True
-            AppHost.Forms.NEmailerPlus_Main.VarsSubWin_ReWriteLabels()
+            AppHost.Forms.MainForm.VarsSubWin_ReWriteLabels()
         Else
-            AppHost.Forms.NEmailerPlus_Main.VarsSubWin_ReWriteLabels()
+            AppHost.Forms.MainForm.VarsSubWin_ReWriteLabels()
         End If
 
     End Sub

@@ -44,7 +44,7 @@ Class EmailEditDialog
           ' An address that is both saved and added counts as unchanged unless its name differs.
           ' Any other valid address enables OK.
           If SharedState.EmailsSalvos.ContainsKey(Me.BoxEmail.Text) And SharedState.EmailsAdicionados.Contains(Me.BoxEmail.Text) Then
-            If SharedState.EmailsSalvos(Me.BoxEmail.Text).GetName() = Me.BoxNome.Text Then
+            If SharedState.EmailsSalvos(Me.BoxEmail.Text).Value = Me.BoxNome.Text Then
               Me.BotOK.Enabled = False
             Else
               Me.BotOK.Enabled = True

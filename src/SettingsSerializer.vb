@@ -90,7 +90,7 @@ Module SettingsSerializer
         builder = New Text.StringBuilder
         Dim contactItem As ListViewItem
         ' Only the first column of each row is kept. With no rows the value is an empty string.
-        For Each contactItem In AppHost.btb().btl().__ne503a78780fa41249b204b20().Items
+        For Each contactItem In AppHost.Forms.MainForm.__ne503a78780fa41249b204b20().Items
 
             If builder.Length > 0 Then
                 builder.Append(",")
@@ -101,19 +101,19 @@ Module SettingsSerializer
         Next
         sendToContacts = builder.ToString
 
-        contactText = AppHost.btb().btl().__n471455c9bc89840f494cccad.Text
+        contactText = AppHost.Forms.MainForm.__n471455c9bc89840f494cccad.Text
         ' SelectedIndex is -1 when nothing is selected, so "-1" is stored in that case.
-        contactIndex1 = AppHost.btb().btl().__n028d05aad0700e45d04cbfe3.SelectedIndex.ToString
-        contactIndex2 = AppHost.btb().btl().__n349b78baa09a2cb24cc43e46.SelectedIndex.ToString
+        contactIndex1 = AppHost.Forms.MainForm.__n028d05aad0700e45d04cbfe3.SelectedIndex.ToString
+        contactIndex2 = AppHost.Forms.MainForm.__n349b78baa09a2cb24cc43e46.SelectedIndex.ToString
 
         ' Boolean.ToString writes "True" or "False".
-        contactOption1 = AppHost.btb().btl().__nc6d1ef03a4c6407939ef3084.Checked.ToString
-        contactOption2 = AppHost.btb().btl().__n622663ff56b0a44291587a7c.Checked.ToString
-        contactOption3 = AppHost.btb().btl().__n9f60bf48159a56d7553f3189.Checked.ToString
-        contactOption4 = AppHost.btb().btl().__ndfa1ad608ff8c6ea74fecc4c.Checked.ToString
+        contactOption1 = AppHost.Forms.MainForm.__nc6d1ef03a4c6407939ef3084.Checked.ToString
+        contactOption2 = AppHost.Forms.MainForm.__n622663ff56b0a44291587a7c.Checked.ToString
+        contactOption3 = AppHost.Forms.MainForm.__n9f60bf48159a56d7553f3189.Checked.ToString
+        contactOption4 = AppHost.Forms.MainForm.__ndfa1ad608ff8c6ea74fecc4c.Checked.ToString
 
 
-        contactNote = AppHost.btb().btl().__n45d92eb5cbc129b0701b4012.Text
+        contactNote = AppHost.Forms.MainForm.__n45d92eb5cbc129b0701b4012.Text
 
         '=============================================
         '
@@ -126,7 +126,7 @@ Module SettingsSerializer
 
         builder = New Text.StringBuilder
 
-        For Each fieldItem In AppHost.btb().btl().__n07eab67d0b91c4ef4ad551ce().Items
+        For Each fieldItem In AppHost.Forms.MainForm.__n07eab67d0b91c4ef4ad551ce().Items
 
             keyParts = New List(Of String)
 
@@ -169,15 +169,15 @@ Module SettingsSerializer
 
         builder = New Text.StringBuilder
 
-        For Each columnItem In AppHost.btb().btl().__n198988e0e272a06b7dc0da97().Items
+        For Each columnItem In AppHost.Forms.MainForm.__n198988e0e272a06b7dc0da97().Items
 
             ' Each matching column adds three items: the name, one of two fixed lookup strings
-            ' depending on whether Owner is Account.ak, and the alias.
+            ' depending on whether Owner is Account.comRepeticoes, and the alias.
             key = ListHelpers.EnsureDelimiters(columnItem.SubItems(0).Text)
 
-            If SharedState.bpm.ContainsKey(ListHelpers.EnsureDelimiters(key)) = True Then
+            If SharedState.NameRecords.ContainsKey(ListHelpers.EnsureDelimiters(key)) = True Then
 
-                column = SharedState.bpm.Item(key)
+                column = SharedState.NameRecords.Item(key)
 
                 If builder.Length > 0 Then
                     builder.Append(",")
@@ -187,7 +187,7 @@ Module SettingsSerializer
 
                 builder.Append(",")
 
-                If column.Owner = NameRecord.Account.ak Then
+                If column.Owner = NameRecord.Account.comRepeticoes Then
                     builder.Append(StringLookup.bqj(1323641374))
                 Else
                     builder.Append(StringLookup.bqj(1323641365))
@@ -205,14 +205,14 @@ Module SettingsSerializer
 
         contactColumns = builder.ToString
 
-        conditionText = AppHost.btb().btl().__necae3922fef51885fe26cc78.Text
+        conditionText = AppHost.Forms.MainForm.__necae3922fef51885fe26cc78.Text
 
         '=============================================
         '
         '   GET CONDITIONS
         '
         '=============================================
-        If AppHost.btb().btl().__necae3922fef51885fe26cc78.Text <> String.Empty Then
+        If AppHost.Forms.MainForm.__necae3922fef51885fe26cc78.Text <> String.Empty Then
 
             ' When condition text is present, every entry of SharedState.bpq is written in
             ' dictionary enumeration order and the list view is ignored. Each entry adds two
@@ -247,7 +247,7 @@ Module SettingsSerializer
             '   Running from Condition string-->Variable string
             Dim listedCondition As NamePair
             Dim conditionItem As ListViewItem
-            For Each conditionItem In AppHost.btb().btl().__ncf7f85a4ea2004c88f328ea7.Items
+            For Each conditionItem In AppHost.Forms.MainForm.__ncf7f85a4ea2004c88f328ea7.Items
                 If SharedState.bpq.ContainsKey(conditionItem.SubItems(0).Text) = True Then
                     listedCondition = SharedState.bpq.Item(conditionItem.SubItems(0).Text)
 
@@ -275,29 +275,29 @@ Module SettingsSerializer
         '   GET EMAIL TAB
         '
         '=============================================
-        emailOption1 = AppHost.btb().btl().__nadf5ba200d79b841b4384991.Checked.ToString
-        emailOption2 = AppHost.btb().btl().__n01d2961e18753e03c54f9641.Checked.ToString
-        emailOption3 = AppHost.btb().btl().__n3b574959f9515a3873d62c03.Checked.ToString
-        emailOption4 = AppHost.btb().btl().__n5788180f02f6e30ff31172e8.Checked.ToString
+        emailOption1 = AppHost.Forms.MainForm.__nadf5ba200d79b841b4384991.Checked.ToString
+        emailOption2 = AppHost.Forms.MainForm.__n01d2961e18753e03c54f9641.Checked.ToString
+        emailOption3 = AppHost.Forms.MainForm.__n3b574959f9515a3873d62c03.Checked.ToString
+        emailOption4 = AppHost.Forms.MainForm.__n5788180f02f6e30ff31172e8.Checked.ToString
 
-        messageFieldText = AppHost.btb().btl().__n39ff906c07ff863ea5e25a87.Text
+        messageFieldText = AppHost.Forms.MainForm.__n39ff906c07ff863ea5e25a87.Text
 
         '=============================================
         '
         '   GET MESSAGE FIELDS
         '
         '=============================================
-        If AppHost.btb().btl().__n39ff906c07ff863ea5e25a87.Text <> String.Empty Then
+        If AppHost.Forms.MainForm.__n39ff906c07ff863ea5e25a87.Text <> String.Empty Then
 
             ' Same split as for conditions: non-empty message field text takes all of
-            ' SharedState.bpo, otherwise only matching list rows. Each entry adds seven items:
+            ' SharedState.Profiles, otherwise only matching list rows. Each entry adds seven items:
             ' Source, Text, Label, Notes, Hint, IsEnabled and Tag.
             builder = New Text.StringBuilder
 
             '   Running from Message Field-->Message Field string
             Dim messageField As ProfileData
-            For Each key In SharedState.bpo.Keys
-                messageField = SharedState.bpo.Item(key)
+            For Each key In SharedState.Profiles.Keys
+                messageField = SharedState.Profiles.Item(key)
 
                 If builder.Length > 0 Then
                     builder.Append(",")
@@ -340,12 +340,12 @@ Module SettingsSerializer
             '   Running from Message Field string-->Message Field string
             Dim listedMessageField As ProfileData
             Dim messageFieldItem As ListViewItem
-            For Each messageFieldItem In AppHost.btb().btl().__n4e5215652433bb4014077ead.Items
+            For Each messageFieldItem In AppHost.Forms.MainForm.__n4e5215652433bb4014077ead.Items
                 ' The lookup key is built from the first four columns of the row. A row whose
-                ' columns do not form a key of SharedState.bpo is left out.
+                ' columns do not form a key of SharedState.Profiles is left out.
                 key = ListHelpers.BuildDelimitedList(messageFieldItem.SubItems(0).Text, messageFieldItem.SubItems(1).Text, messageFieldItem.SubItems(2).Text, messageFieldItem.SubItems(3).Text)
-                If SharedState.bpo.ContainsKey(key) = True Then
-                    listedMessageField = SharedState.bpo.Item(key)
+                If SharedState.Profiles.ContainsKey(key) = True Then
+                    listedMessageField = SharedState.Profiles.Item(key)
 
                     If builder.Length > 0 Then
                         builder.Append(",")
@@ -386,12 +386,12 @@ Module SettingsSerializer
 
         messageFields = builder.ToString
 
-        messageOption1 = AppHost.btb().btl().__ndcb0d22459e391258ac0214c.Checked.ToString
-        messageOption2 = AppHost.btb().btl().__nb2b97a0ab5de942164d98a6e.Checked.ToString
+        messageOption1 = AppHost.Forms.MainForm.__ndcb0d22459e391258ac0214c.Checked.ToString
+        messageOption2 = AppHost.Forms.MainForm.__nb2b97a0ab5de942164d98a6e.Checked.ToString
 
-        messageSortIndex = AppHost.btb().btl().__naac1d6a8f37c4f34d5d7b269.SelectedIndex.ToString
+        messageSortIndex = AppHost.Forms.MainForm.__naac1d6a8f37c4f34d5d7b269.SelectedIndex.ToString
 
-        messageOption3 = AppHost.btb().btl().__n2f23e12b4bc76b030330140b.Checked.ToString
+        messageOption3 = AppHost.Forms.MainForm.__n2f23e12b4bc76b030330140b.Checked.ToString
 
         '=============================================
         '
@@ -399,52 +399,52 @@ Module SettingsSerializer
         '
         '=============================================
 
-        logText1 = AppHost.btb().btl().__n7097a0807a8577395febf1f2.Text
-        logText2 = AppHost.btb().btl().__n0f6015bef394ef8f12125563.Text
-        logText3 = AppHost.btb().btl().__n32748c0dab148d579b14b5b6.Text
+        logText1 = AppHost.Forms.MainForm.__n7097a0807a8577395febf1f2.Text
+        logText2 = AppHost.Forms.MainForm.__n0f6015bef394ef8f12125563.Text
+        logText3 = AppHost.Forms.MainForm.__n32748c0dab148d579b14b5b6.Text
 
-        logOption1 = AppHost.btb().btl().__n065c75d31f920d2efe076a69.Checked.ToString
-        logOption2 = AppHost.btb().btl().__n1cbd96d3300c53bbc45ce78b.Checked.ToString
-        logOption3 = AppHost.btb().btl().__n722f90e08ed5413e0a6cddda.Checked.ToString
+        logOption1 = AppHost.Forms.MainForm.__n065c75d31f920d2efe076a69.Checked.ToString
+        logOption2 = AppHost.Forms.MainForm.__n1cbd96d3300c53bbc45ce78b.Checked.ToString
+        logOption3 = AppHost.Forms.MainForm.__n722f90e08ed5413e0a6cddda.Checked.ToString
 
-        logText4 = AppHost.btb().btl().__n359afa0e48084238db759f0c.Text
+        logText4 = AppHost.Forms.MainForm.__n359afa0e48084238db759f0c.Text
 
-        logOption4 = AppHost.btb().btl().__n8328f4e8964de82f4005b4b1.Checked.ToString
-        logOption5 = AppHost.btb().btl().__n601d025714cf6d10cbf7354a.Checked.ToString
-        logOption6 = AppHost.btb().btl().__n308c713338ff199556a4017c.Checked.ToString
+        logOption4 = AppHost.Forms.MainForm.__n8328f4e8964de82f4005b4b1.Checked.ToString
+        logOption5 = AppHost.Forms.MainForm.__n601d025714cf6d10cbf7354a.Checked.ToString
+        logOption6 = AppHost.Forms.MainForm.__n308c713338ff199556a4017c.Checked.ToString
 
-        logText5 = AppHost.btb().btl().__n92746566810ea0687f43cc6b.Text
-        logText6 = AppHost.btb().btl().__n34e466504947c043fbceb846.Text
+        logText5 = AppHost.Forms.MainForm.__n92746566810ea0687f43cc6b.Text
+        logText6 = AppHost.Forms.MainForm.__n34e466504947c043fbceb846.Text
 
-        logOption7 = AppHost.btb().btl().__ne33631f29ccf58be954d1cce.Checked.ToString
-        logOption8 = AppHost.btb().btl().__nf6eddb86a3043b50d8b15b32.Checked.ToString
+        logOption7 = AppHost.Forms.MainForm.__ne33631f29ccf58be954d1cce.Checked.ToString
+        logOption8 = AppHost.Forms.MainForm.__nf6eddb86a3043b50d8b15b32.Checked.ToString
 
-        logText7 = AppHost.btb().btl().__nb8808387461ad352d76de671.Text
-        logText8 = AppHost.btb().btl().__n6e92b401d605c6e2ee1b4e3a.Text
+        logText7 = AppHost.Forms.MainForm.__nb8808387461ad352d76de671.Text
+        logText8 = AppHost.Forms.MainForm.__n6e92b401d605c6e2ee1b4e3a.Text
 
-        scheduleText1 = AppHost.btb().btl().bgy.Text
-        scheduleText2 = AppHost.btb().btl().__n07d890e97a0fb2b0e1897aab.Text
+        scheduleText1 = AppHost.Forms.MainForm.bgy.Text
+        scheduleText2 = AppHost.Forms.MainForm.__n07d890e97a0fb2b0e1897aab.Text
 
-        scheduleText3 = AppHost.btb().btl().__n9ffbe418c909a6a9cdc5fa09.Text
-        scheduleText4 = AppHost.btb().btl().__n51047d81f4e8cca2a378bb62.Text
-        scheduleText5 = AppHost.btb().btl().__na1d0c3a14871f712738685cb.Text
+        scheduleText3 = AppHost.Forms.MainForm.__n9ffbe418c909a6a9cdc5fa09.Text
+        scheduleText4 = AppHost.Forms.MainForm.__n51047d81f4e8cca2a378bb62.Text
+        scheduleText5 = AppHost.Forms.MainForm.__na1d0c3a14871f712738685cb.Text
 
-        scheduleText6 = AppHost.btb().btl().__n705a1768ecbbaf15dee7a22d.Text
+        scheduleText6 = AppHost.Forms.MainForm.__n705a1768ecbbaf15dee7a22d.Text
 
-        scheduleOption1 = AppHost.btb().btl().__ne4e0cb7b93f9c39f25330754.Checked.ToString
-        scheduleOption2 = AppHost.btb().btl().__n6384e1346431813e1c4f8bb0.Checked.ToString
-        scheduleOption3 = AppHost.btb().btl().__nedc388ce2372082fb438bef8.Checked.ToString
-        scheduleOption4 = AppHost.btb().btl().__nec03168cca4a169c66cb9896.Checked.ToString
-        scheduleOption5 = AppHost.btb().btl().__nfb8fc8adc0b4068eaa6eaf07.Checked.ToString
-        scheduleOption6 = AppHost.btb().btl().__n84d2109d3edcaaafbdfeaba5.Checked.ToString
-        scheduleOption7 = AppHost.btb().btl().__n6401d045a0edaa2c62b4ee99.Checked.ToString
+        scheduleOption1 = AppHost.Forms.MainForm.__ne4e0cb7b93f9c39f25330754.Checked.ToString
+        scheduleOption2 = AppHost.Forms.MainForm.__n6384e1346431813e1c4f8bb0.Checked.ToString
+        scheduleOption3 = AppHost.Forms.MainForm.__nedc388ce2372082fb438bef8.Checked.ToString
+        scheduleOption4 = AppHost.Forms.MainForm.__nec03168cca4a169c66cb9896.Checked.ToString
+        scheduleOption5 = AppHost.Forms.MainForm.__nfb8fc8adc0b4068eaa6eaf07.Checked.ToString
+        scheduleOption6 = AppHost.Forms.MainForm.__n84d2109d3edcaaafbdfeaba5.Checked.ToString
+        scheduleOption7 = AppHost.Forms.MainForm.__n6401d045a0edaa2c62b4ee99.Checked.ToString
 
         ' Each of the three schedule lists becomes one comma-joined value, and an empty list gives
         ' an empty string.
         builder = New Text.StringBuilder
 
         Dim numberList As New List(Of Double)
-        numberList = AppHost.btb().btl().btr()
+        numberList = AppHost.Forms.MainForm.btr()
         Dim numberItem As Double
         For Each numberItem In numberList
 
@@ -461,7 +461,7 @@ Module SettingsSerializer
         builder = New Text.StringBuilder
 
         Dim nameList As New List(Of String)
-        nameList = AppHost.btb().btl().bts()
+        nameList = AppHost.Forms.MainForm.bts()
         Dim nameItem As String
         For Each nameItem In nameList
 
@@ -477,7 +477,7 @@ Module SettingsSerializer
 
         builder = New Text.StringBuilder
 
-        Dim valueArray = AppHost.btb().btl().btt()
+        Dim valueArray = AppHost.Forms.MainForm.btt()
         Dim valueItem As Double
         For Each valueItem In valueArray
 
@@ -713,7 +713,7 @@ Module SettingsSerializer
         Dim builder As Text.StringBuilder
         builder = New Text.StringBuilder
         Dim contactItem As ListViewItem
-        For Each contactItem In AppHost.btb().btl().__ne503a78780fa41249b204b20().Items
+        For Each contactItem In AppHost.Forms.MainForm.__ne503a78780fa41249b204b20().Items
 
             If builder.Length > 0 Then
                 builder.Append(",")
@@ -726,17 +726,17 @@ Module SettingsSerializer
         Next
         sendToContacts = builder.ToString
 
-        contactText = AppHost.btb().btl().__n471455c9bc89840f494cccad.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
-        contactIndex1 = AppHost.btb().btl().__n028d05aad0700e45d04cbfe3.SelectedIndex.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
-        contactIndex2 = AppHost.btb().btl().__n349b78baa09a2cb24cc43e46.SelectedIndex.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        contactText = AppHost.Forms.MainForm.__n471455c9bc89840f494cccad.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
+        contactIndex1 = AppHost.Forms.MainForm.__n028d05aad0700e45d04cbfe3.SelectedIndex.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        contactIndex2 = AppHost.Forms.MainForm.__n349b78baa09a2cb24cc43e46.SelectedIndex.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
 
-        contactOption1 = AppHost.btb().btl().__nc6d1ef03a4c6407939ef3084.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
-        contactOption2 = AppHost.btb().btl().__n622663ff56b0a44291587a7c.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
-        contactOption3 = AppHost.btb().btl().__n9f60bf48159a56d7553f3189.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
-        contactOption4 = AppHost.btb().btl().__ndfa1ad608ff8c6ea74fecc4c.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        contactOption1 = AppHost.Forms.MainForm.__nc6d1ef03a4c6407939ef3084.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        contactOption2 = AppHost.Forms.MainForm.__n622663ff56b0a44291587a7c.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        contactOption3 = AppHost.Forms.MainForm.__n9f60bf48159a56d7553f3189.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        contactOption4 = AppHost.Forms.MainForm.__ndfa1ad608ff8c6ea74fecc4c.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
 
 
-        contactNote = AppHost.btb().btl().__n45d92eb5cbc129b0701b4012.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
+        contactNote = AppHost.Forms.MainForm.__n45d92eb5cbc129b0701b4012.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
 
         '=============================================
         '
@@ -749,7 +749,7 @@ Module SettingsSerializer
 
         builder = New Text.StringBuilder
 
-        For Each fieldItem In AppHost.btb().btl().__n07eab67d0b91c4ef4ad551ce().Items
+        For Each fieldItem In AppHost.Forms.MainForm.__n07eab67d0b91c4ef4ad551ce().Items
 
             keyParts = New List(Of String)
 
@@ -790,13 +790,13 @@ Module SettingsSerializer
 
         builder = New Text.StringBuilder
 
-        For Each columnItem In AppHost.btb().btl().__n198988e0e272a06b7dc0da97().Items
+        For Each columnItem In AppHost.Forms.MainForm.__n198988e0e272a06b7dc0da97().Items
 
             key = ListHelpers.EnsureDelimiters(columnItem.SubItems(0).Text)
 
-            If SharedState.bpm.ContainsKey(ListHelpers.EnsureDelimiters(key)) = True Then
+            If SharedState.NameRecords.ContainsKey(ListHelpers.EnsureDelimiters(key)) = True Then
 
-                column = SharedState.bpm.Item(key)
+                column = SharedState.NameRecords.Item(key)
 
                 If builder.Length > 0 Then
                     builder.Append(",")
@@ -806,7 +806,7 @@ Module SettingsSerializer
 
                 builder.Append(",")
 
-                If column.Owner = NameRecord.Account.ak Then
+                If column.Owner = NameRecord.Account.comRepeticoes Then
                     builder.Append(StringLookup.bqj(1323641374))
                 Else
                     builder.Append(StringLookup.bqj(1323641365))
@@ -824,14 +824,14 @@ Module SettingsSerializer
 
         contactColumns = builder.ToString
 
-        conditionText = AppHost.btb().btl().__necae3922fef51885fe26cc78.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
+        conditionText = AppHost.Forms.MainForm.__necae3922fef51885fe26cc78.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
 
         '=============================================
         '
         '   GET CONDITIONS
         '
         '=============================================
-        If AppHost.btb().btl().__necae3922fef51885fe26cc78.Text <> String.Empty Then
+        If AppHost.Forms.MainForm.__necae3922fef51885fe26cc78.Text <> String.Empty Then
 
             builder = New Text.StringBuilder
 
@@ -860,7 +860,7 @@ Module SettingsSerializer
             '   Running from Condition string-->Variable string
             Dim listedCondition As NamePair
             Dim conditionItem As ListViewItem
-            For Each conditionItem In AppHost.btb().btl().__ncf7f85a4ea2004c88f328ea7.Items
+            For Each conditionItem In AppHost.Forms.MainForm.__ncf7f85a4ea2004c88f328ea7.Items
                 If SharedState.bpq.ContainsKey(conditionItem.SubItems(0).Text) = True Then
                     listedCondition = SharedState.bpq.Item(conditionItem.SubItems(0).Text)
 
@@ -888,26 +888,26 @@ Module SettingsSerializer
         '   GET EMAIL TAB
         '
         '=============================================
-        emailOption1 = AppHost.btb().btl().__nadf5ba200d79b841b4384991.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
-        emailOption2 = AppHost.btb().btl().__n01d2961e18753e03c54f9641.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
-        emailOption3 = AppHost.btb().btl().__n3b574959f9515a3873d62c03.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
-        emailOption4 = AppHost.btb().btl().__n5788180f02f6e30ff31172e8.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        emailOption1 = AppHost.Forms.MainForm.__nadf5ba200d79b841b4384991.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        emailOption2 = AppHost.Forms.MainForm.__n01d2961e18753e03c54f9641.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        emailOption3 = AppHost.Forms.MainForm.__n3b574959f9515a3873d62c03.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        emailOption4 = AppHost.Forms.MainForm.__n5788180f02f6e30ff31172e8.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
 
-        messageFieldText = AppHost.btb().btl().__n39ff906c07ff863ea5e25a87.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
+        messageFieldText = AppHost.Forms.MainForm.__n39ff906c07ff863ea5e25a87.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
 
         '=============================================
         '
         '   GET MESSAGE FIELDS
         '
         '=============================================
-        If AppHost.btb().btl().__n39ff906c07ff863ea5e25a87.Text <> String.Empty Then
+        If AppHost.Forms.MainForm.__n39ff906c07ff863ea5e25a87.Text <> String.Empty Then
 
             builder = New Text.StringBuilder
 
             '   Running from Message Field-->Message Field string
             Dim messageField As ProfileData
-            For Each key In SharedState.bpo.Keys
-                messageField = SharedState.bpo.Item(key)
+            For Each key In SharedState.Profiles.Keys
+                messageField = SharedState.Profiles.Item(key)
 
                 If builder.Length > 0 Then
                     builder.Append(",")
@@ -950,10 +950,10 @@ Module SettingsSerializer
             '   Running from Message Field string-->Message Field string
             Dim listedMessageField As ProfileData
             Dim messageFieldItem As ListViewItem
-            For Each messageFieldItem In AppHost.btb().btl().__n4e5215652433bb4014077ead.Items
+            For Each messageFieldItem In AppHost.Forms.MainForm.__n4e5215652433bb4014077ead.Items
                 key = ListHelpers.BuildDelimitedList(messageFieldItem.SubItems(0).Text, messageFieldItem.SubItems(1).Text, messageFieldItem.SubItems(2).Text, messageFieldItem.SubItems(3).Text)
-                If SharedState.bpo.ContainsKey(key) = True Then
-                    listedMessageField = SharedState.bpo.Item(key)
+                If SharedState.Profiles.ContainsKey(key) = True Then
+                    listedMessageField = SharedState.Profiles.Item(key)
 
                     If builder.Length > 0 Then
                         builder.Append(",")
@@ -994,12 +994,12 @@ Module SettingsSerializer
 
         messageFields = builder.ToString
 
-        messageOption1 = AppHost.btb().btl().__ndcb0d22459e391258ac0214c.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
-        messageOption2 = AppHost.btb().btl().__nb2b97a0ab5de942164d98a6e.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        messageOption1 = AppHost.Forms.MainForm.__ndcb0d22459e391258ac0214c.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        messageOption2 = AppHost.Forms.MainForm.__nb2b97a0ab5de942164d98a6e.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
 
-        messageSortIndex = AppHost.btb().btl().__naac1d6a8f37c4f34d5d7b269.SelectedIndex.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        messageSortIndex = AppHost.Forms.MainForm.__naac1d6a8f37c4f34d5d7b269.SelectedIndex.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
 
-        messageOption3 = AppHost.btb().btl().__n2f23e12b4bc76b030330140b.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        messageOption3 = AppHost.Forms.MainForm.__n2f23e12b4bc76b030330140b.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
 
         '=============================================
         '
@@ -1007,50 +1007,50 @@ Module SettingsSerializer
         '
         '=============================================
 
-        logText1 = AppHost.btb().btl().__n7097a0807a8577395febf1f2.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
-        logText2 = AppHost.btb().btl().__n0f6015bef394ef8f12125563.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
-        logText3 = AppHost.btb().btl().__n32748c0dab148d579b14b5b6.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
+        logText1 = AppHost.Forms.MainForm.__n7097a0807a8577395febf1f2.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
+        logText2 = AppHost.Forms.MainForm.__n0f6015bef394ef8f12125563.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
+        logText3 = AppHost.Forms.MainForm.__n32748c0dab148d579b14b5b6.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
 
-        logOption1 = AppHost.btb().btl().__n065c75d31f920d2efe076a69.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
-        logOption2 = AppHost.btb().btl().__n1cbd96d3300c53bbc45ce78b.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
-        logOption3 = AppHost.btb().btl().__n722f90e08ed5413e0a6cddda.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        logOption1 = AppHost.Forms.MainForm.__n065c75d31f920d2efe076a69.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        logOption2 = AppHost.Forms.MainForm.__n1cbd96d3300c53bbc45ce78b.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        logOption3 = AppHost.Forms.MainForm.__n722f90e08ed5413e0a6cddda.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
 
-        logText4 = AppHost.btb().btl().__n359afa0e48084238db759f0c.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
+        logText4 = AppHost.Forms.MainForm.__n359afa0e48084238db759f0c.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
 
-        logOption4 = AppHost.btb().btl().__n8328f4e8964de82f4005b4b1.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
-        logOption5 = AppHost.btb().btl().__n601d025714cf6d10cbf7354a.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
-        logOption6 = AppHost.btb().btl().__n308c713338ff199556a4017c.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        logOption4 = AppHost.Forms.MainForm.__n8328f4e8964de82f4005b4b1.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        logOption5 = AppHost.Forms.MainForm.__n601d025714cf6d10cbf7354a.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        logOption6 = AppHost.Forms.MainForm.__n308c713338ff199556a4017c.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
 
-        logText5 = AppHost.btb().btl().__n92746566810ea0687f43cc6b.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
-        logText6 = AppHost.btb().btl().__n34e466504947c043fbceb846.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
+        logText5 = AppHost.Forms.MainForm.__n92746566810ea0687f43cc6b.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
+        logText6 = AppHost.Forms.MainForm.__n34e466504947c043fbceb846.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
 
-        logOption7 = AppHost.btb().btl().__ne33631f29ccf58be954d1cce.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
-        logOption8 = AppHost.btb().btl().__nf6eddb86a3043b50d8b15b32.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        logOption7 = AppHost.Forms.MainForm.__ne33631f29ccf58be954d1cce.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        logOption8 = AppHost.Forms.MainForm.__nf6eddb86a3043b50d8b15b32.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
 
-        logText7 = AppHost.btb().btl().__nb8808387461ad352d76de671.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
-        logText8 = AppHost.btb().btl().__n6e92b401d605c6e2ee1b4e3a.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
+        logText7 = AppHost.Forms.MainForm.__nb8808387461ad352d76de671.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
+        logText8 = AppHost.Forms.MainForm.__n6e92b401d605c6e2ee1b4e3a.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
 
-        scheduleText1 = AppHost.btb().btl().bgy.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
-        scheduleText2 = AppHost.btb().btl().__n07d890e97a0fb2b0e1897aab.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
+        scheduleText1 = AppHost.Forms.MainForm.bgy.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
+        scheduleText2 = AppHost.Forms.MainForm.__n07d890e97a0fb2b0e1897aab.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
 
-        scheduleText3 = AppHost.btb().btl().__n9ffbe418c909a6a9cdc5fa09.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
-        scheduleText4 = AppHost.btb().btl().__n51047d81f4e8cca2a378bb62.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
-        scheduleText5 = AppHost.btb().btl().__na1d0c3a14871f712738685cb.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
+        scheduleText3 = AppHost.Forms.MainForm.__n9ffbe418c909a6a9cdc5fa09.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
+        scheduleText4 = AppHost.Forms.MainForm.__n51047d81f4e8cca2a378bb62.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
+        scheduleText5 = AppHost.Forms.MainForm.__na1d0c3a14871f712738685cb.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
 
-        scheduleText6 = AppHost.btb().btl().__n705a1768ecbbaf15dee7a22d.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
+        scheduleText6 = AppHost.Forms.MainForm.__n705a1768ecbbaf15dee7a22d.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
 
-        scheduleOption1 = AppHost.btb().btl().__ne4e0cb7b93f9c39f25330754.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
-        scheduleOption2 = AppHost.btb().btl().__n6384e1346431813e1c4f8bb0.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
-        scheduleOption3 = AppHost.btb().btl().__nedc388ce2372082fb438bef8.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
-        scheduleOption4 = AppHost.btb().btl().__nec03168cca4a169c66cb9896.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
-        scheduleOption5 = AppHost.btb().btl().__nfb8fc8adc0b4068eaa6eaf07.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
-        scheduleOption6 = AppHost.btb().btl().__n84d2109d3edcaaafbdfeaba5.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
-        scheduleOption7 = AppHost.btb().btl().__n6401d045a0edaa2c62b4ee99.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        scheduleOption1 = AppHost.Forms.MainForm.__ne4e0cb7b93f9c39f25330754.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        scheduleOption2 = AppHost.Forms.MainForm.__n6384e1346431813e1c4f8bb0.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        scheduleOption3 = AppHost.Forms.MainForm.__nedc388ce2372082fb438bef8.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        scheduleOption4 = AppHost.Forms.MainForm.__nec03168cca4a169c66cb9896.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        scheduleOption5 = AppHost.Forms.MainForm.__nfb8fc8adc0b4068eaa6eaf07.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        scheduleOption6 = AppHost.Forms.MainForm.__n84d2109d3edcaaafbdfeaba5.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        scheduleOption7 = AppHost.Forms.MainForm.__n6401d045a0edaa2c62b4ee99.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
 
         builder = New Text.StringBuilder
 
         Dim numberList As New List(Of Double)
-        numberList = AppHost.btb().btl().btr()
+        numberList = AppHost.Forms.MainForm.btr()
         Dim numberItem As Double
         For Each numberItem In numberList
 
@@ -1067,7 +1067,7 @@ Module SettingsSerializer
         builder = New Text.StringBuilder
 
         Dim nameList As New List(Of String)
-        nameList = AppHost.btb().btl().bts()
+        nameList = AppHost.Forms.MainForm.bts()
         Dim nameItem As String
         For Each nameItem In nameList
 
@@ -1083,7 +1083,7 @@ Module SettingsSerializer
 
         builder = New Text.StringBuilder
 
-        Dim valueArray = AppHost.btb().btl().btt()
+        Dim valueArray = AppHost.Forms.MainForm.btt()
         Dim valueItem As Double
         For Each valueItem In valueArray
 

@@ -6,6 +6,24 @@ Friend NotInheritable Class SortComparer
     Private m_Comparer As New CaseInsensitiveComparer()
 
     ''' <summary>
+    ''' How a column's text is compared: the names are the sort types that Compare reads.
+    ''' </summary>
+    Friend Enum ConfigOption
+        Text
+        WholeNumber
+        Size
+    End Enum
+
+    Friend Property Order As SortOrder
+        Get
+            Return m_Order
+        End Get
+        Set(ByVal value As SortOrder)
+            m_Order = value
+        End Set
+    End Property
+
+    ''' <summary>
     ''' Any order other than Ascending, Descending or None falls back to Ascending.
     ''' </summary>
     Friend Sub New(ByVal order As SortOrder, Optional ByVal sortType As String = "")

@@ -120,8 +120,8 @@ Friend Class SubstitutionDialog
                 If VariableNameBox.Text.ToLower.Replace("@", String.Empty) = DomPatternOr Then
                     ' If the name is in DomPatternsAll but is not a DomPatterns key, OK keeps its
                     ' previous state.
-                    If SharedState.DomPatterns.ContainsKey(ListHelpers.EnsureDelimiters(VariableNameBox.Text.ToLower.Replace("@", String.Empty))) Then
-                        With SharedState.DomPatterns(ListHelpers.EnsureDelimiters(VariableNameBox.Text.ToLower.Replace("@", String.Empty)))
+                    If SharedState.NameRecords.ContainsKey(ListHelpers.EnsureDelimiters(VariableNameBox.Text.ToLower.Replace("@", String.Empty))) Then
+                        With SharedState.NameRecords(ListHelpers.EnsureDelimiters(VariableNameBox.Text.ToLower.Replace("@", String.Empty)))
                             ' OK stays off only when the lowercased values equal .Alias, with
                             ' repetitions is checked and Owner is comRepeticoes.
                             If ValuesToReplaceBox.Text.ToLower = .[Alias] Then

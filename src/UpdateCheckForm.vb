@@ -205,7 +205,7 @@ Friend NotInheritable Class UpdateCheckForm
             ' When not silent, the old stamp is stored before the date update below.
             If Not Me._silent Then
               reader = New TripleDesCipher
-              FileHelper.WriteBytes(Me.infoLocation, reader.EncryptString(SettingsSerializer.FormatLogEntry(Me._email_serial, Me._email, AppHost.GetMainForm().GetOptionsForm().GetUpdateCheckBox().Checked.ToString)))
+              FileHelper.WriteBytes(Me.infoLocation, reader.EncryptString(SettingsSerializer.FormatLogEntry(Me._email_serial, Me._email, AppHost.Forms.MainForm.GetOptionsForm().GetUpdateCheckBox().Checked.ToString)))
             End If
           ElseIf Me._silent Then
             'Alert only if there's no new update available
@@ -213,7 +213,7 @@ Friend NotInheritable Class UpdateCheckForm
             Me._latestVersionInstalled = True
           Else
             reader = New TripleDesCipher
-            FileHelper.WriteBytes(Me.infoLocation, reader.EncryptString(SettingsSerializer.FormatLogEntry(Me._email_serial, Me._email, AppHost.GetMainForm().GetOptionsForm().GetUpdateCheckBox().Checked.ToString)))
+            FileHelper.WriteBytes(Me.infoLocation, reader.EncryptString(SettingsSerializer.FormatLogEntry(Me._email_serial, Me._email, AppHost.Forms.MainForm.GetOptionsForm().GetUpdateCheckBox().Checked.ToString)))
           End If
           ' Year, then month and day padded to two digits (March gives 03), joined by a separator.
           Me._email = (String.Concat(Date.Now.Year.ToString, StringLookup.GetString(1323643167), Date.Now.Month.ToString.PadLeft(2, "0"c), StringLookup.GetString(1323643167), Date.Now.Day.ToString.PadLeft(2, "0"c)))
@@ -221,7 +221,7 @@ Friend NotInheritable Class UpdateCheckForm
           reader = New TripleDesCipher
           ' Every parsed response ends with the file rewritten using today's stamp and the current
           ' checkbox state.
-          FileHelper.WriteBytes(Me.infoLocation, reader.EncryptString(SettingsSerializer.FormatLogEntry(Me._email_serial, Me._email, AppHost.GetMainForm().GetOptionsForm().GetUpdateCheckBox().Checked.ToString)))
+          FileHelper.WriteBytes(Me.infoLocation, reader.EncryptString(SettingsSerializer.FormatLogEntry(Me._email_serial, Me._email, AppHost.Forms.MainForm.GetOptionsForm().GetUpdateCheckBox().Checked.ToString)))
         Else
           ' A short or separator-free response is reported only in silent mode.
           If Me._silent Then

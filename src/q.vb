@@ -146,13 +146,13 @@ Friend NotInheritable Class q
         ' Both file dialogs get the same filter. The save methods depend on entry 2 being the
         ' plain-text type.
         SaveFileDialog.Filter = ResourceStrings.bou(227) & StringLookup.bqj(1323641949) & ResourceStrings.bou(183) & StringLookup.bqj(1323641959) & ResourceStrings.bou(185) & StringLookup.bqj(1323641993)
-        SaveFileDialog.InitialDirectory = AppHost.bsz.Info.DirectoryPath
+        SaveFileDialog.InitialDirectory = AppHost.GetApplication().Info.DirectoryPath
         SaveFileDialog.DefaultExt = StringLookup.bqj(1323642014)
         ' An empty FileName is what makes SaveDocument fall through to SaveDocumentAs.
         SaveFileDialog.FileName = String.Empty
 
         OpenFileDialog.Filter = ResourceStrings.bou(227) & StringLookup.bqj(1323641949) & ResourceStrings.bou(183) & StringLookup.bqj(1323641959) & ResourceStrings.bou(185) & StringLookup.bqj(1323641993)
-        OpenFileDialog.InitialDirectory = AppHost.bsz.Info.DirectoryPath
+        OpenFileDialog.InitialDirectory = AppHost.GetApplication().Info.DirectoryPath
         OpenFileDialog.DefaultExt = StringLookup.bqj(1323642014)
         OpenFileDialog.FileName = StringLookup.bqj(1323642014)
 
@@ -545,19 +545,19 @@ Friend NotInheritable Class q
         BoxEditorDeTexto.Focus()
 
         If String.CompareOrdinal(BoxEditorDeTexto.SelectedText, String.Empty) <> 0 Then
-            AppHost.btb.bth.PesquisarCaixa.Text = BoxEditorDeTexto.SelectedText
+            AppHost.Forms.DocumentSearch.PesquisarCaixa.Text = BoxEditorDeTexto.SelectedText
         Else
-            AppHost.btb.bth.PesquisarCaixa.Text = String.Empty
+            AppHost.Forms.DocumentSearch.PesquisarCaixa.Text = String.Empty
         End If
 
-        AppHost.btb.bth.gj(BoxEditorDeTexto)
-        AppHost.btb.bth.gj(Me)
+        AppHost.Forms.DocumentSearch.gj(BoxEditorDeTexto)
+        AppHost.Forms.DocumentSearch.gj(Me)
 
         BoxEditorDeTexto.Focus()
 
-        AppHost.btb.bth.TopMost = True
-        AppHost.btb.bth.Show()
-        AppHost.btb.bth.PesquisarCaixa.Focus()
+        AppHost.Forms.DocumentSearch.TopMost = True
+        AppHost.Forms.DocumentSearch.Show()
+        AppHost.Forms.DocumentSearch.PesquisarCaixa.Focus()
 
     End Sub
 
@@ -626,7 +626,7 @@ Friend NotInheritable Class q
 
     Private Sub MenuAbout_Click(sender As Object, e As EventArgs) Handles AcercaToolStripMenuItem.Click
         On Error Resume Next
-        AppHost.btb.btj.Show()
+        AppHost.Forms.AboutForm.Show()
     End Sub
 
     Private Sub OpenHelp()

@@ -1,0 +1,3 @@
+Friend NotInheritable Class DocumentSearch
+    Inherits Form
+End Class

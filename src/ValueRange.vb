@@ -1,0 +1,18 @@
+''' <summary>
+''' The largest (ama) and smallest (amb) of a set of values.
+''' </summary>
+Friend NotInheritable Class ValueRange
+    Private ReadOnly _values As Double()
+
+    Friend Sub New(ByVal values As IEnumerable(Of Double))
+        _values = values.ToArray()
+    End Sub
+
+    Friend Function ama() As Double
+        Return _values.Max()
+    End Function
+
+    Friend Function amb() As Double
+        Return _values.Min()
+    End Function
+End Class
