@@ -20,6 +20,8 @@ Friend NotInheritable Class ResourceStrings
         {50, "Help topics"},
         {51, "About"},
         {60, "Cancel"},
+        {168, "With repetitions"},
+        {169, "Without repetitions"},
         {183, "Text files (*.txt)"},
         {185, "All files (*.*)"},
         {205, "Message editor"},
