@@ -1,0 +1,38 @@
+Public Class UpdateCheckTests
+    ' The version file's address is made of hidden strings (empty here) around "/emailer/version.txt",
+    ' which Mono reads as a local file that does not exist: the check reports the server unreachable.
+    <Fact>
+    Public Sub MenuItemAndToolBarButtonRunTheCheckAndReportTheServerUnreachable()
+        Using main As New MainForm
+            main.Show()
+            Dim unreachable As String = ResourceStrings.Items(257) & ": " & ResourceStrings.Items(256)
+            Assert.Equal({unreachable}, MessagesWhileClicking(main.CheckForUpdatesToolStripMenuItem))
+            Assert.Equal({unreachable}, MessagesWhileClicking(main.BFBotCheckUpdates))
+            Assert.False(Application.OpenForms.OfType(Of UpdateCheckForm).Any())
+        End Using
+    End Sub
+
+    ''' <summary>Clicks the item and closes each message box that the check shows, returning its caption and text.</summary>
+    Private Shared Function MessagesWhileClicking(ByVal item As ToolStripItem) As List(Of String)
+        Dim boxes As New List(Of Form)
+        Dim messages As New List(Of String)
+        Dim checkOpened As Boolean
+        Using poll As New Timer With {.Interval = 100}
+            AddHandler poll.Tick,
+                Sub()
+                    For Each box As Form In Application.OpenForms.Cast(Of Form).ToList()
+                        If TypeOf box Is UpdateCheckForm Then checkOpened = True
+                        If TypeOf box Is MainForm OrElse TypeOf box Is UpdateCheckForm OrElse boxes.Contains(box) Then Continue For
+                        boxes.Add(box)
+                        ' Mono's message box keeps its text in this field.
+                        messages.Add(box.Text & ": " & CStr(box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box)))
+                        box.BeginInvoke(New MethodInvoker(AddressOf box.Close))
+                    Next
+                End Sub
+            poll.Start()
+            item.PerformClick()
+        End Using
+        Assert.True(checkOpened)
+        Return messages
+    End Function
+End Class
