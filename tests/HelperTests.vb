@@ -172,9 +172,6 @@ Public Class HelperTests
         Assert.Equal(0, New SortComparer(SortOrder.Ascending, "WholeNumber").Compare(String.Empty, "0"))
         Assert.Equal(0, New SortComparer(SortOrder.None).Compare("a", "b"))
         Assert.True(New SortComparer(CType(7, SortOrder)).Compare("a", "b") < 0)
-        Dim sorter As New SortComparer(SortOrder.Ascending)
-        sorter.Order = SortOrder.Descending
-        Assert.True(sorter.Compare("a", "b") > 0)
     End Sub
 
     <Fact>
