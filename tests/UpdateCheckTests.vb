@@ -22,10 +22,11 @@ Public Class UpdateCheckTests
                 Sub()
                     For Each box As Form In Application.OpenForms.Cast(Of Form).ToList()
                         If TypeOf box Is UpdateCheckForm Then checkOpened = True
-                        If TypeOf box Is MainForm OrElse TypeOf box Is UpdateCheckForm OrElse boxes.Contains(box) Then Continue For
-                        boxes.Add(box)
                         ' Mono's message box keeps its text in this field.
-                        messages.Add(box.Text & ": " & CStr(box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box)))
+                        Dim text = box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                        If text Is Nothing OrElse boxes.Contains(box) Then Continue For
+                        boxes.Add(box)
+                        messages.Add(box.Text & ": " & CStr(text.GetValue(box)))
                         box.BeginInvoke(New MethodInvoker(AddressOf box.Close))
                     Next
                 End Sub
