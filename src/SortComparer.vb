@@ -64,7 +64,7 @@ Friend NotInheritable Class SortComparer
                 m_ObjectCompare = m_Comparer.Compare(Int(xText), Int(yText))
             Case "Size"
                 ' Size is represented by numbers + a string. We want to sort by the numbers
-                m_ObjectCompare = m_Comparer.Compare(Int(xText.Replace(" KB", String.Empty)), Int(yText.Replace(" KB", String.Empty)))
+                m_ObjectCompare = m_Comparer.Compare(Int(xText.Replace(" kb", String.Empty)), Int(yText.Replace(" kb", String.Empty)))
             Case Else
                 ' // Text is fine
                 m_ObjectCompare = m_Comparer.Compare(xText, yText)

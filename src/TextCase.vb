@@ -14,7 +14,7 @@ Module TextCase
         Dim chars() As Char = text.ToCharArray()
         chars(0) = Char.ToUpper(chars(0))
         For i As Integer = 0 To chars.Count - 1
-            If (i > 0 AndAlso chars(i - 1) = "") And Not chars(i) = "" Then
+            If (i > 0 AndAlso chars(i - 1) = " ") And Not chars(i) = " " Then
                 chars(i) = Char.ToUpper(chars(i))
             End If
         Next

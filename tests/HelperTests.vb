@@ -32,7 +32,7 @@ Public Class HelperTests
     Public Sub CapitalizeFirstRaisesTheFirstLetterAndLeavesEmptyText()
         Assert.Equal("Ann smith", TextCase.CapitalizeFirst("ann smith"))
         Assert.Equal(String.Empty, TextCase.CapitalizeFirst(String.Empty))
-        Assert.Equal("Jane", TextCase.CapitalizeWords("jane"))
+        Assert.Equal("Jane Doe", TextCase.CapitalizeWords("jane doe"))
     End Sub
 
     <Fact>
@@ -172,6 +172,7 @@ Public Class HelperTests
         Assert.Equal(0, New SortComparer(SortOrder.Ascending, "WholeNumber").Compare(String.Empty, "0"))
         Assert.Equal(0, New SortComparer(SortOrder.None).Compare("a", "b"))
         Assert.True(New SortComparer(CType(7, SortOrder)).Compare("a", "b") < 0)
+        Assert.True(New SortComparer(SortOrder.Ascending, "Size").Compare("10 KB", "9 KB") > 0)
     End Sub
 
     <Fact>
