@@ -25,21 +25,21 @@ Partial Friend NotInheritable Class ChartPainter
     End Sub
 
     ''' <summary>
-    ''' Fills the area inside the margins and sets the pie's circle in it, chartSpacing pixels in
-    ''' from its shorter side.
+    ''' Fills the plot area, from chartPadding in to marginBottom above the bottom edge, and sets
+    ''' the pie's bounds: chartSpacing in from the top left corner, marginLeft wide and marginTop
+    ''' high, which leaves the legend's place to its right.
     ''' </summary>
     Private Function DrawPlotArea() As Boolean
         On Error Resume Next
-        Dim area As New Rectangle(marginLeft, marginTop, chartWidth - marginLeft - marginRight, chartHeight - marginTop - marginBottom)
+        Dim area As New Rectangle(chartPadding, chartPadding, chartWidth - 2 * chartPadding - 1, chartHeight - chartPadding - marginBottom)
         canvasGraphics.FillRectangle(fillBrush, area)
         If showBorder Then canvasGraphics.DrawRectangle(outlinePen, area)
-        Dim side As Integer = Math.Max(Math.Min(area.Width, area.Height) - 2 * chartSpacing, 0)
-        pieBounds = New Rectangle(area.X + (area.Width - side) \ 2, area.Y + (area.Height - side) \ 2, side, side)
+        pieBounds = New Rectangle(chartSpacing, chartSpacing, marginLeft, marginTop)
     End Function
 
     ''' <summary>
-    ''' Draws the legend: its box, then one colour square and label a slice from (legendX, legendY)
-    ''' down.
+    ''' Draws the legend: its box, then a square in each slice's brush beside the slice's label,
+    ''' from (legendX, legendY) down.
     ''' </summary>
     Private Function DrawGrid() As Boolean
         On Error Resume Next
@@ -48,7 +48,7 @@ Partial Friend NotInheritable Class ChartPainter
         Dim i As Integer
         For i = 0 To sliceLabels.Length - 1
             Dim y As Integer = legendY + i * legendSpacing
-            canvasGraphics.FillRectangle(New SolidBrush(sliceColors(i)), legendX, y, 10, 10)
+            canvasGraphics.FillRectangle(pieBrushes(i), legendX, y, 10, 10)
             canvasGraphics.DrawRectangle(legendPen, legendX, y, 10, 10)
             canvasGraphics.DrawString(sliceLabels(i), labelFont, captionBrush, legendX + 10 + legendGap, y - 2)
         Next i

@@ -78,187 +78,187 @@ Friend NotInheritable Class FocusManager
         ' Focused is checked as well, because ActiveControl can name a control that no longer
         ' holds focus.
         If (TypeOf focusedControl Is ListView OrElse TypeOf focusedControl Is DoubleBufferedListView) AndAlso focusedControl.Focused Then
-            mainWindow.Separator7.Enabled = True
-            mainWindow.btnLegacy.Enabled = True
+            mainWindow.CopiarToolStripMenuItem.Enabled = True
+            mainWindow.BFBotCopiar.Enabled = True
 
             ' Delete is enabled only for lvwMain, and the match is by control Name.
-            If focusedControl.Name = mainWindow.lvwMain.Name Then
-                mainWindow.ToolButton1.Enabled = True
-                mainWindow.mnutDel.Enabled = True
+            If focusedControl.Name = mainWindow.TabelaEmailsPara.Name Then
+                mainWindow.BFBotCheckUpdates.Enabled = True
+                mainWindow.ColarToolStripMenuItem.Enabled = True
             Else
-                mainWindow.ToolButton1.Enabled = False
-                mainWindow.mnutDel.Enabled = False
+                mainWindow.BFBotCheckUpdates.Enabled = False
+                mainWindow.ColarToolStripMenuItem.Enabled = False
             End If
 
-            mainWindow.mnutCut.Enabled = False
-            mainWindow.mnutPaste.Enabled = False
+            mainWindow.CortarToolStripMenuItem.Enabled = False
+            mainWindow.BFBotCortar.Enabled = False
 
-            mainWindow.ToolButton2.Enabled = True
-            mainWindow.mnutAddtoLib.Enabled = True
+            mainWindow.BFBotApagar.Enabled = True
+            mainWindow.ApagarToolStripMenuItem.Enabled = True
 
-            mainWindow.Separator10.Enabled = True
-            mainWindow.OptionCheckBox5.Enabled = True
+            mainWindow.SelecTudoToolStripMenuItem.Enabled = True
+            mainWindow.BFBotSeleccionarTudo.Enabled = True
 
-            mainWindow.MenuItem12.Enabled = True
-            mainWindow.mnutAttach.Enabled = True
+            mainWindow.LocalizarToolStripMenuItem.Enabled = True
+            mainWindow.BFBotLocalizar.Enabled = True
 
-            mainWindow.MenuItem13.Enabled = True
-            mainWindow.mnutAttachments.Enabled = True
+            mainWindow.GuardarDocumentoToolStripMenuItem.Enabled = True
+            mainWindow.BFBotGuardarDocumento.Enabled = True
 
             ' The caption is resource 28 with the StringLookup token replaced by 282 for lists,
             ' 283 for text boxes, 284 for browsers, or nothing when none of these has focus.
-            mainWindow.MenuItem13.Text = ResourceStrings.Values(28).Replace(StringLookup.GetString(1323643918), ResourceStrings.Values(282))
-            mainWindow.mnutAttachments.Text = ResourceStrings.Values(28).Replace(StringLookup.GetString(1323643918), ResourceStrings.Values(282))
+            mainWindow.GuardarDocumentoToolStripMenuItem.Text = ResourceStrings.Values(28).Replace(StringLookup.GetString(1323643918), ResourceStrings.Values(282))
+            mainWindow.BFBotGuardarDocumento.Text = ResourceStrings.Values(28).Replace(StringLookup.GetString(1323643918), ResourceStrings.Values(282))
 
-            mainWindow.Separator13.Enabled = False
-            mainWindow.mnutBack.Enabled = False
+            mainWindow.AumentarToolStripMenuItem.Enabled = False
+            mainWindow.BFBotAmpliar.Enabled = False
 
-            mainWindow.btnNextPage.Enabled = False
-            mainWindow.mnutFwd.Enabled = False
+            mainWindow.DiminuirToolStripMenuItem.Enabled = False
+            mainWindow.BFBotReduzir.Enabled = False
 
-            mainWindow.ToolButton4.Enabled = True
-            mainWindow.ToolButton3.Enabled = True
+            mainWindow.EditarDadosToolStripMenuItem.Enabled = True
+            mainWindow.BFBotEditar.Enabled = True
 
-            mainWindow.ToolButton4.Text = ResourceStrings.Values(46)
-            mainWindow.ToolButton3.Text = ResourceStrings.Values(46)
+            mainWindow.EditarDadosToolStripMenuItem.Text = ResourceStrings.Values(46)
+            mainWindow.BFBotEditar.Text = ResourceStrings.Values(46)
 
             ' This runs last in the branch, so anything it sets overrides the values assigned
             ' above.
             AppHost.Forms.MainForm.RefreshListCommands()
         ElseIf TypeOf focusedControl Is TextBox AndAlso focusedControl.Focused Then
-            mainWindow.Separator7.Enabled = True
-            mainWindow.btnLegacy.Enabled = True
+            mainWindow.CopiarToolStripMenuItem.Enabled = True
+            mainWindow.BFBotCopiar.Enabled = True
 
-            mainWindow.ToolButton1.Enabled = True
-            mainWindow.mnutDel.Enabled = True
+            mainWindow.BFBotCheckUpdates.Enabled = True
+            mainWindow.ColarToolStripMenuItem.Enabled = True
 
-            mainWindow.mnutCut.Enabled = True
-            mainWindow.mnutPaste.Enabled = True
+            mainWindow.CortarToolStripMenuItem.Enabled = True
+            mainWindow.BFBotCortar.Enabled = True
 
-            mainWindow.ToolButton2.Enabled = True
-            mainWindow.mnutAddtoLib.Enabled = True
+            mainWindow.BFBotApagar.Enabled = True
+            mainWindow.ApagarToolStripMenuItem.Enabled = True
 
-            mainWindow.Separator10.Enabled = True
-            mainWindow.OptionCheckBox5.Enabled = True
+            mainWindow.SelecTudoToolStripMenuItem.Enabled = True
+            mainWindow.BFBotSeleccionarTudo.Enabled = True
 
-            mainWindow.MenuItem12.Enabled = True
-            mainWindow.mnutAttach.Enabled = True
+            mainWindow.LocalizarToolStripMenuItem.Enabled = True
+            mainWindow.BFBotLocalizar.Enabled = True
 
-            mainWindow.MenuItem13.Enabled = True
-            mainWindow.mnutAttachments.Enabled = True
+            mainWindow.GuardarDocumentoToolStripMenuItem.Enabled = True
+            mainWindow.BFBotGuardarDocumento.Enabled = True
 
-            mainWindow.MenuItem13.Text = ResourceStrings.Values(28).Replace(StringLookup.GetString(1323643918), ResourceStrings.Values(283))
-            mainWindow.mnutAttachments.Text = ResourceStrings.Values(28).Replace(StringLookup.GetString(1323643918), ResourceStrings.Values(283))
+            mainWindow.GuardarDocumentoToolStripMenuItem.Text = ResourceStrings.Values(28).Replace(StringLookup.GetString(1323643918), ResourceStrings.Values(283))
+            mainWindow.BFBotGuardarDocumento.Text = ResourceStrings.Values(28).Replace(StringLookup.GetString(1323643918), ResourceStrings.Values(283))
 
-            mainWindow.Separator13.Enabled = True
-            mainWindow.mnutBack.Enabled = True
+            mainWindow.AumentarToolStripMenuItem.Enabled = True
+            mainWindow.BFBotAmpliar.Enabled = True
 
-            mainWindow.btnNextPage.Enabled = True
-            mainWindow.mnutFwd.Enabled = True
+            mainWindow.DiminuirToolStripMenuItem.Enabled = True
+            mainWindow.BFBotReduzir.Enabled = True
 
-            mainWindow.ToolButton4.Enabled = True
+            mainWindow.EditarDadosToolStripMenuItem.Enabled = True
 
             focusedText = focusedControl
             ' An empty text box leaves ToolButton3 disabled.
             If focusedText.TextLength > 0 Then
-                mainWindow.ToolButton3.Enabled = True
+                mainWindow.BFBotEditar.Enabled = True
             Else
-                mainWindow.ToolButton3.Enabled = False
+                mainWindow.BFBotEditar.Enabled = False
             End If
 
-            mainWindow.ToolButton4.Text = ResourceStrings.Values(45)
-            mainWindow.ToolButton3.Text = ResourceStrings.Values(45)
+            mainWindow.EditarDadosToolStripMenuItem.Text = ResourceStrings.Values(45)
+            mainWindow.BFBotEditar.Text = ResourceStrings.Values(45)
         ElseIf TypeOf focusedControl Is WebBrowser AndAlso focusedControl.Focused Then
-            mainWindow.Separator7.Enabled = True
-            mainWindow.btnLegacy.Enabled = True
+            mainWindow.CopiarToolStripMenuItem.Enabled = True
+            mainWindow.BFBotCopiar.Enabled = True
 
-            mainWindow.ToolButton1.Enabled = False
-            mainWindow.mnutDel.Enabled = False
+            mainWindow.BFBotCheckUpdates.Enabled = False
+            mainWindow.ColarToolStripMenuItem.Enabled = False
 
-            mainWindow.mnutCut.Enabled = False
-            mainWindow.mnutPaste.Enabled = False
+            mainWindow.CortarToolStripMenuItem.Enabled = False
+            mainWindow.BFBotCortar.Enabled = False
 
-            mainWindow.ToolButton2.Enabled = False
-            mainWindow.mnutAddtoLib.Enabled = False
+            mainWindow.BFBotApagar.Enabled = False
+            mainWindow.ApagarToolStripMenuItem.Enabled = False
 
-            mainWindow.Separator10.Enabled = True
-            mainWindow.OptionCheckBox5.Enabled = True
+            mainWindow.SelecTudoToolStripMenuItem.Enabled = True
+            mainWindow.BFBotSeleccionarTudo.Enabled = True
 
-            mainWindow.MenuItem12.Enabled = False
-            mainWindow.mnutAttach.Enabled = False
+            mainWindow.LocalizarToolStripMenuItem.Enabled = False
+            mainWindow.BFBotLocalizar.Enabled = False
 
-            mainWindow.MenuItem13.Enabled = True
-            mainWindow.mnutAttachments.Enabled = True
+            mainWindow.GuardarDocumentoToolStripMenuItem.Enabled = True
+            mainWindow.BFBotGuardarDocumento.Enabled = True
 
-            mainWindow.MenuItem13.Text = ResourceStrings.Values(28).Replace(StringLookup.GetString(1323643918), ResourceStrings.Values(284))
-            mainWindow.mnutAttachments.Text = ResourceStrings.Values(28).Replace(StringLookup.GetString(1323643918), ResourceStrings.Values(284))
+            mainWindow.GuardarDocumentoToolStripMenuItem.Text = ResourceStrings.Values(28).Replace(StringLookup.GetString(1323643918), ResourceStrings.Values(284))
+            mainWindow.BFBotGuardarDocumento.Text = ResourceStrings.Values(28).Replace(StringLookup.GetString(1323643918), ResourceStrings.Values(284))
 
             ' UpperLimit is tested first, so it wins when both limits are met. With LowerLimit 0
             ' and UpperLimit 5, Position 5 disables back, 0 disables forward, and 2 enables both.
             ' Separator13 follows back and btnNextPage follows forward.
             If PositionState.Position >= PositionState.UpperLimit Then
-                mainWindow.mnutBack.Enabled = False
-                mainWindow.mnutFwd.Enabled = True
+                mainWindow.BFBotAmpliar.Enabled = False
+                mainWindow.BFBotReduzir.Enabled = True
 
-                mainWindow.Separator13.Enabled = False
-                mainWindow.btnNextPage.Enabled = True
+                mainWindow.AumentarToolStripMenuItem.Enabled = False
+                mainWindow.DiminuirToolStripMenuItem.Enabled = True
             ElseIf PositionState.Position <= PositionState.LowerLimit Then
-                mainWindow.mnutBack.Enabled = True
-                mainWindow.mnutFwd.Enabled = False
+                mainWindow.BFBotAmpliar.Enabled = True
+                mainWindow.BFBotReduzir.Enabled = False
 
-                mainWindow.Separator13.Enabled = True
-                mainWindow.btnNextPage.Enabled = False
+                mainWindow.AumentarToolStripMenuItem.Enabled = True
+                mainWindow.DiminuirToolStripMenuItem.Enabled = False
             Else
-                mainWindow.mnutBack.Enabled = True
-                mainWindow.mnutFwd.Enabled = True
+                mainWindow.BFBotAmpliar.Enabled = True
+                mainWindow.BFBotReduzir.Enabled = True
 
-                mainWindow.Separator13.Enabled = True
-                mainWindow.btnNextPage.Enabled = True
+                mainWindow.AumentarToolStripMenuItem.Enabled = True
+                mainWindow.DiminuirToolStripMenuItem.Enabled = True
             End If
 
-            mainWindow.ToolButton4.Enabled = False
-            mainWindow.ToolButton3.Enabled = False
+            mainWindow.EditarDadosToolStripMenuItem.Enabled = False
+            mainWindow.BFBotEditar.Enabled = False
 
-            mainWindow.ToolButton4.Text = ResourceStrings.Values(46)
-            mainWindow.ToolButton3.Text = ResourceStrings.Values(46)
+            mainWindow.EditarDadosToolStripMenuItem.Text = ResourceStrings.Values(46)
+            mainWindow.BFBotEditar.Text = ResourceStrings.Values(46)
         Else
             ' No tracked control has focus, so every command is disabled and the caption token is
             ' removed.
-            mainWindow.Separator7.Enabled = False
-            mainWindow.btnLegacy.Enabled = False
+            mainWindow.CopiarToolStripMenuItem.Enabled = False
+            mainWindow.BFBotCopiar.Enabled = False
 
-            mainWindow.ToolButton1.Enabled = False
-            mainWindow.mnutDel.Enabled = False
+            mainWindow.BFBotCheckUpdates.Enabled = False
+            mainWindow.ColarToolStripMenuItem.Enabled = False
 
-            mainWindow.mnutCut.Enabled = False
-            mainWindow.mnutPaste.Enabled = False
+            mainWindow.CortarToolStripMenuItem.Enabled = False
+            mainWindow.BFBotCortar.Enabled = False
 
-            mainWindow.ToolButton2.Enabled = False
-            mainWindow.mnutAddtoLib.Enabled = False
+            mainWindow.BFBotApagar.Enabled = False
+            mainWindow.ApagarToolStripMenuItem.Enabled = False
 
-            mainWindow.Separator10.Enabled = False
-            mainWindow.OptionCheckBox5.Enabled = False
+            mainWindow.SelecTudoToolStripMenuItem.Enabled = False
+            mainWindow.BFBotSeleccionarTudo.Enabled = False
 
-            mainWindow.MenuItem12.Enabled = False
-            mainWindow.mnutAttach.Enabled = False
+            mainWindow.LocalizarToolStripMenuItem.Enabled = False
+            mainWindow.BFBotLocalizar.Enabled = False
 
-            mainWindow.MenuItem13.Enabled = False
-            mainWindow.mnutAttachments.Enabled = False
+            mainWindow.GuardarDocumentoToolStripMenuItem.Enabled = False
+            mainWindow.BFBotGuardarDocumento.Enabled = False
 
-            mainWindow.MenuItem13.Text = ResourceStrings.Values(28).Replace(StringLookup.GetString(1323643918), String.Empty)
-            mainWindow.mnutAttachments.Text = ResourceStrings.Values(28).Replace(StringLookup.GetString(1323643918), String.Empty)
+            mainWindow.GuardarDocumentoToolStripMenuItem.Text = ResourceStrings.Values(28).Replace(StringLookup.GetString(1323643918), String.Empty)
+            mainWindow.BFBotGuardarDocumento.Text = ResourceStrings.Values(28).Replace(StringLookup.GetString(1323643918), String.Empty)
 
-            mainWindow.mnutBack.Enabled = False
-            mainWindow.mnutFwd.Enabled = False
+            mainWindow.BFBotAmpliar.Enabled = False
+            mainWindow.BFBotReduzir.Enabled = False
 
-            mainWindow.Separator13.Enabled = False
-            mainWindow.btnNextPage.Enabled = False
+            mainWindow.AumentarToolStripMenuItem.Enabled = False
+            mainWindow.DiminuirToolStripMenuItem.Enabled = False
 
-            mainWindow.ToolButton4.Enabled = False
-            mainWindow.ToolButton3.Enabled = False
+            mainWindow.EditarDadosToolStripMenuItem.Enabled = False
+            mainWindow.BFBotEditar.Enabled = False
 
-            mainWindow.ToolButton4.Text = ResourceStrings.Values(46)
-            mainWindow.ToolButton3.Text = ResourceStrings.Values(46)
+            mainWindow.EditarDadosToolStripMenuItem.Text = ResourceStrings.Values(46)
+            mainWindow.BFBotEditar.Text = ResourceStrings.Values(46)
         End If
 
         mainWindow = Nothing

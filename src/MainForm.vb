@@ -13,191 +13,191 @@ Partial Friend NotInheritable Class MainForm
         ' entry never stops the rest of the captions.
         On Error Resume Next
         UpdateTitle()
-        GetInfo1Button.Text = ResourceStrings.Strings(23)
-        GetInfo2Button.Text = ResourceStrings.Strings(24)
-        GetInfo3Button.Text = ResourceStrings.Strings(25)
-        GetInfo4Button.Text = ResourceStrings.Strings(26)
-        GetInfo5Button.Text = ResourceStrings.Strings(27)
-        MenuItem13.Text = ResourceStrings.Strings(28)
-        FromAddress_ComboBox.Text = ResourceStrings.Strings(29)
-        ToAddress_TextBox.Text = ResourceStrings.Strings(30)
-        ReplyTo_TextBox.Text = ResourceStrings.Strings(31)
-        Subject_TextBox.Text = ResourceStrings.Strings(32)
-        SaveEmailer_Label.Text = ResourceStrings.Strings(33)
-        SaveEmailerGroups_Label.Text = ResourceStrings.Strings(34)
-        SaveEmailerName_Label.Text = ResourceStrings.Strings(35)
-        SaveEmailerTable_Label.Text = ResourceStrings.Strings(36)
-        MenuItem12.Text = ResourceStrings.Strings(37)
-        SaveEmailerSchedulers_Label.Text = ResourceStrings.Strings(38)
-        ClearSendToOfEmailerCheckBox.Text = ResourceStrings.Strings(39)
-        ClearAttachmentsOfEmailerCheckBox.Text = ResourceStrings.Strings(40)
-        ClearSchedulersOfEmailerCheckBox.Text = ResourceStrings.Strings(41)
-        CreatePlaceholdersInCaseCheckBox.Text = ResourceStrings.Strings(42)
-        CreatePlaceholdersInCaseCheckBoxes_Label.Text = ResourceStrings.Strings(43)
-        UseAsPlaceholdersCheckBox_Label.Text = ResourceStrings.Strings(44)
-        IsHTMLmessage_CheckBox.Text = ResourceStrings.Strings(45)
+        FichToolStripMenuItem.Text = ResourceStrings.Strings(23)
+        NovaSessaoToolStripMenuItem.Text = ResourceStrings.Strings(24)
+        AbrirSessaoToolStripMenuItem.Text = ResourceStrings.Strings(25)
+        GuardarSessaoToolStripMenuItem.Text = ResourceStrings.Strings(26)
+        GuardarSessaoComoToolStripMenuItem.Text = ResourceStrings.Strings(27)
+        GuardarDocumentoToolStripMenuItem.Text = ResourceStrings.Strings(28)
+        MinimTrayToolStripMenuItem.Text = ResourceStrings.Strings(29)
+        SairToolStripMenuItem.Text = ResourceStrings.Strings(30)
+        EditarToolStripMenuItem.Text = ResourceStrings.Strings(31)
+        CortarToolStripMenuItem.Text = ResourceStrings.Strings(32)
+        CopiarToolStripMenuItem.Text = ResourceStrings.Strings(33)
+        ColarToolStripMenuItem.Text = ResourceStrings.Strings(34)
+        ApagarToolStripMenuItem.Text = ResourceStrings.Strings(35)
+        SelecTudoToolStripMenuItem.Text = ResourceStrings.Strings(36)
+        LocalizarToolStripMenuItem.Text = ResourceStrings.Strings(37)
+        VerToolStripMenuItem.Text = ResourceStrings.Strings(38)
+        AumentarToolStripMenuItem.Text = ResourceStrings.Strings(39)
+        DiminuirToolStripMenuItem.Text = ResourceStrings.Strings(40)
+        ChangeLanguageToolStripMenuItem.Text = ResourceStrings.Strings(41)
+        EnviarEmailsToolStripMenuItem.Text = ResourceStrings.Strings(42)
+        PausarEmailsToolStripMenuItem.Text = ResourceStrings.Strings(43)
+        PararEmailsToolStripMenuItem.Text = ResourceStrings.Strings(44)
+        EditarDadosToolStripMenuItem.Text = ResourceStrings.Strings(45)
         ' The caption follows the checkbox state only at the moment this runs, so it changes with
         ' the checkbox only when this method runs again.
-        If IgnoreUnsubscribe_CheckBox.Checked Then
-            MenuItem22.Text = ResourceStrings.Strings(347)
-            ToolButton5.Text = ResourceStrings.Strings(347)
+        If CheckHTMLEmail.Checked Then
+            VerAlternativaToolStripMenuItem.Text = ResourceStrings.Strings(347)
+            BFBotVerAlternativa.Text = ResourceStrings.Strings(347)
         Else
-            MenuItem22.Text = ResourceStrings.Strings(348)
-            ToolButton5.Text = ResourceStrings.Strings(348)
+            VerAlternativaToolStripMenuItem.Text = ResourceStrings.Strings(348)
+            BFBotVerAlternativa.Text = ResourceStrings.Strings(348)
         End If
-        MenuItem14.Text = ResourceStrings.Strings(342)
-        CreatePlaceholdersForEmailerCheckBox_Label.Text = ResourceStrings.Strings(342)
-        IsHTML_Label.Text = ResourceStrings.Strings(49)
-        MenuItem6.Text = ResourceStrings.Strings(248)
-        FullDomain_TextBox.Text = ResourceStrings.Strings(249)
-        MenuItem11.Text = ResourceStrings.Strings(250)
-        Subject_Label.Text = ResourceStrings.Strings(251)
-        MenuItem8.Text = ResourceStrings.Strings(253)
-        MenuItem9.Text = ResourceStrings.Strings(254)
-        EmailerWizard_Button.Text = ResourceStrings.Strings(50)
-        ClearEmailerButton2.Text = ResourceStrings.Strings(51)
-        SendToAdd_TextBox.Text = ResourceStrings.Strings(42)
-        SendToPickGroup_Label.Text = ResourceStrings.Strings(43)
-        SendToPickEditButton.Text = ResourceStrings.Strings(44)
-        FullDomain2_TextBox.Text = ResourceStrings.Strings(24)
-        RelativePath2_TextBox.Text = ResourceStrings.Strings(25)
-        UnsubscribeURL_TextBox.Text = ResourceStrings.Strings(26)
-        FieldNamesURL_TextBox.Text = ResourceStrings.Strings(27)
-        WebsiteCodes_TextBox.Text = ResourceStrings.Strings(28)
-        IsHTML_Label2.Text = ResourceStrings.Strings(36)
-        Timeout_Label.Text = ResourceStrings.Strings(32)
-        WebsiteCode_TextBox.Text = ResourceStrings.Strings(33)
-        AllowExternalEmail_TextBox.Text = ResourceStrings.Strings(34)
-        EndIndicatedDomains_Label.Text = ResourceStrings.Strings(35)
-        AllowExternalEmail_Label.Text = ResourceStrings.Strings(37)
-        BodyHTMLColumn_Label.Text = ResourceStrings.Strings(40)
-        BodyTextColumn_Label.Text = ResourceStrings.Strings(39)
-        ToolButton3.Text = ResourceStrings.Strings(31)
-        ToolButton1.Text = ResourceStrings.Strings(249)
-        SaveTemplateSqlTable_TextBox.Text = ResourceStrings.Strings(250)
-        BodyTemplate_Button.Text = ResourceStrings.Strings(49)
-        ConnectionString_Label.Text = ResourceStrings.Strings(29)
-        CreateEmailRelation_ColumnHeader2.Text = ResourceStrings.Strings(30)
-        LinkToEmailers_TextBox.Text = ResourceStrings.Strings(52)
-        AttachFile_Button.Text = ResourceStrings.Strings(53)
-        HTMLPaste_Button.Text = ResourceStrings.Strings(54)
-        HTMLAttachFile_TextBox.Text = ResourceStrings.Strings(55)
-        SendToPickGroup_TextBox.Text = ResourceStrings.Strings(61)
+        AjudasToolTipToolStripMenuItem.Text = ResourceStrings.Strings(342)
+        BFBotBaloes.Text = ResourceStrings.Strings(342)
+        AjudaToolStripMenuItem.Text = ResourceStrings.Strings(49)
+        CheckUpdatesToolStripMenuItemMenu.Text = ResourceStrings.Strings(248)
+        CheckForUpdatesToolStripMenuItem.Text = ResourceStrings.Strings(249)
+        VisitHomepageToolStripMenuItem.Text = ResourceStrings.Strings(250)
+        AutomaticCheckWeeklyToolStripMenuItem.Text = ResourceStrings.Strings(251)
+        AutomaticCheckMonthlyToolStripMenuItem.Text = ResourceStrings.Strings(253)
+        AutomaticCheckNoneToolStripMenuItem.Text = ResourceStrings.Strings(254)
+        AjudaSubToolStripMenuItem.Text = ResourceStrings.Strings(50)
+        AcercaToolStripMenuItem.Text = ResourceStrings.Strings(51)
+        BFBotEnviar.Text = ResourceStrings.Strings(42)
+        BFBotPausa.Text = ResourceStrings.Strings(43)
+        BFBotParar.Text = ResourceStrings.Strings(44)
+        BFBotNovo.Text = ResourceStrings.Strings(24)
+        BFBotAbrir.Text = ResourceStrings.Strings(25)
+        BFBotGuardar.Text = ResourceStrings.Strings(26)
+        BFBotGuardarComo.Text = ResourceStrings.Strings(27)
+        BFBotGuardarDocumento.Text = ResourceStrings.Strings(28)
+        BFBotSeleccionarTudo.Text = ResourceStrings.Strings(36)
+        BFBotCortar.Text = ResourceStrings.Strings(32)
+        BFBotCopiar.Text = ResourceStrings.Strings(33)
+        BFBotColar.Text = ResourceStrings.Strings(34)
+        BFBotApagar.Text = ResourceStrings.Strings(35)
+        BFBotLocalizar.Text = ResourceStrings.Strings(37)
+        BFBotReduzir.Text = ResourceStrings.Strings(40)
+        BFBotAmpliar.Text = ResourceStrings.Strings(39)
+        BFBotEditar.Text = ResourceStrings.Strings(31)
+        BFBotCheckUpdates.Text = ResourceStrings.Strings(249)
+        BFBotHomepage.Text = ResourceStrings.Strings(250)
+        BFBotAjuda.Text = ResourceStrings.Strings(49)
+        BFBotSystemTray.Text = ResourceStrings.Strings(29)
+        BFBotSair.Text = ResourceStrings.Strings(30)
+        TabEmail.Text = ResourceStrings.Strings(52)
+        TabDePara.Text = ResourceStrings.Strings(53)
+        TabPreverEmail.Text = ResourceStrings.Strings(54)
+        TabEnviar.Text = ResourceStrings.Strings(55)
+        LabPanelEmail.Text = ResourceStrings.Strings(61)
         ' This caption is built from two resource strings joined by a lookup string. A translation
         ' has to fit into that sentence shape.
-        ActivateMassEmailOut_Label.Text = ResourceStrings.Strings(62) & StringLookup.GetString(1323642314) & ResourceStrings.Strings(243)
-        SelectAllAttachments_Button.Text = ResourceStrings.Strings(56)
-        ExportEmailerWizardToExcel_Button.Text = ResourceStrings.Strings(57)
-        ClearEmailerWizardAttachments_Button.Text = ResourceStrings.Strings(58)
-        AttachmentsFolder_TextBox.Text = ResourceStrings.Strings(63) & StringLookup.GetString(1323642314) & ResourceStrings.Strings(243)
-        ShowAttachment_Button.Text = ResourceStrings.Strings(134)
+        LabAssuntosEmail.Text = ResourceStrings.Strings(62) & StringLookup.GetString(1323642314) & ResourceStrings.Strings(243)
+        BotAdicAssunto.Text = ResourceStrings.Strings(56)
+        BotModifAssunto.Text = ResourceStrings.Strings(57)
+        BotRemovAssunto.Text = ResourceStrings.Strings(58)
+        LabMensagemEmail.Text = ResourceStrings.Strings(63) & StringLookup.GetString(1323642314) & ResourceStrings.Strings(243)
+        BotGuardarFichCorpoEmail.Text = ResourceStrings.Strings(134)
         ' A lookup string inside the resource text is replaced with another before display. The
         ' same replacement is applied to every caption that uses it below.
-        InfoLabel.Text = ResourceStrings.Strings(323).Replace(StringLookup.GetString(1323643066), StringLookup.GetString(1323643060))
-        AttachFilesManually_Button.Text = ResourceStrings.Strings(64)
-        AttachmentWizardRemove_Button.Text = ResourceStrings.Strings(65)
-        ClearSendToEmailList_Button.Text = ResourceStrings.Strings(66)
-        SelectAllEmailList_Button.Text = ResourceStrings.Strings(67)
+        BotMensagemEmailEditar.Text = ResourceStrings.Strings(323).Replace(StringLookup.GetString(1323643066), StringLookup.GetString(1323643060))
+        BotAbrirFichCorpoEmail.Text = ResourceStrings.Strings(64)
+        CheckPlainTextVersion.Text = ResourceStrings.Strings(65)
+        LabPanelHeadSettings.Text = ResourceStrings.Strings(66)
+        LabPrioridade.Text = ResourceStrings.Strings(67)
         ' Clearing first keeps a second run from doubling the entries. It also drops the current
         ' selection, so the position of each added item is what decides its meaning, not its text.
-        PickAllowedSmtpServers_ComboBox.Items.Clear()
-        PickAllowedSmtpServers_ComboBox.Items.Add(ResourceStrings.Strings(68))
-        PickAllowedSmtpServers_ComboBox.Items.Add(ResourceStrings.Strings(69))
-        PickAllowedSmtpServers_ComboBox.Items.Add(ResourceStrings.Strings(70))
-        PickAllowedSmtpServers_CheckBox.Text = ResourceStrings.Strings(71)
-        PickScheduleType_ComboBox.Items.Clear()
-        PickScheduleType_ComboBox.Items.Add(ResourceStrings.Strings(72))
-        PickScheduleType_ComboBox.Items.Add(ResourceStrings.Strings(73))
-        PickScheduleType_ComboBox.Items.Add(ResourceStrings.Strings(74))
-        PickScheduleType_ComboBox.Items.Add(ResourceStrings.Strings(75))
-        IgnoreUnsubscribe_CheckBox.Text = ResourceStrings.Strings(76)
-        OptionCheckBox5.Text = ResourceStrings.Strings(341)
-        CustomizeTemplate_Button.Text = ResourceStrings.Strings(77)
-        RandomizeTemplate_Button.Text = ResourceStrings.Strings(78)
-        SaveTemplateColumn_Label.Text = ResourceStrings.Strings(79)
-        SaveTemplateColumn_TextBox.Text = ResourceStrings.Strings(80)
-        ContinueButton.Text = ResourceStrings.Strings(56)
-        BackButton.Text = ResourceStrings.Strings(58)
-        CancelButton.Text = ResourceStrings.Strings(81)
-        SelectAllTools_Button.Text = ResourceStrings.Strings(57)
-        CancelButton2.Text = ResourceStrings.Strings(56)
-        ClearToolsList_Button.Text = ResourceStrings.Strings(58)
-        ClearToolsListSelection_Button.Text = ResourceStrings.Strings(82)
-        ToolsListName_TextBox.Text = ResourceStrings.Strings(59)
-        SelectAllToolsList_Button.Text = ResourceStrings.Strings(83)
-        SendToClearFromBody_Button.Text = ResourceStrings.Strings(84)
-        SendToPickFromBody_Button.Text = ResourceStrings.Strings(85).Replace(StringLookup.GetString(1323643066), StringLookup.GetString(1323643060))
-        OptionCheckBox3.Text = ResourceStrings.Strings(314)
-        RandomizeEmailer_Button.Text = ResourceStrings.Strings(86)
-        ClearEmailer_Button.Text = ResourceStrings.Strings(87)
-        SendMassEmail_Button.Text = ResourceStrings.Strings(177)
-        ShowSendToPanel_Button.Text = ResourceStrings.Strings(88)
-        ShowEmailBuilderPanel_Button.Text = ResourceStrings.Strings(89)
-        ShowAttachmentsPanel_Button.Text = ResourceStrings.Strings(90)
-        ShowExtractDataPanel_Button.Text = ResourceStrings.Strings(91)
-        ShowAllowedSmtpServersPanel_Button.Text = ResourceStrings.Strings(92)
-        ShowSchedulePanel_Button.Text = ResourceStrings.Strings(93)
-        ActionButton4.Text = ResourceStrings.Strings(310)
-        ActionButton5.Text = ResourceStrings.Strings(315)
-        AttachmentWizardLoad_Button.Text = ResourceStrings.Strings(94)
-        EmailFormTips_Button.Text = ResourceStrings.Strings(95).Replace(StringLookup.GetString(1323643066), StringLookup.GetString(1323643060))
-        URLAdvancedOptions_Label.Text = ResourceStrings.Strings(96).Replace(StringLookup.GetString(1323643066), StringLookup.GetString(1323643060))
-        URLAdvanced_Label.Text = ResourceStrings.Strings(97)
-        WebsiteCodeText_Label.Text = ResourceStrings.Strings(98)
-        WebsiteCodeColumn_Label.Text = ResourceStrings.Strings(99)
+        ComboPrioridade.Items.Clear()
+        ComboPrioridade.Items.Add(ResourceStrings.Strings(68))
+        ComboPrioridade.Items.Add(ResourceStrings.Strings(69))
+        ComboPrioridade.Items.Add(ResourceStrings.Strings(70))
+        LabPrivacidade.Text = ResourceStrings.Strings(71)
+        ComboPrivacidade.Items.Clear()
+        ComboPrivacidade.Items.Add(ResourceStrings.Strings(72))
+        ComboPrivacidade.Items.Add(ResourceStrings.Strings(73))
+        ComboPrivacidade.Items.Add(ResourceStrings.Strings(74))
+        ComboPrivacidade.Items.Add(ResourceStrings.Strings(75))
+        CheckHTMLEmail.Text = ResourceStrings.Strings(76)
+        BFBotSeleccionarTudo.Text = ResourceStrings.Strings(341)
+        CheckPedirReciboLeitura.Text = ResourceStrings.Strings(77)
+        CheckPedirReciboEntrega.Text = ResourceStrings.Strings(78)
+        LabCamposExtraHeader.Text = ResourceStrings.Strings(79)
+        LabPanelVarsSub.Text = ResourceStrings.Strings(80)
+        BotAdicAnexos.Text = ResourceStrings.Strings(56)
+        BotRemovAnexos.Text = ResourceStrings.Strings(58)
+        LabPanelAnexos.Text = ResourceStrings.Strings(81)
+        BotParaModifEmail.Text = ResourceStrings.Strings(57)
+        BotParaAdicEmail.Text = ResourceStrings.Strings(56)
+        BotParaRemovEmail.Text = ResourceStrings.Strings(58)
+        LabPanelDePara.Text = ResourceStrings.Strings(82)
+        LabDestinProcurar.Text = ResourceStrings.Strings(59)
+        BotParaAbrirLista.Text = ResourceStrings.Strings(83)
+        BotParaGuardarLista.Text = ResourceStrings.Strings(84)
+        BotParaBaralharEmails.Text = ResourceStrings.Strings(85).Replace(StringLookup.GetString(1323643066), StringLookup.GetString(1323643060))
+        BotParaRemovEmailsMemoria.Text = ResourceStrings.Strings(314)
+        BotParaAdicEmailsMemoria.Text = ResourceStrings.Strings(86)
+        LabParaOrdemEnvio.Text = ResourceStrings.Strings(87)
+        LabAlertaVarsReservadas.Text = ResourceStrings.Strings(177)
+        RadioParaEnviarATodos.Text = ResourceStrings.Strings(88)
+        RadioParaEnviarASeleccionados.Text = ResourceStrings.Strings(89)
+        CheckPanelEnviarCC.Text = ResourceStrings.Strings(90)
+        LabPanelEnviarCC.Text = ResourceStrings.Strings(91)
+        LabEnviarCCEmails.Text = ResourceStrings.Strings(92)
+        CheckEnviarCCEmailsBCC.Text = ResourceStrings.Strings(93)
+        BotPreverEnvio.Text = ResourceStrings.Strings(310)
+        BotPreverSeguinte.Text = ResourceStrings.Strings(315)
+        CheckPanelBccBulking.Text = ResourceStrings.Strings(94)
+        LabPanelBccBulking.Text = ResourceStrings.Strings(95).Replace(StringLookup.GetString(1323643066), StringLookup.GetString(1323643060))
+        LabBCCBulking.Text = ResourceStrings.Strings(96).Replace(StringLookup.GetString(1323643066), StringLookup.GetString(1323643060))
+        LabBCCBulkNumMaxEndEmail.Text = ResourceStrings.Strings(97)
+        LabBCCBulkNumMaxEndEmailDe.Text = ResourceStrings.Strings(98)
+        LabBCCBulkNumMaxEndEmailAte.Text = ResourceStrings.Strings(99)
         Call SetSQLtips()
-        DeleteGroupPick_Button.Text = ResourceStrings.Strings(102)
-        DeleteGroup_Button.Text = ResourceStrings.Strings(103)
-        CreateNewGroup_Button.Text = ResourceStrings.Strings(104)
-        AddEmailersToGroup_Label.Text = ResourceStrings.Strings(105)
-        SaveGroup_Button.Text = ResourceStrings.Strings(106)
-        GroupNamePick_TextBox.Text = ResourceStrings.Strings(107)
-        GroupNameEdit_TextBox.Text = ResourceStrings.Strings(59)
-        CancelEditedGroup_Button.Text = ResourceStrings.Strings(56)
-        SaveEditedGroup_Button.Text = ResourceStrings.Strings(57)
-        DeleteEditedGroup_Button.Text = ResourceStrings.Strings(58)
-        ClearGroupEditFields_Button.Text = ResourceStrings.Strings(83)
-        ClearGroupEditFields_Button2.Text = ResourceStrings.Strings(84)
-        GroupEditAddCode_Button.Text = ResourceStrings.Strings(108)
-        GroupEditRemoveCode_Button.Text = ResourceStrings.Strings(109)
-        PickGroupEditWebsiteCodes_ComboBox.Items.Clear()
-        PickGroupEditWebsiteCodes_ComboBox.Items.Add(ResourceStrings.Strings(110))
-        PickGroupEditWebsiteCodes_ComboBox.Items.Add(ResourceStrings.Strings(111))
-        ActionButton2.Text = ResourceStrings.Strings(288)
-        ActionButton3.Text = ResourceStrings.Strings(291)
-        OptionCheckBox1.Text = ResourceStrings.Strings(292)
-        OptionCheckBox2.Text = ResourceStrings.Strings(293)
-        UseOtherRelationTab_CheckBox.Text = ResourceStrings.Strings(112)
-        RelationTab_Label.Text = ResourceStrings.Strings(113)
-        RelationWebsiteCodeText_Label.Text = ResourceStrings.Strings(98)
-        RelationWebsiteCodeColumn_Label.Text = ResourceStrings.Strings(99)
+        CheckBCCBulkMostrarBCCHeaders.Text = ResourceStrings.Strings(102)
+        CheckBCCBulkJuntarMesmoServ.Text = ResourceStrings.Strings(103)
+        CheckPreverEnvioComBoldVars.Text = ResourceStrings.Strings(104)
+        CheckPreverEnvioVerOpcoes.Text = ResourceStrings.Strings(105)
+        BarraDeEstadoTexto.Text = ResourceStrings.Strings(106)
+        LabPanelRemetentes.Text = ResourceStrings.Strings(107)
+        LabRemetProcurar.Text = ResourceStrings.Strings(59)
+        BotAdicRemetente.Text = ResourceStrings.Strings(56)
+        BotModifRemetente.Text = ResourceStrings.Strings(57)
+        BotApagarRemetente.Text = ResourceStrings.Strings(58)
+        BotAbrirListaRemet.Text = ResourceStrings.Strings(83)
+        BotGuardarListaRemet.Text = ResourceStrings.Strings(84)
+        RadioRemetUsarSelec.Text = ResourceStrings.Strings(108)
+        RadioRemetUsarTodos.Text = ResourceStrings.Strings(109)
+        ComboRemetUsoAleatorio.Items.Clear()
+        ComboRemetUsoAleatorio.Items.Add(ResourceStrings.Strings(110))
+        ComboRemetUsoAleatorio.Items.Add(ResourceStrings.Strings(111))
+        BotParaRetirarNomesDosEmails.Text = ResourceStrings.Strings(288)
+        BotParaRetirarNumerosDosNomes.Text = ResourceStrings.Strings(291)
+        CheckParaCriarNomesSemNumeros.Text = ResourceStrings.Strings(292)
+        CheckParaPorUserQdSemNome.Text = ResourceStrings.Strings(293)
+        LabPanelOpEnvio.Text = ResourceStrings.Strings(112)
+        LabOpEnvIntTempo.Text = ResourceStrings.Strings(113)
+        LabOpEnvIntTempoDe.Text = ResourceStrings.Strings(98)
+        LabOpEnvIntTempoAte.Text = ResourceStrings.Strings(99)
 
         SetEmailDistnoteTAB()
-        CreateTriggers_Button.Text = ResourceStrings.Strings(119)
-        DatabaseDatatableResults_Button.Text = ResourceStrings.Strings(120)
-        OptionCheckBox4.Text = ResourceStrings.Strings(324)
-        DeleteDatabaseDatatableTable_Button.Text = ResourceStrings.Strings(188)
-        ExtractToDatatable_ComboBox.Text = ResourceStrings.Strings(122)
-        ScanForSerialAutofill_Button.Text = ResourceStrings.Strings(123)
-        ScanForMaxMin_Button.Text = ResourceStrings.Strings(124)
-        DeleteColumnData_Button.Text = ResourceStrings.Strings(125)
-        GetFieldLengths_Button.Text = ResourceStrings.Strings(126)
-        ExtractFilePathsColumn_Label.Text = ResourceStrings.Strings(127)
-        ExtractColumnsMax_Label.Text = ResourceStrings.Strings(128)
-        ExtractColumnsMin_Label.Text = ResourceStrings.Strings(129)
-        ExtractColumnsIncrement_Label.Text = ResourceStrings.Strings(130)
-        FileNameFilter_Label.Text = ResourceStrings.Strings(131)
-        ResultsNumber_Label.Text = ResourceStrings.Strings(132)
-        ShowExtractResults_Button.Text = ResourceStrings.Strings(133)
-        DisplayResultsAs_Button.Text = ResourceStrings.Strings(134)
-        TakeActionOnResults_Label.Text = ResourceStrings.Strings(135)
-        DownloadFromFTP_Button.Text = ResourceStrings.Strings(15)
-        UploadToFTP_Button.Text = ResourceStrings.Strings(16)
-        DownloadConfigurations_Button.Text = ResourceStrings.Strings(17)
-        UploadConfigurations_Button.Text = ResourceStrings.Strings(18)
-        EditConfigurations_Button.Text = ResourceStrings.Strings(19)
-        DownloadScripts_Button.Text = ResourceStrings.Strings(20)
-        EditScripts_Button.Text = ResourceStrings.Strings(21)
+        LabPanelControlo.Text = ResourceStrings.Strings(119)
+        BotPainelContEnviar.Text = ResourceStrings.Strings(120)
+        BotPainelContPausar.Text = ResourceStrings.Strings(324)
+        BotPainelContParar.Text = ResourceStrings.Strings(188)
+        LabPanelEstatisticas.Text = ResourceStrings.Strings(122)
+        LabEstatEndProcessados.Text = ResourceStrings.Strings(123)
+        LabEstatEndAProcessar.Text = ResourceStrings.Strings(124)
+        LabEstatEmailsEnviados.Text = ResourceStrings.Strings(125)
+        LabEstatEnvFalha.Text = ResourceStrings.Strings(126)
+        LabEstatTempoDecor.Text = ResourceStrings.Strings(127)
+        LabEstatTempoRest.Text = ResourceStrings.Strings(128)
+        LabPanelRelatorio.Text = ResourceStrings.Strings(129)
+        BotEditarRelatorio.Text = ResourceStrings.Strings(130)
+        BotGuardarRelatorio.Text = ResourceStrings.Strings(131)
+        LabPanelGraficos.Text = ResourceStrings.Strings(132)
+        BotGravarGraficoLinhas.Text = ResourceStrings.Strings(133)
+        BotGravarGraficoQueijo.Text = ResourceStrings.Strings(134)
+        TrackBar.Text = ResourceStrings.Strings(135)
+        CheckTipoValMax.Text = ResourceStrings.Strings(15)
+        CheckTipoValMin.Text = ResourceStrings.Strings(16)
+        CheckTipoValMed.Text = ResourceStrings.Strings(17)
+        CheckTipoValUlt.Text = ResourceStrings.Strings(18)
+        CheckAutoActGraficoLinhas.Text = ResourceStrings.Strings(19)
+        CheckPontosGraficoLinhas.Text = ResourceStrings.Strings(20)
+        CheckAutoActGraficoQueijo.Text = ResourceStrings.Strings(21)
 
         ' The dialogs reached through AppHost.Forms are relabelled in this same pass, not by their
         ' own code.
@@ -237,7 +237,7 @@ Partial Friend NotInheritable Class MainForm
         AppHost.Forms.WebsitesForm.Cancel_Button.Text = ResourceStrings.Strings(60)
 
         Dim j As System.Windows.Forms.ListViewItem
-        With SendToPickGroups_ListView
+        With TabelaAssuntosEmail
             ' Each header block checks the column count first. If this runs before
             ' ConfigureListViews has added the columns, the headers are skipped instead of raising
             ' an error.
@@ -246,14 +246,14 @@ Partial Friend NotInheritable Class MainForm
             End If
         End With
 
-        With SendToList_ListView
+        With TabelaEmailsPara
             If .Columns.Count > 1 Then
                 .Columns(0).Text = ResourceStrings.Strings(164)
                 .Columns(1).Text = ResourceStrings.Strings(165)
             End If
         End With
 
-        With LinkToEmailer_ListView
+        With TabelaVarSubst
             If .Columns.Count > 2 Then
                 .Columns(0).Text = ResourceStrings.Strings(152)
                 .Columns(1).Text = ResourceStrings.Strings(153)
@@ -261,14 +261,14 @@ Partial Friend NotInheritable Class MainForm
             End If
         End With
 
-        With CustomizeEmailerTool_ListView
+        With TabelaAnexos
             If .Columns.Count > 1 Then
                 .Columns(0).Text = ResourceStrings.Strings(147)
                 .Columns(1).Text = ResourceStrings.Strings(146)
             End If
         End With
 
-        With SchedulersList_ListView
+        With TabelaRemetentes
             If .Columns.Count > 3 Then
                 .Columns(0).Text = ResourceStrings.Strings(138)
                 .Columns(1).Text = ResourceStrings.Strings(140)
@@ -284,12 +284,12 @@ Partial Friend NotInheritable Class MainForm
 
         ' BeginUpdate and SuspendLayout hold repainting until the loop ends, so only the final
         ' texts are drawn.
-        With LinkToEmailer_ListView
+        With TabelaVarSubst
             .BeginUpdate()
             .SuspendLayout()
 
             Dim myString As String
-            For Each j In LinkToEmailer_ListView.Items
+            For Each j In TabelaVarSubst.Items
                 With j
                     ' The item text is passed through EnsureDelimiters before it is used as the
                     ' key. Items with no entry in NameRecords keep whatever text their second
@@ -315,19 +315,19 @@ Partial Friend NotInheritable Class MainForm
             .ResumeLayout()
         End With
 
-        MenuItem18.Text = ResourceStrings.Strings(359)
-        MenuItem23.Text = ResourceStrings.Strings(360)
-        MenuItem24.Text = ResourceStrings.Strings(361)
-        MenuItem27.Text = ResourceStrings.Strings(362)
-        MenuItem25.Text = ResourceStrings.Strings(363)
-        MenuItem17.Text = ResourceStrings.Strings(364)
-        MenuItem19.Text = ResourceStrings.Strings(365)
-        MenuItem24.Text = ResourceStrings.Strings(366)
-        MenuItem26.Text = ResourceStrings.Strings(367)
-        MenuItem21.Text = ResourceStrings.Strings(368)
-        CommandSet1.Text = ResourceStrings.Strings(22)
-        MenuItem15.Text = ResourceStrings.Strings(369)
-        MenuItem16.Text = ResourceStrings.Strings(370)
+        MenuTabelasAdicionar.Text = ResourceStrings.Strings(359)
+        MenuTabelasModificar.Text = ResourceStrings.Strings(360)
+        MenuTabelasEditar.Text = ResourceStrings.Strings(361)
+        MenuTabelasRemover.Text = ResourceStrings.Strings(362)
+        MenuTabelasEliminar.Text = ResourceStrings.Strings(363)
+        MenuTabelasCopiar.Text = ResourceStrings.Strings(364)
+        MenuTabelasColar.Text = ResourceStrings.Strings(365)
+        MenuTabelasSeleccionarTudo.Text = ResourceStrings.Strings(366)
+        MenuTabelasLocalizar.Text = ResourceStrings.Strings(367)
+        MenuTabelasBaralhar.Text = ResourceStrings.Strings(368)
+        MenuNotifyLabel.Text = ResourceStrings.Strings(22)
+        MenuNotifyRestaurar.Text = ResourceStrings.Strings(369)
+        MenuNotifySair.Text = ResourceStrings.Strings(370)
 
         SetEmailDistnoteTAB()
         SetWebsiteComboBoxes()
@@ -353,7 +353,7 @@ Partial Friend NotInheritable Class MainForm
     ''' </summary>
     Private Sub RenderHistogram()
         On Error Resume Next
-        Dim myChart As New ChartRenderer(Histogram_PictureBox.Width, Histogram_PictureBox.Height)
+        Dim myChart As New ChartRenderer(BoxGraficoLinhas.Width, BoxGraficoLinhas.Height)
         ' ToArray copies the values, so later changes to the lists show only after the next
         ' render.
         myChart.SetValues(_valueHistory.ToArray)
@@ -362,7 +362,7 @@ Partial Friend NotInheritable Class MainForm
         myChart.SetRightMargin(20)
         myChart.SetBottomMargin(40)
         myChart.SetTopMargin(45)
-        myChart.SetShowPoints(DownloadScripts_Button.Checked)
+        myChart.SetShowPoints(CheckPontosGraficoLinhas.Checked)
         myChart.SetTickLength(7)
         myChart.SetShowZeroLine(False)
         myChart.SetAxisFont(New Font(StringLookup.GetString(1323641224), 7.0F, FontStyle.Regular))
@@ -387,15 +387,15 @@ Partial Friend NotInheritable Class MainForm
         ' The first checked button of the first three sets the mode. If none of them is checked,
         ' the fourth button is forced on and mode 4 is used, so one mode button always ends up
         ' checked.
-        If DownloadFromFTP_Button.Checked Then
+        If CheckTipoValMax.Checked Then
             myChart.SetAggregationMode(1)
-        ElseIf UploadToFTP_Button.Checked Then
+        ElseIf CheckTipoValMin.Checked Then
             myChart.SetAggregationMode(2)
-        ElseIf DownloadConfigurations_Button.Checked Then
+        ElseIf CheckTipoValMed.Checked Then
             myChart.SetAggregationMode(3)
         Else
-            If Not UploadConfigurations_Button.Checked Then
-                UploadConfigurations_Button.Checked = True
+            If Not CheckTipoValUlt.Checked Then
+                CheckTipoValUlt.Checked = True
             End If
             myChart.SetAggregationMode(4)
         End If
@@ -403,35 +403,35 @@ Partial Friend NotInheritable Class MainForm
         myChart.ComputeLayout()
         ' Read after ComputeLayout, and this order is kept here.
         _queueIndex = myChart.GetLabelCount()
-        Histogram_PictureBox.Image = myChart.GetBitmap()
+        BoxGraficoLinhas.Image = myChart.GetBitmap()
         ' Count - 1 >= _queueIndex is the same as Count > _queueIndex. With 10 labels, 10 values
         ' disable the mode buttons and 11 enable them. Each setter runs only when the state
         ' actually changes.
         If _valueHistory.Count - 1 >= _queueIndex Then
-            If Not DownloadFromFTP_Button.Enabled Then
-                DownloadFromFTP_Button.Enabled = True
+            If Not CheckTipoValMax.Enabled Then
+                CheckTipoValMax.Enabled = True
             End If
-            If Not DownloadConfigurations_Button.Enabled Then
-                DownloadConfigurations_Button.Enabled = True
+            If Not CheckTipoValMed.Enabled Then
+                CheckTipoValMed.Enabled = True
             End If
-            If Not UploadToFTP_Button.Enabled Then
-                UploadToFTP_Button.Enabled = True
+            If Not CheckTipoValMin.Enabled Then
+                CheckTipoValMin.Enabled = True
             End If
-            If Not UploadConfigurations_Button.Enabled Then
-                UploadConfigurations_Button.Enabled = True
+            If Not CheckTipoValUlt.Enabled Then
+                CheckTipoValUlt.Enabled = True
             End If
         Else
-            If DownloadFromFTP_Button.Enabled Then
-                DownloadFromFTP_Button.Enabled = False
+            If CheckTipoValMax.Enabled Then
+                CheckTipoValMax.Enabled = False
             End If
-            If DownloadConfigurations_Button.Enabled Then
-                DownloadConfigurations_Button.Enabled = False
+            If CheckTipoValMed.Enabled Then
+                CheckTipoValMed.Enabled = False
             End If
-            If UploadToFTP_Button.Enabled Then
-                UploadToFTP_Button.Enabled = False
+            If CheckTipoValMin.Enabled Then
+                CheckTipoValMin.Enabled = False
             End If
-            If UploadConfigurations_Button.Enabled Then
-                UploadConfigurations_Button.Enabled = False
+            If CheckTipoValUlt.Enabled Then
+                CheckTipoValUlt.Enabled = False
             End If
         End If
     End Sub
@@ -447,8 +447,8 @@ Partial Friend NotInheritable Class MainForm
     Private Sub InitializeChart()
         On Error Resume Next
         Dim Graphics As Drawing.Graphics
-        Graphics = ChartListBox.CreateGraphics
-        _backupSettings = New ChartPainter(ChartListBox.Width, ChartListBox.Height)
+        Graphics = BoxGraficoQueijo.CreateGraphics
+        _backupSettings = New ChartPainter(BoxGraficoQueijo.Width, BoxGraficoQueijo.Height)
 
         ' Margins and legend positions are fixed pixel values. They do not scale with the size of
         ' ChartListBox.
@@ -474,7 +474,7 @@ Partial Friend NotInheritable Class MainForm
         Dim mybrushes() As Brush = {Brushes.White, Brushes.Yellow, Brushes.Black}
         _backupSettings.SetPieBrushes(mybrushes)
         _backupSettings.Render()
-        ChartListBox.Image = _backupSettings.GetCanvas()
+        BoxGraficoQueijo.Image = _backupSettings.GetCanvas()
 
     End Sub
 
@@ -487,7 +487,7 @@ Partial Friend NotInheritable Class MainForm
 
         _backupSettings.SetSliceValues(GetDataValues())
         _backupSettings.DrawPieSlices()
-        ChartListBox.Image = _backupSettings.GetCanvas()
+        BoxGraficoQueijo.Image = _backupSettings.GetCanvas()
     End Sub
 
     ''' <summary>
@@ -495,7 +495,7 @@ Partial Friend NotInheritable Class MainForm
     ''' columns. There is no error trap here: a sorter left as Nothing throws at its Order line.
     ''' </summary>
     Private Sub ConfigureListViews()
-        With SendToPickGroups_ListView
+        With TabelaAssuntosEmail
             .BeginUpdate()
             .AutoArrange = False
             .ListViewItemSorter = _nameSorter
@@ -514,7 +514,7 @@ Partial Friend NotInheritable Class MainForm
             .EndUpdate()
         End With
 
-        With SendToList_ListView
+        With TabelaEmailsPara
             .BeginUpdate()
             .AutoArrange = False
             .ListViewItemSorter = _barConfig
@@ -540,7 +540,7 @@ Partial Friend NotInheritable Class MainForm
             .EndUpdate()
         End With
 
-        With LinkToEmailer_ListView
+        With TabelaVarSubst
             .BeginUpdate()
             .AutoArrange = False
             .ListViewItemSorter = _exportConfig
@@ -568,7 +568,7 @@ Partial Friend NotInheritable Class MainForm
             .EndUpdate()
         End With
 
-        With CustomizeEmailerTool_ListView
+        With TabelaAnexos
             .BeginUpdate()
             .AutoArrange = False
             .ListViewItemSorter = _detailSorter
@@ -593,7 +593,7 @@ Partial Friend NotInheritable Class MainForm
             .EndUpdate()
         End With
 
-        With SchedulersList_ListView
+        With TabelaRemetentes
             .BeginUpdate()
             .AutoArrange = False
             .ListViewItemSorter = _quadSorter
