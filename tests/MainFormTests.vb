@@ -1,0 +1,183 @@
+Imports System.IO
+Imports System.Reflection
+
+Public Class MainFormTests
+    Implements IDisposable
+
+    ''' <summary>
+    ''' A fresh main window (the program's own instance, which FocusManager and ChangeWatcher
+    ''' reach), given its chart data before it loads, then shown.
+    ''' </summary>
+    Private Shared Function LoadedWindow(ByVal valueCount As Integer, ParamArray slices() As Double) As MainForm
+        AppHost.Forms.MainForm = Nothing
+        Dim window As MainForm = AppHost.Forms.MainForm
+        For i As Integer = 1 To valueCount
+            window.GetValues().Add((i * 37) Mod 101)
+            window.GetLabels().Add(i.ToString())
+        Next
+        slices.CopyTo(window.GetDataValues(), 0)
+        window.Show()
+        window.Activate()
+        Application.DoEvents()
+        Return window
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        AppHost.Forms.MainForm = Nothing
+    End Sub
+
+    Private Shared Function Png(ByVal image As Image) As Byte()
+        Using stream As New MemoryStream()
+            image.Save(stream, Imaging.ImageFormat.Png)
+            Return stream.ToArray()
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub LoadCaptionsTheWindowAndItsListsAndDrawsBothCharts()
+        Dim window As MainForm = LoadedWindow(200, 50, 30, 20)
+        Assert.Equal("Emailer", window.Text)
+        Assert.Equal("File", window.FichToolStripMenuItem.Text)
+        Assert.Equal("Check for updates", window.BFBotCheckUpdates.Text)
+        Assert.Equal("Sending options", window.LabPanelOpEnvio.Text)
+        Assert.Equal("Add", window.BotAdicVarSubst.Text)
+        Assert.Equal(New String() {"Normal", "Personal", "Private", "Confidential"}, window.ComboPrivacidade.Items.Cast(Of String)().ToArray())
+        Assert.Equal("Subjects", window.TabelaAssuntosEmail.Columns(0).Text)
+        Assert.Equal(New String() {"Address", "Name", "Server", "Reply address"}, window.TabelaRemetentes.Columns.Cast(Of ColumnHeader)().Select(Function(c) c.Text).ToArray())
+        Assert.Equal(New String() {"Address", "Name"}, window.TabelaEmailsPara.Columns.Cast(Of ColumnHeader)().Select(Function(c) c.Text).ToArray())
+        Assert.Equal(New String() {"Name", "Repetitions", "Value"}, window.TabelaVarSubst.Columns.Cast(Of ColumnHeader)().Select(Function(c) c.Text).ToArray())
+        Assert.Equal(2, window.TabelaAnexos.Columns.Count)
+        Assert.Equal(CInt((window.TabelaEmailsPara.Width - 4) * 0.6), window.TabelaEmailsPara.Columns(0).Width)
+
+        ' The four modes draw four different line charts from the values handed in.
+        Dim images As New List(Of String)
+        For Each mode As RadioButton In {window.CheckTipoValMax, window.CheckTipoValMin, window.CheckTipoValMed, window.CheckTipoValUlt}
+            mode.Checked = True
+            images.Add(Convert.ToBase64String(Png(window.BoxGraficoLinhas.Image)))
+        Next
+        Assert.Equal(4, images.Distinct().Count())
+
+        ' The pie: 50 % white from 0 to 180 degrees (below the centre), 30 % yellow, 20 % black.
+        Dim pie As Bitmap = CType(window.BoxGraficoQueijo.Image, Bitmap)
+        Assert.Equal(Color.White.ToArgb(), pie.GetPixel(129, 130).ToArgb())
+        Assert.Equal(Color.Yellow.ToArgb(), pie.GetPixel(50, 80).ToArgb())
+        Assert.Equal(Color.Black.ToArgb(), pie.GetPixel(200, 60).ToArgb())
+    End Sub
+
+    <Fact>
+    Public Sub ModeRadiosEnableOnlyWhenTheValuesOutnumberTheChartsSlots()
+        Dim window As MainForm = LoadedWindow(0)
+        ' Margins 40 and 20, tick 7, one point each 4 pixels: the slots that RenderHistogram's
+        ' chart holds.
+        Dim slots As Integer = (window.BoxGraficoLinhas.Width - 40 - 20 - 7 - 1) \ 4
+        Dim radios() As RadioButton = {window.CheckTipoValMax, window.CheckTipoValMin, window.CheckTipoValMed, window.CheckTipoValUlt}
+        For i As Integer = 1 To slots
+            window.GetValues().Add(i)
+            window.GetLabels().Add(i.ToString())
+        Next
+        window.CheckTipoValMin.Checked = True
+        Assert.All(radios, Sub(r) Assert.False(r.Enabled))
+        window.GetValues().Add(0)
+        window.GetLabels().Add("last")
+        window.CheckTipoValMax.Checked = True
+        Assert.All(radios, Sub(r) Assert.True(r.Enabled))
+    End Sub
+
+    Private Shared Function PrivateField(ByVal chart As ChartRenderer, ByVal name As String) As Object
+        Return GetType(ChartRenderer).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(chart)
+    End Function
+
+    <Theory>
+    <InlineData(1, New Double() {1, 5, 8, 9})>
+    <InlineData(2, New Double() {1, 2, 3, 4})>
+    <InlineData(3, New Double() {1, 3.5, 5.5, 6.5})>
+    <InlineData(4, New Double() {5, 8, 9, 7})>
+    Public Sub ChartRendererBucketsTheValuesByMode(ByVal mode As Integer, ByVal expected() As Double)
+        ' 41 pixels at 10 apart hold 4 points, so 8 values fall into the buckets [1] [2,3] [4,5]
+        ' [6,7]; the last mode takes the sample at which each bucket closes.
+        Dim chart As New ChartRenderer(41, 100)
+        chart.SetLeftMargin(0)
+        chart.SetRightMargin(0)
+        chart.SetTopMargin(0)
+        chart.SetBottomMargin(0)
+        chart.SetTickLength(0)
+        chart.SetMinSpacing(10)
+        chart.SetValues(New Double() {1, 5, 2, 8, 3, 9, 4, 7})
+        chart.SetCategories(New String() {"a", "b", "c", "d", "e", "f", "g", "h"})
+        chart.SetAggregationMode(mode)
+        chart.ComputeLayout()
+        Assert.Equal(4, chart.GetLabelCount())
+        ' The bucketed values come out scaled to the 100 pixel high plot.
+        Dim low As Double = expected.Min(), high As Double = expected.Max()
+        Dim drawn() As Double = CType(PrivateField(chart, "values"), Double())
+        Assert.Equal(expected.Select(Function(v) Math.Round((v - low) * 100 / (high - low), 6)).ToArray(), drawn.Select(Function(v) Math.Round(v, 6)).ToArray())
+        Assert.Equal(New String() {"b", "d", "f", "h"}, CType(PrivateField(chart, "categories"), String()))
+    End Sub
+
+    <Fact>
+    Public Sub FocusSetsTheEditCommandsByTheKindOfControl()
+        Dim window As MainForm = LoadedWindow(0)
+
+        ' The recipients list takes pastes; cut and zoom are for text only.
+        window.Tabs.SelectedTab = window.TabDePara
+        window.TabelaEmailsPara.Focus()
+        Application.DoEvents()
+        Assert.True(window.CopiarToolStripMenuItem.Enabled)
+        Assert.True(window.ColarToolStripMenuItem.Enabled)
+        Assert.True(window.MenuTabelasColar.Enabled)
+        Assert.False(window.CortarToolStripMenuItem.Enabled)
+        Assert.False(window.AumentarToolStripMenuItem.Enabled)
+        Assert.Equal("Edit the entry", window.BFBotEditar.Text)
+
+        ' Another list does not take pastes, and its context menu follows.
+        window.Tabs.SelectedTab = window.TabEmail
+        window.TabelaAssuntosEmail.Focus()
+        Application.DoEvents()
+        Assert.False(window.ColarToolStripMenuItem.Enabled)
+        Assert.False(window.MenuTabelasColar.Enabled)
+        Assert.True(window.ApagarToolStripMenuItem.Enabled)
+
+        ' A text box enables every command; its edit button needs text.
+        window.BoxCorpoEmail.Text = String.Empty
+        window.BoxCorpoEmail.Focus()
+        Application.DoEvents()
+        Assert.True(window.CortarToolStripMenuItem.Enabled)
+        Assert.True(window.BFBotAmpliar.Enabled)
+        Assert.False(window.BFBotEditar.Enabled)
+        Assert.Equal("Edit the text in the message editor", window.BFBotEditar.Text)
+        window.BoxCorpoEmail.Text = "Hello"
+        FocusManager.OnControlFocus(window.BoxCorpoEmail, EventArgs.Empty)
+        Assert.True(window.BFBotEditar.Enabled)
+
+        ' Nothing tracked in focus disables them all.
+        window.BotAdicVarSubst.Focus()
+        Application.DoEvents()
+        For Each command As ToolStripItem In {window.CopiarToolStripMenuItem, window.BFBotCopiar, window.ColarToolStripMenuItem, window.CortarToolStripMenuItem, window.BFBotApagar, window.BFBotSeleccionarTudo, window.LocalizarToolStripMenuItem, window.GuardarDocumentoToolStripMenuItem, window.DiminuirToolStripMenuItem, window.EditarDadosToolStripMenuItem}
+            Assert.False(command.Enabled, command.Name)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub AWatchedChangeRewritesTheVariablesRepetitionColumn()
+        Dim window As MainForm = LoadedWindow(0)
+        SharedState.NameRecords("|city|") = New NameRecord("city", String.Empty, NameRecord.Account.comRepeticoes)
+        window.TabelaVarSubst.Items.Add(New ListViewItem(New String() {"city", "?", "Porto"}))
+        FeatureFlags.DoubleTaskWinOpen = False
+        FeatureFlags.BoolConfirmDados = False
+        window.CheckSom.Checked = Not window.CheckSom.Checked
+        Assert.True(FeatureFlags.DoubleTaskWinOpen)
+        Assert.Equal("With repetitions", window.TabelaVarSubst.Items(0).SubItems(1).Text)
+
+        ' While the add-variable button has focus the first changes wait; after that they count.
+        window.TabelaVarSubst.Items(0).SubItems(1).Text = "?"
+        window.BotAdicVarSubst.Focus()
+        Application.DoEvents()
+        window.CheckSom.Checked = Not window.CheckSom.Checked
+        Assert.Equal("?", window.TabelaVarSubst.Items(0).SubItems(1).Text)
+        window.CheckHTMLEmail.Focus()
+        window.CheckSom.Checked = Not window.CheckSom.Checked
+        Assert.True(FeatureFlags.BoolConfirmDados)
+        Assert.Equal("With repetitions", window.TabelaVarSubst.Items(0).SubItems(1).Text)
+        SharedState.NameRecords.Remove("|city|")
+    End Sub
+End Class
