@@ -149,9 +149,26 @@ Public Class MainFormTests
         FocusManager.OnControlFocus(window.BoxCorpoEmail, EventArgs.Empty)
         Assert.True(window.BFBotEditar.Enabled)
 
+        ' The browser (placed here, as the layout does not place it): copy but no find; zooming in
+        ' stops at the upper limit, zooming out at the lower one.
+        window.Tabs.SelectedTab = window.TabPreverEmail
+        window.TabPreverEmail.Controls.Add(window.Navegador)
+        window.Navegador.Focus()
+        PositionState.LowerLimit = 0
+        PositionState.UpperLimit = 5
+        For Each position As Integer In {5, 0, 2}
+            PositionState.Position = position
+            FocusManager.OnControlFocus(window.Navegador, EventArgs.Empty)
+            Assert.True(window.BFBotCopiar.Enabled)
+            Assert.False(window.LocalizarToolStripMenuItem.Enabled)
+            Assert.Equal(position < 5, window.AumentarToolStripMenuItem.Enabled)
+            Assert.Equal(position > 0, window.BFBotReduzir.Enabled)
+        Next
+
         ' Nothing tracked in focus disables them all.
+        window.Tabs.SelectedTab = window.TabEmail
         window.BotAdicVarSubst.Focus()
-        Application.DoEvents()
+        FocusManager.OnControlFocus(window.BotAdicVarSubst, EventArgs.Empty)
         For Each command As ToolStripItem In {window.CopiarToolStripMenuItem, window.BFBotCopiar, window.ColarToolStripMenuItem, window.CortarToolStripMenuItem, window.BFBotApagar, window.BFBotSeleccionarTudo, window.LocalizarToolStripMenuItem, window.GuardarDocumentoToolStripMenuItem, window.DiminuirToolStripMenuItem, window.EditarDadosToolStripMenuItem}
             Assert.False(command.Enabled, command.Name)
         Next
