@@ -127,7 +127,7 @@ Public Class MainFormTests
         Assert.True(window.MenuTabelasColar.Enabled)
         Assert.False(window.CortarToolStripMenuItem.Enabled)
         Assert.False(window.AumentarToolStripMenuItem.Enabled)
-        Assert.Equal("Edit the entry", window.BFBotEditar.Text)
+        Assert.Equal("Edit entry", window.BFBotEditar.Text)
 
         ' Another list does not take pastes, and its context menu follows.
         window.Tabs.SelectedTab = window.TabEmail
@@ -144,7 +144,7 @@ Public Class MainFormTests
         Assert.True(window.CortarToolStripMenuItem.Enabled)
         Assert.True(window.BFBotAmpliar.Enabled)
         Assert.False(window.BFBotEditar.Enabled)
-        Assert.Equal("Edit the text in the message editor", window.BFBotEditar.Text)
+        Assert.Equal("Edit text", window.BFBotEditar.Text)
         window.BoxCorpoEmail.Text = "Hello"
         FocusManager.OnControlFocus(window.BoxCorpoEmail, EventArgs.Empty)
         Assert.True(window.BFBotEditar.Enabled)
