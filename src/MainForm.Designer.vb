@@ -814,6 +814,8 @@ Partial NotInheritable Class MainForm
         Me.PanelNavegador.Anchor = CType(15, System.Windows.Forms.AnchorStyles)
         Me.Navegador.Name = "Navegador"
         Me.Navegador.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.PanelNavegador.Controls.Add(Me.Navegador)
+        Me.TabPreverEmail.Controls.Add(Me.PanelNavegador)
         Me.BotPreverEnvio.Name = "BotPreverEnvio"
         Me.BotPreverEnvio.Location = New System.Drawing.Point(4, 4)
         Me.BotPreverEnvio.Size = New System.Drawing.Size(100, 24)
