@@ -21,9 +21,10 @@ Friend NotInheritable Class DocumentSearch
         AcceptButton = BotLocalizar
     End Sub
 
-    ''' <summary>The box whose text is searched.</summary>
+    ''' <summary>The box whose text is searched; it keeps showing its selection while the search has the focus.</summary>
     Friend Sub gj(ByVal target As TextBoxBase)
         _target = target
+        _target.HideSelection = False
     End Sub
 
     ''' <summary>The window the search belongs to: it closes with it.</summary>

@@ -21,6 +21,12 @@ Friend Class EditorBox
 
         If toChar > allText.Length Then toChar = allText.Length
 
+        ' Mono's printer Graphics, at the printer's resolution, draws text as if its units were
+        ' points rather than the hundredths of an inch that the margins are given in; its preview
+        ' draws on 96 dpi bitmaps and is right. Scaling by 72/100 puts the text where it was measured.
+        Dim state As Drawing2D.GraphicsState = e.Graphics.Save()
+        If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso e.Graphics.DpiX > 96 Then e.Graphics.ScaleTransform(0.72F, 0.72F)
+
         ' At least one line goes on each page, so a page shorter than a line still moves on.
         Do While position < toChar AndAlso (position = fromChar OrElse top + lineHeight <= area.Bottom)
             Dim lineEnd As Integer = allText.IndexOf(vbLf, position, toChar - position)
@@ -47,6 +53,7 @@ Friend Class EditorBox
             position = Math.Min(nextStart, toChar)
         Loop
 
+        e.Graphics.Restore(state)
         e.HasMorePages = position < toChar
         Return position
     End Function

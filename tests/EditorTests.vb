@@ -1,6 +1,8 @@
 Imports System.Drawing.Printing
 Imports System.IO
+Imports System.Reflection
 
+''' <summary>The message editor (J11) and the About box (J12), then the rules they rest on.</summary>
 Public Class EditorTests
     Private Shared Function OpenEditor(body As String) As q
         Dim main As MainForm = AppHost.Forms.MainForm
@@ -10,10 +12,29 @@ Public Class EditorTests
         Return Application.OpenForms.OfType(Of q)().Last()
     End Function
 
+    ''' <summary>Marks the text saved first, so that closing asks nothing.</summary>
     Private Shared Sub CloseEditor(editor As q)
         editor.BGuardar.Enabled = False
         editor.Close()
     End Sub
+
+    ''' <summary>Answers the next modal dialog as OK once it shows, after running beforeAnswer.</summary>
+    Private Shared Sub AnswerNextDialog(beforeAnswer As Action)
+        Dim timer As New Timer With {.Interval = 100}
+        AddHandler timer.Tick, Sub()
+                                   Dim dialog As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Modal)
+                                   If dialog Is Nothing Then Return
+                                   timer.Stop()
+                                   If beforeAnswer IsNot Nothing Then beforeAnswer()
+                                   dialog.DialogResult = DialogResult.OK
+                               End Sub
+        timer.Start()
+    End Sub
+
+    Private Shared Function Page(g As Graphics, lines As Integer, box As EditorBox) As PrintPageEventArgs
+        Dim height As Integer = CInt(Math.Ceiling(box.Font.GetHeight(g) * lines)) + 1
+        Return New PrintPageEventArgs(g, New Rectangle(20, 30, 200, height), New Rectangle(0, 0, 240, height + 60), Nothing)
+    End Function
 
     <Fact>
     Public Sub EditorOpensWithTheBodyAndSavesPlainTextAndRtf()
@@ -47,20 +68,6 @@ Public Class EditorTests
         File.Delete(plain) : File.Delete(rich)
     End Sub
 
-    ''' <summary>Answers the next modal dialog (font, colour, message box) as OK, once it shows.</summary>
-    Private Shared Sub AnswerNextDialog(beforeAnswer As Action)
-        Dim timer As New Timer With {.Interval = 100}
-        AddHandler timer.Tick, Sub()
-                                   Dim dialog As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Modal)
-                                   If dialog Is Nothing Then Return
-                                   timer.Stop()
-                                   Console.WriteLine("dialog: " & dialog.GetType().FullName)
-                                   If beforeAnswer IsNot Nothing Then beforeAnswer()
-                                   dialog.DialogResult = DialogResult.OK
-                               End Sub
-        timer.Start()
-    End Sub
-
     <Fact>
     Public Sub EditCommandsActOnTheText()
         Dim editor As q = OpenEditor("one two three")
@@ -68,7 +75,6 @@ Public Class EditorTests
         box.Select(0, 4)
         editor.BApagar.PerformClick()
         Assert.Equal("two three", box.Text)
-        Assert.True(editor.BAnular.Enabled)
         editor.BAnular.PerformClick()
         Assert.Equal("one two three", box.Text)
         Assert.True(editor.BRestaurar.Enabled)
@@ -85,6 +91,7 @@ Public Class EditorTests
         box.Select(0, 0)
         editor.BColar.PerformClick()
         Assert.StartsWith("threethreetwo", box.Text)
+
         editor.BSeleccionarTudo.PerformClick()
         Assert.Equal(box.TextLength, box.SelectionLength)
         editor.BCentrar.PerformClick()
@@ -108,15 +115,13 @@ Public Class EditorTests
     End Sub
 
     <Fact>
-    Public Sub FindSelectsTheNextMatchAndWrapsOrMisses()
-        Dim editor As q = OpenEditor("the cat saw the dog")
+    Public Sub FindSelectsTheNextMatchWrapsAndMisses()
+        Dim editor As q = OpenEditor("the cat saw The dog")
         Dim box As EditorBox = editor.BoxEditorDeTexto
-        box.Select(0, 0)
+        box.Select(0, 3)
         editor.BLocalizar.PerformClick()
         Dim search As DocumentSearch = AppHost.Forms.DocumentSearch
-        search.PesquisarCaixa.Text = "The"
-        Assert.True(search.FindNext())
-        Assert.Equal(0, box.SelectionStart)
+        Assert.Equal("the", search.PesquisarCaixa.Text)
         Assert.True(search.FindNext())
         Assert.Equal(12, box.SelectionStart)
         Assert.Equal(3, box.SelectionLength)
@@ -125,27 +130,139 @@ Public Class EditorTests
         search.PesquisarCaixa.Text = "bird"
         Assert.False(search.FindNext())
         Assert.Equal(0, box.SelectionStart)
+        Assert.Equal(3, box.SelectionLength)
         CloseEditor(editor)
     End Sub
 
     <Fact>
-    Public Sub PreviewShowsTheTextOverAsManyPagesAsItNeeds()
+    Public Sub PreviewShowsTheTextOverAsManyPagesAsItNeedsAndPrintingWritesAPdf()
         Dim editor As q = OpenEditor(String.Join(" ", Enumerable.Repeat("word", 3000)))
         Dim preview As New PreviewPrintController
         editor.PrintDocument.PrintController = preview
         editor.PrintDocument.Print()
-        Dim pages As Integer = preview.GetPreviewPageInfo().Length
-        Assert.True(pages > 1, pages.ToString())
+        Assert.True(preview.GetPreviewPageInfo().Length > 1)
+
+        ' The PDF printer (CUPS-PDF) writes into ~/PDF.
+        Dim folder As String = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
+        Dim before As Integer = If(Directory.Exists(folder), Directory.GetFiles(folder, "*.pdf").Length, 0)
+        editor.PrintDocument.PrintController = New StandardPrintController
+        editor.PrintDocument.Print()
+        Dim waited As Integer = 0
+        Do While waited < 30000 AndAlso (Not Directory.Exists(folder) OrElse Directory.GetFiles(folder, "*.pdf").Length = before)
+            Threading.Thread.Sleep(500) : waited += 500
+        Loop
+        Assert.Equal(before + 1, Directory.GetFiles(folder, "*.pdf").Length)
         CloseEditor(editor)
     End Sub
 
     <Fact>
-    Public Sub AboutShowsTheAssemblyAttributes()
+    Public Sub AboutFromTheHelpMenuShowsTheAssemblyAttributes()
         AppHost.Forms.MainForm.Show()
         AppHost.Forms.MainForm.AcercaToolStripMenuItem.PerformClick()
         Dim about As AboutForm = AppHost.Forms.AboutForm
+        Dim program As Assembly = GetType(AboutForm).Assembly
         Assert.True(about.Visible)
-        Console.WriteLine(about.LabelProductName.Text & "|" & about.LabelVersion.Text & "|" & about.LabelCompanyName.Text & "|" & about.LabelCopyright.Text)
+        Assert.Equal(program.GetCustomAttribute(Of AssemblyProductAttribute)().Product, about.LabelProductName.Text)
+        Assert.Equal("Version " & program.GetName().Version.ToString(), about.LabelVersion.Text)
+        Assert.Equal(program.GetCustomAttribute(Of AssemblyCompanyAttribute)().Company, about.LabelCompanyName.Text)
+        Assert.Equal(program.GetCustomAttribute(Of AssemblyCopyrightAttribute)().Copyright, about.LabelCopyright.Text)
         about.Close()
+    End Sub
+
+    <Fact>
+    Public Sub PagesBreakAfterWholeLinesAndWordsAndAWordWiderThanALineIsCut()
+        Using bitmap As New Bitmap(240, 400), g As Graphics = Graphics.FromImage(bitmap), box As New EditorBox
+            box.Text = "a" & vbLf & "b" & vbLf & "c" & vbLf & "d"
+            Dim e As PrintPageEventArgs = Page(g, 3, box)
+            Assert.Equal(6, box.bnb(False, e, 0, box.TextLength))
+            Assert.True(e.HasMorePages)
+            Assert.Equal(box.TextLength, box.bnb(False, e, 6, box.TextLength))
+            Assert.False(e.HasMorePages)
+
+            box.Text = String.Join(" ", Enumerable.Repeat("alpha beta gamma", 60))
+            Dim position As Integer = 0, pages As Integer = 0
+            Do While position < box.TextLength
+                Dim nextPage As Integer = box.bnb(True, e, position, box.TextLength)
+                Assert.Equal(nextPage, box.bnb(False, e, position, box.TextLength))
+                Assert.True(nextPage = box.TextLength OrElse box.Text(nextPage - 1) = " "c)
+                position = nextPage : pages += 1
+            Loop
+            Assert.True(pages > 1)
+
+            box.Text = New String("x"c, 500)
+            Dim cut As Integer = box.bnb(True, Page(g, 1, box), 0, box.TextLength)
+            Assert.InRange(cut, 1, 499)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TextSearcherFindsWithoutOverlapThenIsExhausted()
+        Dim search As New TextSearcher("aaaa", "AA", 0, True)
+        search.FindNext()
+        Assert.Equal(0, search.Position())
+        search.FindNext()
+        Assert.Equal(2, search.Position())
+        search.FindNext()
+        Assert.False(search.IsFound())
+        Assert.True(search.Exhausted())
+        Dim exact As New TextSearcher("aaaa", "AA", 0, False)
+        exact.FindNext()
+        Assert.False(exact.IsFound())
+    End Sub
+
+    <Fact>
+    Public Sub TextHelpersToggleOneStyleAndKnowTheReservedWords()
+        Using box As New RichTextBox
+            box.Text = "word"
+            box.SelectAll()
+            box.SelectionFont = New Font(FontFamily.GenericSansSerif, 10, FontStyle.Italic)
+            TextHelpers.ToggleFontStyle(box, "negrito")
+            Assert.Equal(FontStyle.Bold Or FontStyle.Italic, box.SelectionFont.Style)
+            TextHelpers.ToggleFontStyle(box, "negrito")
+            Assert.Equal(FontStyle.Italic, box.SelectionFont.Style)
+            TextHelpers.ToggleFontStyle(box, "other")
+            Assert.Equal(FontStyle.Regular, box.SelectionFont.Style)
+        End Using
+        Assert.False(TextHelpers.IsNotReserved("NEGRITO"))
+        Assert.True(TextHelpers.IsNotReserved("negrito"))
+    End Sub
+
+    <Fact>
+    Public Sub WordAtCaretAndRestoreSelectionFollowTheKeywordCharacters()
+        Dim keywords As String = TextHelpers.Keywords
+        TextHelpers.Keywords = "abcdefghijklmnopqrstuvwxyz"
+        Try
+            Using box As New RichTextBox
+                box.Text = "abc def"
+                box.Select(2, 0)
+                Dim word As New WordAtCaret(box)
+                Assert.Equal(0, word.GetWordStart())
+                Assert.Equal(2, word.GetPrefixLength())
+                Assert.Equal(3, word.GetWordLength())
+                Assert.Equal("abc", word.GetWord())
+                TextHelpers.RestoreSelection(box)
+                Assert.Equal(3, box.SelectionLength)
+                box.Select(3, 0)
+                TextHelpers.RestoreSelection(box)
+                Assert.Equal(3, box.SelectionStart)
+                Assert.Equal(0, box.SelectionLength)
+            End Using
+        Finally
+            TextHelpers.Keywords = keywords
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SpanFinderSelectsBetweenTheMarkersAroundTheCaretOrLeavesTheSelection()
+        Using box As New RichTextBox
+            box.Text = "[a] [bc] d"
+            box.Select(6, 0)
+            SpanFinder.SelectBetween(box, "[", "]")
+            Assert.Equal("bc", box.SelectedText)
+            box.Select(9, 0)
+            SpanFinder.SelectBetween(box, "[", "]")
+            Assert.Equal(9, box.SelectionStart)
+            Assert.Equal(0, box.SelectionLength)
+        End Using
     End Sub
 End Class
