@@ -4,6 +4,21 @@ Imports System.Reflection
 
 ''' <summary>The message editor (J11) and the About box (J12), then the rules they rest on.</summary>
 Public Class EditorTests
+    Implements IDisposable
+
+    ''' <summary>
+    ''' Disposes the windows that a test left open while the display is still there: Mono's X11
+    ''' driver fails on windows that are only finalized when the test run unloads.
+    ''' </summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each window As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If TypeOf window Is q Then DirectCast(window, q).BGuardar.Enabled = False
+            window.Dispose()
+        Next
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
+    End Sub
+
     Private Shared Function OpenEditor(body As String) As q
         Dim main As MainForm = AppHost.Forms.MainForm
         main.Show()
