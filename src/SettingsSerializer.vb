@@ -90,7 +90,7 @@ Module SettingsSerializer
         builder = New Text.StringBuilder
         Dim contactItem As ListViewItem
         ' Only the first column of each row is kept. With no rows the value is an empty string.
-        For Each contactItem In AppHost.Forms.MainForm.__ne503a78780fa41249b204b20().Items
+        For Each contactItem In AppHost.Forms.MainForm.TabelaAssuntosEmail().Items
 
             If builder.Length > 0 Then
                 builder.Append(",")
@@ -101,19 +101,19 @@ Module SettingsSerializer
         Next
         sendToContacts = builder.ToString
 
-        contactText = AppHost.Forms.MainForm.__n471455c9bc89840f494cccad.Text
+        contactText = AppHost.Forms.MainForm.BoxCorpoEmail.Text
         ' SelectedIndex is -1 when nothing is selected, so "-1" is stored in that case.
-        contactIndex1 = AppHost.Forms.MainForm.__n028d05aad0700e45d04cbfe3.SelectedIndex.ToString
-        contactIndex2 = AppHost.Forms.MainForm.__n349b78baa09a2cb24cc43e46.SelectedIndex.ToString
+        contactIndex1 = AppHost.Forms.MainForm.ComboPrioridade.SelectedIndex.ToString
+        contactIndex2 = AppHost.Forms.MainForm.ComboPrivacidade.SelectedIndex.ToString
 
         ' Boolean.ToString writes "True" or "False".
-        contactOption1 = AppHost.Forms.MainForm.__nc6d1ef03a4c6407939ef3084.Checked.ToString
-        contactOption2 = AppHost.Forms.MainForm.__n622663ff56b0a44291587a7c.Checked.ToString
-        contactOption3 = AppHost.Forms.MainForm.__n9f60bf48159a56d7553f3189.Checked.ToString
-        contactOption4 = AppHost.Forms.MainForm.__ndfa1ad608ff8c6ea74fecc4c.Checked.ToString
+        contactOption1 = AppHost.Forms.MainForm.CheckPedirReciboLeitura.Checked.ToString
+        contactOption2 = AppHost.Forms.MainForm.CheckPedirReciboEntrega.Checked.ToString
+        contactOption3 = AppHost.Forms.MainForm.CheckHTMLEmail.Checked.ToString
+        contactOption4 = AppHost.Forms.MainForm.CheckPlainTextVersion.Checked.ToString
 
 
-        contactNote = AppHost.Forms.MainForm.__n45d92eb5cbc129b0701b4012.Text
+        contactNote = AppHost.Forms.MainForm.BoxCamposExtraHeader.Text
 
         '=============================================
         '
@@ -126,7 +126,7 @@ Module SettingsSerializer
 
         builder = New Text.StringBuilder
 
-        For Each fieldItem In AppHost.Forms.MainForm.__n07eab67d0b91c4ef4ad551ce().Items
+        For Each fieldItem In AppHost.Forms.MainForm.TabelaAnexos().Items
 
             keyParts = New List(Of String)
 
@@ -169,7 +169,7 @@ Module SettingsSerializer
 
         builder = New Text.StringBuilder
 
-        For Each columnItem In AppHost.Forms.MainForm.__n198988e0e272a06b7dc0da97().Items
+        For Each columnItem In AppHost.Forms.MainForm.TabelaVarSubst().Items
 
             ' Each matching column adds three items: the name, one of two fixed lookup strings
             ' depending on whether Owner is Account.comRepeticoes, and the alias.
@@ -205,24 +205,24 @@ Module SettingsSerializer
 
         contactColumns = builder.ToString
 
-        conditionText = AppHost.Forms.MainForm.__necae3922fef51885fe26cc78.Text
+        conditionText = AppHost.Forms.MainForm.BoxDestinProcurar.Text
 
         '=============================================
         '
         '   GET CONDITIONS
         '
         '=============================================
-        If AppHost.Forms.MainForm.__necae3922fef51885fe26cc78.Text <> String.Empty Then
+        If AppHost.Forms.MainForm.BoxDestinProcurar.Text <> String.Empty Then
 
-            ' When condition text is present, every entry of SharedState.bpq is written in
+            ' When condition text is present, every entry of SharedState.EmailsSalvos is written in
             ' dictionary enumeration order and the list view is ignored. Each entry adds two
             ' comma-separated items, key then value.
             builder = New Text.StringBuilder
 
             '   Running from Condition-->Condition string
             Dim condition As NamePair
-            For Each key In SharedState.bpq.Keys
-                condition = SharedState.bpq.Item(key)
+            For Each key In SharedState.EmailsSalvos.Keys
+                condition = SharedState.EmailsSalvos.Item(key)
 
                 If builder.Length > 0 Then
                     builder.Append(",")
@@ -240,16 +240,16 @@ Module SettingsSerializer
         Else
 
             ' When condition text is empty, only list rows whose first column is a key of
-            ' SharedState.bpq are written, in list order. Rows without a match are skipped without
+            ' SharedState.EmailsSalvos are written, in list order. Rows without a match are skipped without
             ' notice.
             builder = New Text.StringBuilder
 
             '   Running from Condition string-->Variable string
             Dim listedCondition As NamePair
             Dim conditionItem As ListViewItem
-            For Each conditionItem In AppHost.Forms.MainForm.__ncf7f85a4ea2004c88f328ea7.Items
-                If SharedState.bpq.ContainsKey(conditionItem.SubItems(0).Text) = True Then
-                    listedCondition = SharedState.bpq.Item(conditionItem.SubItems(0).Text)
+            For Each conditionItem In AppHost.Forms.MainForm.TabelaEmailsPara.Items
+                If SharedState.EmailsSalvos.ContainsKey(conditionItem.SubItems(0).Text) = True Then
+                    listedCondition = SharedState.EmailsSalvos.Item(conditionItem.SubItems(0).Text)
 
                     If builder.Length > 0 Then
                         builder.Append(",")
@@ -275,19 +275,19 @@ Module SettingsSerializer
         '   GET EMAIL TAB
         '
         '=============================================
-        emailOption1 = AppHost.Forms.MainForm.__nadf5ba200d79b841b4384991.Checked.ToString
-        emailOption2 = AppHost.Forms.MainForm.__n01d2961e18753e03c54f9641.Checked.ToString
-        emailOption3 = AppHost.Forms.MainForm.__n3b574959f9515a3873d62c03.Checked.ToString
-        emailOption4 = AppHost.Forms.MainForm.__n5788180f02f6e30ff31172e8.Checked.ToString
+        emailOption1 = AppHost.Forms.MainForm.CheckParaCriarNomesSemNumeros.Checked.ToString
+        emailOption2 = AppHost.Forms.MainForm.CheckParaPorUserQdSemNome.Checked.ToString
+        emailOption3 = AppHost.Forms.MainForm.RadioParaEnviarATodos.Checked.ToString
+        emailOption4 = AppHost.Forms.MainForm.RadioParaEnviarASeleccionados.Checked.ToString
 
-        messageFieldText = AppHost.Forms.MainForm.__n39ff906c07ff863ea5e25a87.Text
+        messageFieldText = AppHost.Forms.MainForm.BoxRemetProcurar.Text
 
         '=============================================
         '
         '   GET MESSAGE FIELDS
         '
         '=============================================
-        If AppHost.Forms.MainForm.__n39ff906c07ff863ea5e25a87.Text <> String.Empty Then
+        If AppHost.Forms.MainForm.BoxRemetProcurar.Text <> String.Empty Then
 
             ' Same split as for conditions: non-empty message field text takes all of
             ' SharedState.Profiles, otherwise only matching list rows. Each entry adds seven items:
@@ -340,7 +340,7 @@ Module SettingsSerializer
             '   Running from Message Field string-->Message Field string
             Dim listedMessageField As ProfileData
             Dim messageFieldItem As ListViewItem
-            For Each messageFieldItem In AppHost.Forms.MainForm.__n4e5215652433bb4014077ead.Items
+            For Each messageFieldItem In AppHost.Forms.MainForm.TabelaRemetentes.Items
                 ' The lookup key is built from the first four columns of the row. A row whose
                 ' columns do not form a key of SharedState.Profiles is left out.
                 key = ListHelpers.BuildDelimitedList(messageFieldItem.SubItems(0).Text, messageFieldItem.SubItems(1).Text, messageFieldItem.SubItems(2).Text, messageFieldItem.SubItems(3).Text)
@@ -386,12 +386,12 @@ Module SettingsSerializer
 
         messageFields = builder.ToString
 
-        messageOption1 = AppHost.Forms.MainForm.__ndcb0d22459e391258ac0214c.Checked.ToString
-        messageOption2 = AppHost.Forms.MainForm.__nb2b97a0ab5de942164d98a6e.Checked.ToString
+        messageOption1 = AppHost.Forms.MainForm.RadioRemetUsarSelec.Checked.ToString
+        messageOption2 = AppHost.Forms.MainForm.RadioRemetUsarTodos.Checked.ToString
 
-        messageSortIndex = AppHost.Forms.MainForm.__naac1d6a8f37c4f34d5d7b269.SelectedIndex.ToString
+        messageSortIndex = AppHost.Forms.MainForm.ComboRemetUsoAleatorio.SelectedIndex.ToString
 
-        messageOption3 = AppHost.Forms.MainForm.__n2f23e12b4bc76b030330140b.Checked.ToString
+        messageOption3 = AppHost.Forms.MainForm.CheckPanelEnviarCC.Checked.ToString
 
         '=============================================
         '
@@ -399,52 +399,52 @@ Module SettingsSerializer
         '
         '=============================================
 
-        logText1 = AppHost.Forms.MainForm.__n7097a0807a8577395febf1f2.Text
-        logText2 = AppHost.Forms.MainForm.__n0f6015bef394ef8f12125563.Text
-        logText3 = AppHost.Forms.MainForm.__n32748c0dab148d579b14b5b6.Text
+        logText1 = AppHost.Forms.MainForm.BoxBCCBulkNumEndEmailDe.Text
+        logText2 = AppHost.Forms.MainForm.BoxBCCBulkNumEndEmailAte.Text
+        logText3 = AppHost.Forms.MainForm.BoxBCCBulkParaComum.Text
 
-        logOption1 = AppHost.Forms.MainForm.__n065c75d31f920d2efe076a69.Checked.ToString
-        logOption2 = AppHost.Forms.MainForm.__n1cbd96d3300c53bbc45ce78b.Checked.ToString
-        logOption3 = AppHost.Forms.MainForm.__n722f90e08ed5413e0a6cddda.Checked.ToString
+        logOption1 = AppHost.Forms.MainForm.CheckPanelBccBulking.Checked.ToString
+        logOption2 = AppHost.Forms.MainForm.CheckBCCBulkMostrarBCCHeaders.Checked.ToString
+        logOption3 = AppHost.Forms.MainForm.CheckBCCBulkJuntarMesmoServ.Checked.ToString
 
-        logText4 = AppHost.Forms.MainForm.__n359afa0e48084238db759f0c.Text
+        logText4 = AppHost.Forms.MainForm.BoxEnviarCCEmails.Text
 
-        logOption4 = AppHost.Forms.MainForm.__n8328f4e8964de82f4005b4b1.Checked.ToString
-        logOption5 = AppHost.Forms.MainForm.__n601d025714cf6d10cbf7354a.Checked.ToString
-        logOption6 = AppHost.Forms.MainForm.__n308c713338ff199556a4017c.Checked.ToString
+        logOption4 = AppHost.Forms.MainForm.CheckEnviarCCEmailsBCC.Checked.ToString
+        logOption5 = AppHost.Forms.MainForm.CheckPreverEnvioComBoldVars.Checked.ToString
+        logOption6 = AppHost.Forms.MainForm.CheckPreverEnvioVerOpcoes.Checked.ToString
 
-        logText5 = AppHost.Forms.MainForm.__n92746566810ea0687f43cc6b.Text
-        logText6 = AppHost.Forms.MainForm.__n34e466504947c043fbceb846.Text
+        logText5 = AppHost.Forms.MainForm.BoxOpEnvIntTempoDe.Text
+        logText6 = AppHost.Forms.MainForm.BoxOpEnvIntTempoAte.Text
 
-        logOption7 = AppHost.Forms.MainForm.__ne33631f29ccf58be954d1cce.Checked.ToString
-        logOption8 = AppHost.Forms.MainForm.__nf6eddb86a3043b50d8b15b32.Checked.ToString
+        logOption7 = AppHost.Forms.MainForm.CheckGravarRelatorios.Checked.ToString
+        logOption8 = AppHost.Forms.MainForm.CheckSom.Checked.ToString
 
-        logText7 = AppHost.Forms.MainForm.__nb8808387461ad352d76de671.Text
-        logText8 = AppHost.Forms.MainForm.__n6e92b401d605c6e2ee1b4e3a.Text
+        logText7 = AppHost.Forms.MainForm.BoxGuardarRelatorios.Text
+        logText8 = AppHost.Forms.MainForm.BoxRelatorio.Text
 
-        scheduleText1 = AppHost.Forms.MainForm.bgy.Text
-        scheduleText2 = AppHost.Forms.MainForm.__n07d890e97a0fb2b0e1897aab.Text
+        scheduleText1 = AppHost.Forms.MainForm.LabEstatEndProcessadosVal.Text
+        scheduleText2 = AppHost.Forms.MainForm.LabEstatEndAProcessarVal.Text
 
-        scheduleText3 = AppHost.Forms.MainForm.__n9ffbe418c909a6a9cdc5fa09.Text
-        scheduleText4 = AppHost.Forms.MainForm.__n51047d81f4e8cca2a378bb62.Text
-        scheduleText5 = AppHost.Forms.MainForm.__na1d0c3a14871f712738685cb.Text
+        scheduleText3 = AppHost.Forms.MainForm.LabEstatEmailsEnviadosVal.Text
+        scheduleText4 = AppHost.Forms.MainForm.LabEstatEnvFalhaVal.Text
+        scheduleText5 = AppHost.Forms.MainForm.LabEstatTempoDecorVal.Text
 
-        scheduleText6 = AppHost.Forms.MainForm.__n705a1768ecbbaf15dee7a22d.Text
+        scheduleText6 = AppHost.Forms.MainForm.LabEstatTempoRestVal.Text
 
-        scheduleOption1 = AppHost.Forms.MainForm.__ne4e0cb7b93f9c39f25330754.Checked.ToString
-        scheduleOption2 = AppHost.Forms.MainForm.__n6384e1346431813e1c4f8bb0.Checked.ToString
-        scheduleOption3 = AppHost.Forms.MainForm.__nedc388ce2372082fb438bef8.Checked.ToString
-        scheduleOption4 = AppHost.Forms.MainForm.__nec03168cca4a169c66cb9896.Checked.ToString
-        scheduleOption5 = AppHost.Forms.MainForm.__nfb8fc8adc0b4068eaa6eaf07.Checked.ToString
-        scheduleOption6 = AppHost.Forms.MainForm.__n84d2109d3edcaaafbdfeaba5.Checked.ToString
-        scheduleOption7 = AppHost.Forms.MainForm.__n6401d045a0edaa2c62b4ee99.Checked.ToString
+        scheduleOption1 = AppHost.Forms.MainForm.CheckTipoValMax.Checked.ToString
+        scheduleOption2 = AppHost.Forms.MainForm.CheckTipoValMin.Checked.ToString
+        scheduleOption3 = AppHost.Forms.MainForm.CheckTipoValMed.Checked.ToString
+        scheduleOption4 = AppHost.Forms.MainForm.CheckTipoValUlt.Checked.ToString
+        scheduleOption5 = AppHost.Forms.MainForm.CheckPontosGraficoLinhas.Checked.ToString
+        scheduleOption6 = AppHost.Forms.MainForm.CheckAutoActGraficoLinhas.Checked.ToString
+        scheduleOption7 = AppHost.Forms.MainForm.CheckAutoActGraficoQueijo.Checked.ToString
 
         ' Each of the three schedule lists becomes one comma-joined value, and an empty list gives
         ' an empty string.
         builder = New Text.StringBuilder
 
         Dim numberList As New List(Of Double)
-        numberList = AppHost.Forms.MainForm.btr()
+        numberList = AppHost.Forms.MainForm.GetValues()
         Dim numberItem As Double
         For Each numberItem In numberList
 
@@ -461,7 +461,7 @@ Module SettingsSerializer
         builder = New Text.StringBuilder
 
         Dim nameList As New List(Of String)
-        nameList = AppHost.Forms.MainForm.bts()
+        nameList = AppHost.Forms.MainForm.GetLabels()
         Dim nameItem As String
         For Each nameItem In nameList
 
@@ -477,7 +477,7 @@ Module SettingsSerializer
 
         builder = New Text.StringBuilder
 
-        Dim valueArray = AppHost.Forms.MainForm.btt()
+        Dim valueArray = AppHost.Forms.MainForm.GetDataValues()
         Dim valueItem As Double
         For Each valueItem In valueArray
 
@@ -713,7 +713,7 @@ Module SettingsSerializer
         Dim builder As Text.StringBuilder
         builder = New Text.StringBuilder
         Dim contactItem As ListViewItem
-        For Each contactItem In AppHost.Forms.MainForm.__ne503a78780fa41249b204b20().Items
+        For Each contactItem In AppHost.Forms.MainForm.TabelaAssuntosEmail().Items
 
             If builder.Length > 0 Then
                 builder.Append(",")
@@ -726,17 +726,17 @@ Module SettingsSerializer
         Next
         sendToContacts = builder.ToString
 
-        contactText = AppHost.Forms.MainForm.__n471455c9bc89840f494cccad.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
-        contactIndex1 = AppHost.Forms.MainForm.__n028d05aad0700e45d04cbfe3.SelectedIndex.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
-        contactIndex2 = AppHost.Forms.MainForm.__n349b78baa09a2cb24cc43e46.SelectedIndex.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        contactText = AppHost.Forms.MainForm.BoxCorpoEmail.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
+        contactIndex1 = AppHost.Forms.MainForm.ComboPrioridade.SelectedIndex.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        contactIndex2 = AppHost.Forms.MainForm.ComboPrivacidade.SelectedIndex.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
 
-        contactOption1 = AppHost.Forms.MainForm.__nc6d1ef03a4c6407939ef3084.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
-        contactOption2 = AppHost.Forms.MainForm.__n622663ff56b0a44291587a7c.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
-        contactOption3 = AppHost.Forms.MainForm.__n9f60bf48159a56d7553f3189.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
-        contactOption4 = AppHost.Forms.MainForm.__ndfa1ad608ff8c6ea74fecc4c.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        contactOption1 = AppHost.Forms.MainForm.CheckPedirReciboLeitura.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        contactOption2 = AppHost.Forms.MainForm.CheckPedirReciboEntrega.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        contactOption3 = AppHost.Forms.MainForm.CheckHTMLEmail.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        contactOption4 = AppHost.Forms.MainForm.CheckPlainTextVersion.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
 
 
-        contactNote = AppHost.Forms.MainForm.__n45d92eb5cbc129b0701b4012.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
+        contactNote = AppHost.Forms.MainForm.BoxCamposExtraHeader.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
 
         '=============================================
         '
@@ -749,7 +749,7 @@ Module SettingsSerializer
 
         builder = New Text.StringBuilder
 
-        For Each fieldItem In AppHost.Forms.MainForm.__n07eab67d0b91c4ef4ad551ce().Items
+        For Each fieldItem In AppHost.Forms.MainForm.TabelaAnexos().Items
 
             keyParts = New List(Of String)
 
@@ -790,7 +790,7 @@ Module SettingsSerializer
 
         builder = New Text.StringBuilder
 
-        For Each columnItem In AppHost.Forms.MainForm.__n198988e0e272a06b7dc0da97().Items
+        For Each columnItem In AppHost.Forms.MainForm.TabelaVarSubst().Items
 
             key = ListHelpers.EnsureDelimiters(columnItem.SubItems(0).Text)
 
@@ -824,21 +824,21 @@ Module SettingsSerializer
 
         contactColumns = builder.ToString
 
-        conditionText = AppHost.Forms.MainForm.__necae3922fef51885fe26cc78.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
+        conditionText = AppHost.Forms.MainForm.BoxDestinProcurar.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
 
         '=============================================
         '
         '   GET CONDITIONS
         '
         '=============================================
-        If AppHost.Forms.MainForm.__necae3922fef51885fe26cc78.Text <> String.Empty Then
+        If AppHost.Forms.MainForm.BoxDestinProcurar.Text <> String.Empty Then
 
             builder = New Text.StringBuilder
 
             '   Running from Condition-->Condition string
             Dim condition As NamePair
-            For Each key In SharedState.bpq.Keys
-                condition = SharedState.bpq.Item(key)
+            For Each key In SharedState.EmailsSalvos.Keys
+                condition = SharedState.EmailsSalvos.Item(key)
 
                 If builder.Length > 0 Then
                     builder.Append(",")
@@ -860,9 +860,9 @@ Module SettingsSerializer
             '   Running from Condition string-->Variable string
             Dim listedCondition As NamePair
             Dim conditionItem As ListViewItem
-            For Each conditionItem In AppHost.Forms.MainForm.__ncf7f85a4ea2004c88f328ea7.Items
-                If SharedState.bpq.ContainsKey(conditionItem.SubItems(0).Text) = True Then
-                    listedCondition = SharedState.bpq.Item(conditionItem.SubItems(0).Text)
+            For Each conditionItem In AppHost.Forms.MainForm.TabelaEmailsPara.Items
+                If SharedState.EmailsSalvos.ContainsKey(conditionItem.SubItems(0).Text) = True Then
+                    listedCondition = SharedState.EmailsSalvos.Item(conditionItem.SubItems(0).Text)
 
                     If builder.Length > 0 Then
                         builder.Append(",")
@@ -888,19 +888,19 @@ Module SettingsSerializer
         '   GET EMAIL TAB
         '
         '=============================================
-        emailOption1 = AppHost.Forms.MainForm.__nadf5ba200d79b841b4384991.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
-        emailOption2 = AppHost.Forms.MainForm.__n01d2961e18753e03c54f9641.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
-        emailOption3 = AppHost.Forms.MainForm.__n3b574959f9515a3873d62c03.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
-        emailOption4 = AppHost.Forms.MainForm.__n5788180f02f6e30ff31172e8.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        emailOption1 = AppHost.Forms.MainForm.CheckParaCriarNomesSemNumeros.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        emailOption2 = AppHost.Forms.MainForm.CheckParaPorUserQdSemNome.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        emailOption3 = AppHost.Forms.MainForm.RadioParaEnviarATodos.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        emailOption4 = AppHost.Forms.MainForm.RadioParaEnviarASeleccionados.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
 
-        messageFieldText = AppHost.Forms.MainForm.__n39ff906c07ff863ea5e25a87.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
+        messageFieldText = AppHost.Forms.MainForm.BoxRemetProcurar.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
 
         '=============================================
         '
         '   GET MESSAGE FIELDS
         '
         '=============================================
-        If AppHost.Forms.MainForm.__n39ff906c07ff863ea5e25a87.Text <> String.Empty Then
+        If AppHost.Forms.MainForm.BoxRemetProcurar.Text <> String.Empty Then
 
             builder = New Text.StringBuilder
 
@@ -950,7 +950,7 @@ Module SettingsSerializer
             '   Running from Message Field string-->Message Field string
             Dim listedMessageField As ProfileData
             Dim messageFieldItem As ListViewItem
-            For Each messageFieldItem In AppHost.Forms.MainForm.__n4e5215652433bb4014077ead.Items
+            For Each messageFieldItem In AppHost.Forms.MainForm.TabelaRemetentes.Items
                 key = ListHelpers.BuildDelimitedList(messageFieldItem.SubItems(0).Text, messageFieldItem.SubItems(1).Text, messageFieldItem.SubItems(2).Text, messageFieldItem.SubItems(3).Text)
                 If SharedState.Profiles.ContainsKey(key) = True Then
                     listedMessageField = SharedState.Profiles.Item(key)
@@ -994,12 +994,12 @@ Module SettingsSerializer
 
         messageFields = builder.ToString
 
-        messageOption1 = AppHost.Forms.MainForm.__ndcb0d22459e391258ac0214c.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
-        messageOption2 = AppHost.Forms.MainForm.__nb2b97a0ab5de942164d98a6e.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        messageOption1 = AppHost.Forms.MainForm.RadioRemetUsarSelec.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        messageOption2 = AppHost.Forms.MainForm.RadioRemetUsarTodos.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
 
-        messageSortIndex = AppHost.Forms.MainForm.__naac1d6a8f37c4f34d5d7b269.SelectedIndex.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        messageSortIndex = AppHost.Forms.MainForm.ComboRemetUsoAleatorio.SelectedIndex.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
 
-        messageOption3 = AppHost.Forms.MainForm.__n2f23e12b4bc76b030330140b.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        messageOption3 = AppHost.Forms.MainForm.CheckPanelEnviarCC.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
 
         '=============================================
         '
@@ -1007,50 +1007,50 @@ Module SettingsSerializer
         '
         '=============================================
 
-        logText1 = AppHost.Forms.MainForm.__n7097a0807a8577395febf1f2.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
-        logText2 = AppHost.Forms.MainForm.__n0f6015bef394ef8f12125563.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
-        logText3 = AppHost.Forms.MainForm.__n32748c0dab148d579b14b5b6.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
+        logText1 = AppHost.Forms.MainForm.BoxBCCBulkNumEndEmailDe.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
+        logText2 = AppHost.Forms.MainForm.BoxBCCBulkNumEndEmailAte.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
+        logText3 = AppHost.Forms.MainForm.BoxBCCBulkParaComum.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
 
-        logOption1 = AppHost.Forms.MainForm.__n065c75d31f920d2efe076a69.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
-        logOption2 = AppHost.Forms.MainForm.__n1cbd96d3300c53bbc45ce78b.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
-        logOption3 = AppHost.Forms.MainForm.__n722f90e08ed5413e0a6cddda.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        logOption1 = AppHost.Forms.MainForm.CheckPanelBccBulking.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        logOption2 = AppHost.Forms.MainForm.CheckBCCBulkMostrarBCCHeaders.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        logOption3 = AppHost.Forms.MainForm.CheckBCCBulkJuntarMesmoServ.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
 
-        logText4 = AppHost.Forms.MainForm.__n359afa0e48084238db759f0c.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
+        logText4 = AppHost.Forms.MainForm.BoxEnviarCCEmails.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
 
-        logOption4 = AppHost.Forms.MainForm.__n8328f4e8964de82f4005b4b1.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
-        logOption5 = AppHost.Forms.MainForm.__n601d025714cf6d10cbf7354a.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
-        logOption6 = AppHost.Forms.MainForm.__n308c713338ff199556a4017c.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        logOption4 = AppHost.Forms.MainForm.CheckEnviarCCEmailsBCC.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        logOption5 = AppHost.Forms.MainForm.CheckPreverEnvioComBoldVars.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        logOption6 = AppHost.Forms.MainForm.CheckPreverEnvioVerOpcoes.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
 
-        logText5 = AppHost.Forms.MainForm.__n92746566810ea0687f43cc6b.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
-        logText6 = AppHost.Forms.MainForm.__n34e466504947c043fbceb846.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
+        logText5 = AppHost.Forms.MainForm.BoxOpEnvIntTempoDe.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
+        logText6 = AppHost.Forms.MainForm.BoxOpEnvIntTempoAte.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
 
-        logOption7 = AppHost.Forms.MainForm.__ne33631f29ccf58be954d1cce.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
-        logOption8 = AppHost.Forms.MainForm.__nf6eddb86a3043b50d8b15b32.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        logOption7 = AppHost.Forms.MainForm.CheckGravarRelatorios.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        logOption8 = AppHost.Forms.MainForm.CheckSom.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
 
-        logText7 = AppHost.Forms.MainForm.__nb8808387461ad352d76de671.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
-        logText8 = AppHost.Forms.MainForm.__n6e92b401d605c6e2ee1b4e3a.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
+        logText7 = AppHost.Forms.MainForm.BoxGuardarRelatorios.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
+        logText8 = AppHost.Forms.MainForm.BoxRelatorio.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
 
-        scheduleText1 = AppHost.Forms.MainForm.bgy.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
-        scheduleText2 = AppHost.Forms.MainForm.__n07d890e97a0fb2b0e1897aab.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
+        scheduleText1 = AppHost.Forms.MainForm.LabEstatEndProcessadosVal.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
+        scheduleText2 = AppHost.Forms.MainForm.LabEstatEndAProcessarVal.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
 
-        scheduleText3 = AppHost.Forms.MainForm.__n9ffbe418c909a6a9cdc5fa09.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
-        scheduleText4 = AppHost.Forms.MainForm.__n51047d81f4e8cca2a378bb62.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
-        scheduleText5 = AppHost.Forms.MainForm.__na1d0c3a14871f712738685cb.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
+        scheduleText3 = AppHost.Forms.MainForm.LabEstatEmailsEnviadosVal.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
+        scheduleText4 = AppHost.Forms.MainForm.LabEstatEnvFalhaVal.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
+        scheduleText5 = AppHost.Forms.MainForm.LabEstatTempoDecorVal.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
 
-        scheduleText6 = AppHost.Forms.MainForm.__n705a1768ecbbaf15dee7a22d.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
+        scheduleText6 = AppHost.Forms.MainForm.LabEstatTempoRestVal.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
 
-        scheduleOption1 = AppHost.Forms.MainForm.__ne4e0cb7b93f9c39f25330754.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
-        scheduleOption2 = AppHost.Forms.MainForm.__n6384e1346431813e1c4f8bb0.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
-        scheduleOption3 = AppHost.Forms.MainForm.__nedc388ce2372082fb438bef8.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
-        scheduleOption4 = AppHost.Forms.MainForm.__nec03168cca4a169c66cb9896.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
-        scheduleOption5 = AppHost.Forms.MainForm.__nfb8fc8adc0b4068eaa6eaf07.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
-        scheduleOption6 = AppHost.Forms.MainForm.__n84d2109d3edcaaafbdfeaba5.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
-        scheduleOption7 = AppHost.Forms.MainForm.__n6401d045a0edaa2c62b4ee99.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        scheduleOption1 = AppHost.Forms.MainForm.CheckTipoValMax.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        scheduleOption2 = AppHost.Forms.MainForm.CheckTipoValMin.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        scheduleOption3 = AppHost.Forms.MainForm.CheckTipoValMed.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        scheduleOption4 = AppHost.Forms.MainForm.CheckTipoValUlt.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        scheduleOption5 = AppHost.Forms.MainForm.CheckPontosGraficoLinhas.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        scheduleOption6 = AppHost.Forms.MainForm.CheckAutoActGraficoLinhas.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        scheduleOption7 = AppHost.Forms.MainForm.CheckAutoActGraficoQueijo.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
 
         builder = New Text.StringBuilder
 
         Dim numberList As New List(Of Double)
-        numberList = AppHost.Forms.MainForm.btr()
+        numberList = AppHost.Forms.MainForm.GetValues()
         Dim numberItem As Double
         For Each numberItem In numberList
 
@@ -1067,7 +1067,7 @@ Module SettingsSerializer
         builder = New Text.StringBuilder
 
         Dim nameList As New List(Of String)
-        nameList = AppHost.Forms.MainForm.bts()
+        nameList = AppHost.Forms.MainForm.GetLabels()
         Dim nameItem As String
         For Each nameItem In nameList
 
@@ -1083,7 +1083,7 @@ Module SettingsSerializer
 
         builder = New Text.StringBuilder
 
-        Dim valueArray = AppHost.Forms.MainForm.btt()
+        Dim valueArray = AppHost.Forms.MainForm.GetDataValues()
         Dim valueItem As Double
         For Each valueItem In valueArray
 

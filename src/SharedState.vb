@@ -10,11 +10,10 @@ Friend NotInheritable Class SharedState
     Friend Shared DomPatternsAll As New List(Of String)
     Friend Shared UsedKeys As New List(Of String)
     Friend Shared UsedTitles As New List(Of String)
+    ''' <summary>Addresses of the recipients list.</summary>
     Friend Shared EmailsAdicionados As New List(Of String)
-    ''' <summary>Recipients under ListHelpers.JoinAndHash of address and name.</summary>
+    ''' <summary>Attachments list rows under ListHelpers.JoinAndHash of their two columns.</summary>
     Friend Shared bpk As New Dictionary(Of String, KeyValueItem)
-    ''' <summary>Subjects under their text.</summary>
-    Friend Shared bpq As New Dictionary(Of String, NamePair)
-    ''' <summary>Recipients under their address.</summary>
-    Friend Shared EmailsSalvos As New Dictionary(Of String, KeyValueItem)
+    ''' <summary>Recipients under their address: Key is the address, Value the name.</summary>
+    Friend Shared EmailsSalvos As New Dictionary(Of String, NamePair)
 End Class
