@@ -142,7 +142,8 @@ Public Class ListsAndSessionTests
         main.Tabs.SelectedTab = main.TabEmail
         WithDialog(Of TitleEditDialog)(main.BotAdicAssunto, Sub(d) Fill(d, d.OkButton, d.CancelButton, d.TitleBox, "Sale now!"))
         main.BoxCorpoEmail.Text = "Hi"
-        main.CheckPedirReciboLeitura.Checked = True
+        main.ComboPrioridade.SelectedIndex = -1 : main.ComboPrivacidade.SelectedIndex = -1
+        main.CheckPedirReciboLeitura.Checked = True : main.CheckPedirReciboEntrega.Checked = False
         Dim folder As String = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid.ToString)).FullName
         main.DiagGuardarFicheiros.FileName = IO.Path.Combine(folder, "session.txt")
         ' Mono's file dialog deadlocks when it is closed while it still reads its folder.
@@ -151,9 +152,8 @@ Public Class ListsAndSessionTests
         IO.Directory.Delete(folder, True)
         ' "=" escape mark "=" delimiter, then the 55 values. The escape mark is a character that no
         ' raw value holds: the subject holds " " and "!".
-        Assert.Equal("="c, text(0))
-        Assert.Equal("="c, text(2))
-        Assert.Equal(""""c, text(1))
+        Assert.Equal("=" & text(1) & "=", text.Substring(0, 3))
+        Assert.DoesNotContain(CStr(text(1)), " !")
         Dim fields() As String = text.Substring(4).Split(text(3))
         Assert.Equal(55, fields.Length)
         Assert.Equal({"Hi", "-1", "-1", "True", "False"}, fields.Skip(1).Take(5))
