@@ -24,6 +24,7 @@ Public Class ListsAndSessionTests
     ''' </summary>
     Private Shared Sub WithDialog(Of T As Form)(button As Object, act As Action(Of T), Optional ticks As Integer = 1)
         Dim found As T = Nothing
+        Dim failure As Exception = Nothing
         Dim timer As New Timer With {.Interval = 50}
         AddHandler timer.Tick, Sub()
                                    ticks -= 1
@@ -33,11 +34,17 @@ Public Class ListsAndSessionTests
                                    Next
                                    If found Is Nothing Then Return
                                    timer.Stop()
-                                   act(found)
+                                   Try
+                                       act(found)
+                                   Catch ex As Exception
+                                       failure = ex
+                                       found.Close()
+                                   End Try
                                End Sub
         timer.Start()
         CallByName(button, "PerformClick", CallType.Method)
         timer.Dispose()
+        If failure IsNot Nothing Then Throw failure
         Assert.NotNull(found)
     End Sub
 
