@@ -6,6 +6,11 @@ Imports System.Reflection
 Public Class EditorTests
     Implements IDisposable
 
+    ''' <summary>The program's own last-chance handlers, as Sub Main registers them.</summary>
+    Shared Sub New()
+        ExceptionHandlers.Register()
+    End Sub
+
     ''' <summary>
     ''' Disposes the windows that a test left open while the display is still there: Mono's X11
     ''' driver fails on windows that are only finalized when the test run unloads.
@@ -13,8 +18,12 @@ Public Class EditorTests
     Public Sub Dispose() Implements IDisposable.Dispose
         For Each window As Form In Application.OpenForms.Cast(Of Form)().ToList()
             If TypeOf window Is q Then DirectCast(window, q).BGuardar.Enabled = False
+            window.Close()
             window.Dispose()
         Next
+        Application.DoEvents()
+        AppHost.Forms.MainForm = Nothing
+        AppHost.Forms.AboutForm = Nothing
         GC.Collect()
         GC.WaitForPendingFinalizers()
     End Sub
@@ -181,6 +190,7 @@ Public Class EditorTests
         Assert.Equal("Version " & program.GetName().Version.ToString(), about.LabelVersion.Text)
         Assert.Equal(program.GetCustomAttribute(Of AssemblyCompanyAttribute)().Company, about.LabelCompanyName.Text)
         Assert.Equal(program.GetCustomAttribute(Of AssemblyCopyrightAttribute)().Copyright, about.LabelCopyright.Text)
+        Application.DoEvents()
         about.Close()
     End Sub
 

@@ -4,6 +4,11 @@ Imports System.Reflection
 Public Class MainFormTests
     Implements IDisposable
 
+    ''' <summary>The program's own last-chance handlers, as Sub Main registers them.</summary>
+    Shared Sub New()
+        ExceptionHandlers.Register()
+    End Sub
+
     ''' <summary>
     ''' A fresh main window (the program's own instance, which FocusManager and ChangeWatcher
     ''' reach), given its chart data before it loads, then shown.

@@ -1,4 +1,9 @@
 Public Class UpdateCheckTests
+
+    ''' <summary>The program's own last-chance handlers, as Sub Main registers them.</summary>
+    Shared Sub New()
+        ExceptionHandlers.Register()
+    End Sub
     ' The version file's address is made of hidden strings (empty here) around "/emailer/version.txt",
     ' which Mono reads as a local file that does not exist: the check reports the server unreachable.
     <Fact>
