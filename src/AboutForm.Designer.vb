@@ -170,7 +170,7 @@ Partial Class AboutForm
         Me.MinimizeBox = False
         Me.Name = "About"
         Me.Padding = New System.Windows.Forms.Padding(9)
-        Me.ShowInTaskbar = False
+        Me.ShowInTaskbar = True
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
         Me.Text = "About"
         Me.TableLayoutPanel.ResumeLayout(False)

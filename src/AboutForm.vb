@@ -95,7 +95,8 @@ Partial NotInheritable Class AboutForm
 
             Me.TextBoxDescription.Text = .ToString()
         End With
-        ' This overrides the designer's ShowInTaskbar = False.
+        ' The designer sets the same value: changing it once the window exists makes Mono recreate
+        ' the window and leaves the old one behind, which crashed the program after the box closed.
         ShowInTaskbar = True
     End Sub
 
