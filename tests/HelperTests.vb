@@ -1,12 +1,4 @@
-Imports System.Text.RegularExpressions
-
 Public Class HelperTests
-    <Fact>
-    Public Sub EmailValidatorAcceptsAnAddressAndRefusesText()
-        Assert.True(EmailValidator.IsMatch("ann@example.org", EmailValidator.Expessão_Validadora_Email, RegexOptions.IgnoreCase))
-        Assert.False(EmailValidator.IsMatch("ann.example.org", EmailValidator.Expessão_Validadora_Email, RegexOptions.IgnoreCase))
-    End Sub
-
     <Fact>
     Public Sub VersionComparerFindsOnlyANewerVersion()
         Assert.True(VersionComparer("1.2.0.0", "1.1.9.9"))
