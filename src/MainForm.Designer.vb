@@ -17,10 +17,6 @@ Partial NotInheritable Class MainForm
         End Try
     End Sub
 
-    Public Sub New()
-        InitializeComponent()
-    End Sub
-
     'Required by the Windows Form Designer
     'NOTE: The following procedure is required by the Windows Form Designer
     <System.Diagnostics.DebuggerStepThrough()> _

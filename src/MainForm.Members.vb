@@ -1,12 +1,15 @@
 Partial Friend NotInheritable Class MainForm
 
     ''' <summary>
-    ''' Field initializers run before the designer's InitializeComponent, so the chart data, the
-    ''' list sorters and the column ratios exist before a caller hands in values or the window loads.
+    ''' The chart data, the list sorters and the column ratios exist before the controls, so a
+    ''' caller can hand in values before the window loads.
     ''' </summary>
-    Private ReadOnly _membersCreated As Boolean = CreateMembers()
+    Public Sub New()
+        CreateMembers()
+        InitializeComponent()
+    End Sub
 
-    Private Function CreateMembers() As Boolean
+    Private Sub CreateMembers()
         _valueHistory = New List(Of Double)
         _emailQueue = New List(Of String)
         ' The pie's three slices (sent, failed, still to send), in percent.
@@ -25,8 +28,7 @@ Partial Friend NotInheritable Class MainForm
         _quadColumnRatioFirst = 0.25
         _averageValue = 0.25
         _elapsedSeconds = 0.25
-        Return True
-    End Function
+    End Sub
 
     Private Sub MainForm_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
         ConfigureListViews()
