@@ -28,4 +28,9 @@ Partial Friend NotInheritable Class MainForm
         End Using
     End Sub
 
+    ''' <summary>The visit-the-homepage menu item and tool bar button open the homepage.</summary>
+    Private Sub VisitHomepage_Click(ByVal sender As Object, ByVal e As EventArgs) Handles VisitHomepageToolStripMenuItem.Click, BFBotHomepage.Click
+        ListHelpers.OpenLink()
+    End Sub
+
 End Class

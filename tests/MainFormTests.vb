@@ -202,4 +202,14 @@ Public Class MainFormTests
         Assert.Equal("With repetitions", window.TabelaVarSubst.Items(0).SubItems(1).Text)
         SharedState.NameRecords.Remove("|city|")
     End Sub
+
+    ' With no web browser here, Process.Start cannot open the homepage's address and throws from OpenLink.
+    <Fact>
+    Public Sub VisitHomepageMenuItemAndToolBarButtonOpenTheHomepage()
+        Dim window As MainForm = LoadedWindow(0)
+        For Each item As ToolStripItem In {window.VisitHomepageToolStripMenuItem, window.BFBotHomepage}
+            Dim failure = Assert.Throws(Of ComponentModel.Win32Exception)(Sub() item.PerformClick())
+            Assert.Contains("ListHelpers.OpenLink", failure.StackTrace)
+        Next
+    End Sub
 End Class
