@@ -31,7 +31,7 @@ Partial NotInheritable Class AboutForm
         Dim sb As New StringBuilder()
         With sb
             .Append("Version ")
-            .Append(String.Format("Version {0}", My.Application.Info.Version.ToString))
+            .Append(My.Application.Info.Version.ToString)
             .Append("")
             .AppendLine()
             .AppendLine()

@@ -610,7 +610,9 @@ Partial Friend NotInheritable Class ChartPainter
             ' and 50, the second slice starts at 90 degrees and sweeps 180. GDI+ measures angles
             ' clockwise from the x axis. Values totalling less than 100 leave the rest of the
             ' circle unpainted.
-            canvasGraphics.FillPie(New SolidBrush(sliceColors(i)), pieBounds, start * 360 / 100, sliceValues(i) * 360 / 100)
+            Dim sliceBrush As New SolidBrush(sliceColors(i))
+            canvasGraphics.FillPie(sliceBrush, pieBounds, start * 360 / 100, sliceValues(i) * 360 / 100)
+            sliceBrush.Dispose()
             start = start + sliceValues(i)
         Next i
     End Function

@@ -487,33 +487,8 @@ Friend NotInheritable Class ChartRenderer
             For i = 1 To values.Length
                 ' ratio scales sample positions down to output slots. With 236 values and 118
                 ' slots the ratio is 0.5, so the bucket number advances every second sample.
+                ' bucket is the number of the next sample's bucket.
                 bucket = CInt(Math.Floor(ratio * i))
-                ' A bucket closes when its number changes or on the last sample. This happens
-                ' before the current sample is added, so that sample starts the next bucket. i > 1
-                ' keeps the first sample from closing an empty bucket.
-                If (Not (bucket = lastBucket) Or i = values.Length) And i > 1 Then
-                    Select Case aggregationMode
-                        Case 1
-                            newValues(newIndex) = bucketMax
-                            bucketMax = -999999999999999
-                        Case 2
-                            newValues(newIndex) = bucketMin
-                            bucketMin = 999999999999999
-                        ' Mode 4 accumulates nothing and takes the sample at which the bucket
-                        ' closes.
-                        Case 4
-                            newValues(newIndex) = values(i - 1)
-                        Case Else
-                            newValues(newIndex) = sum / sampleCount
-                            sampleCount = 0
-                            sum = 0
-                    End Select
-                    ' Each output point is labelled with the category of the sample where its
-                    ' bucket closed.
-                    newCategories(newIndex) = categories(i - 1)
-                    newIndex += 1
-                    lastBucket = bucket
-                End If
                 Select Case aggregationMode
                     Case 1
                         If values(i - 1) > bucketMax Then
@@ -527,6 +502,31 @@ Friend NotInheritable Class ChartRenderer
                         sampleCount += 1
                         sum += values(i - 1)
                 End Select
+                ' A bucket closes after its last sample is added: when the next sample's bucket
+                ' number differs, or on the last sample.
+                If Not (bucket = lastBucket) Or i = values.Length Then
+                    Select Case aggregationMode
+                        Case 1
+                            newValues(newIndex) = bucketMax
+                            bucketMax = -999999999999999
+                        Case 2
+                            newValues(newIndex) = bucketMin
+                            bucketMin = 999999999999999
+                        ' Mode 4 accumulates nothing and takes the sample at which the bucket
+                        ' closes, its last.
+                        Case 4
+                            newValues(newIndex) = values(i - 1)
+                        Case Else
+                            newValues(newIndex) = sum / sampleCount
+                            sampleCount = 0
+                            sum = 0
+                    End Select
+                    ' Each output point is labelled with the category of the sample where its
+                    ' bucket closed.
+                    newCategories(newIndex) = categories(i - 1)
+                    newIndex += 1
+                    lastBucket = bucket
+                End If
             Next
             values = newValues
             categories = newCategories
@@ -534,11 +534,6 @@ Friend NotInheritable Class ChartRenderer
         range = New ValueRange(values)
         maxValue = range.ama()
         minValue = range.amb()
-        ' This overrides SetShowZeroLine for every later render: a zero line only appears when
-        ' data go below zero.
-        If minValue >= 0 Then
-            showZeroLine = False
-        End If
         padFraction = percentPadding / 100
         padding = (maxValue - minValue) * padFraction
         ' Labels run from min - padding to max + padding. For min 0, max 100 and 10 % padding, the
@@ -559,9 +554,9 @@ Friend NotInheritable Class ChartRenderer
                 yLabels(j) = FormatNumber(labelValue, decimalPlaces, TriState.True).ToString()
             End If
         Next
-        ' Shifts the data so the smallest value becomes 0. DrawZeroLine uses this offset to find
-        ' where 0 falls.
-        valueOffset = -minValue
+        ' Shifts the data so the smallest value becomes padding, as the lowest label is min -
+        ' padding. DrawZeroLine uses this offset to find where 0 falls.
+        valueOffset = padding - minValue
         For k = 0 To values.Count() - 1
             values(k) = values(k) + valueOffset
         Next
@@ -569,18 +564,16 @@ Friend NotInheritable Class ChartRenderer
         maxValue = range.ama()
         minValue = range.amb()
         span = maxValue - minValue
-        ' All-equal values give a span of 0. A scale of 1 avoids dividing by it.
+        ' All-equal values give a span of 0. A scale of 1 avoids dividing by it. The plot height
+        ' covers the labels' range, span plus padding above and below.
         If span <> 0 Then
-            valueScale = plotHeight / span
+            valueScale = plotHeight / (span + padding * 2)
         Else
             valueScale = 1
         End If
-        ' Maps 0..span into the band from padFraction to 1 - padFraction of the span, then into
-        ' pixels. With span 100, 10 % padding and plotHeight 305, value 0 becomes 30.5 px and
-        ' value 100 becomes 274.5 px.
+        ' Maps the shifted values into pixels. With data 0 to 100, 10 % padding and plotHeight
+        ' 305, value 0 becomes 25.4 px and value 100 becomes 279.6 px, where labels 0 and 100 fall.
         For m = 0 To values.Length - 1
-            values(m) = values(m) * (1 - padFraction * 2)
-            values(m) += span * padFraction
             values(m) = values(m) * valueScale
         Next
         ' CInt rounds half to even: 305 / 10 = 30.5 gives 30, so ten steps cover 300 px.
@@ -728,7 +721,7 @@ Friend NotInheritable Class ChartRenderer
             firstSize = chartGraphics.MeasureString(yLabels(0), axisFont)
             ' A label is drawn only while its lower half still reaches below axisTop. With
             ' gridStep 30, the tenth tick at y 60 is still labelled.
-            If tickStart.Y + firstSize.Height * 0.5 > axisTop Then
+            If showYLabels And tickStart.Y + firstSize.Height * 0.5 > axisTop Then
                 textSize = chartGraphics.MeasureString(yLabels(i), axisFont)
                 firstSize = chartGraphics.MeasureString(yLabels(0), axisFont)
                 chartGraphics.DrawString(yLabels(i), axisFont, labelBrush, axisLeft - yLabelGap - textSize.Width, tickStart.Y - CSng(firstSize.Height * 0.5))
@@ -774,7 +767,9 @@ Friend NotInheritable Class ChartRenderer
 
     Private Function DrawZeroLine() As Boolean
         On Error Resume Next
-        If showZeroLine Then
+        ' The line appears only when data go below zero: the offset then exceeds the padding, which
+        ' is the smallest shifted value.
+        If showZeroLine And valueOffset > minValue Then
             ' Zero lies valueOffset * valueScale pixels above plotBottom.
             chartGraphics.DrawLine(zeroLinePen, plotLeft + 1, CInt(plotBottom - valueOffset * valueScale + 1), plotRight - 1, CInt(plotBottom - valueOffset * valueScale + 1))
         End If
@@ -790,6 +785,7 @@ Friend NotInheritable Class ChartRenderer
         ' minus the value. At least one value is required.
         Dim y1 As Integer = CInt(values(0) - plotTop)
         y2 = CInt(values(0) - plotTop)
+        If curvePath IsNot Nothing Then curvePath.Dispose()
         curvePath = New GraphicsPath()
         Dim i As Integer
         For i = 1 To UBound(values, 1)

@@ -90,9 +90,9 @@ Friend Class EmailSettingsForm
         Dim CheckP As CheckBox
         CheckP = ShowPasswordCheck
         If Not CheckP.Checked Then
-            PasswordBox.UseSystemPasswordChar = False
-        Else
             PasswordBox.UseSystemPasswordChar = True
+        Else
+            PasswordBox.UseSystemPasswordChar = False
         End If
     End Sub
 End Class

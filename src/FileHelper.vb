@@ -95,6 +95,8 @@ Friend NotInheritable Class FileHelper
         ' Now write a line to the open file.
         PrintLine(td, storage)
         FileClose(td)
+        ' A failed step leaves its error in Err, so True means the text was written.
+        Return Err.Number = 0
     End Function
 
 #Region "Read per line"
@@ -165,8 +167,9 @@ Friend NotInheritable Class FileHelper
         Dim SR As New FileStream(path, FileMode.Open, FileAccess.Read, FileShare.Read)
         Dim MyReader As New StreamReader(SR)
 
-        ' A last line without a line break still counts, and an empty file gives 0.
-        Do While Not MyReader.ReadLine() Is Nothing
+        ' A last line without a line break still counts, and an empty file gives 0, as does a file
+        ' that cannot be opened.
+        Do While MyReader IsNot Nothing AndAlso Not MyReader.ReadLine() Is Nothing
             fileReader += 1
         Loop
 

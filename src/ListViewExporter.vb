@@ -1,7 +1,8 @@
 Friend NotInheritable Class ListViewExporter
 
     ''' <summary>
-    ''' Each item gives one CrLf-separated line of exactly Columns.Count comma-separated fields.
+    ''' Each item gives one CrLf-separated line of exactly Columns.Count fields separated by
+    ''' pDelimiter.
     ''' Under On Error Resume Next, a failing step is skipped and the partial text is still
     ''' returned.
     ''' </summary>
@@ -17,9 +18,8 @@ Friend NotInheritable Class ListViewExporter
 
         With pListView
             If pHasHeaders Then
-                lStringBuilder.Append(pDelimiter)
                 For Spalte = 0 To pListView.Columns.Count - 1
-                    If Spalte > 0 Then lStringBuilder.Append(","c)
+                    If Spalte > 0 Then lStringBuilder.Append(pDelimiter)
                     lStringBuilder.Append(pListView.Columns(Spalte).Text)
                 Next
             End If
@@ -31,9 +31,9 @@ Friend NotInheritable Class ListViewExporter
                     End If
 
                     For Spalte = 0 To pListView.Columns.Count - 1
-                        If Spalte > 0 Then .Append(","c)
-                        ' A missing subitem leaves an empty field. For example, two columns and
-                        ' one subitem "a" give "a,".
+                        If Spalte > 0 Then .Append(pDelimiter)
+                        ' A missing subitem leaves an empty field. For example, two columns, one
+                        ' subitem "a" and the delimiter "," give "a,".
                         If Spalte <= Zeile.SubItems.Count - 1 Then
                             .Append(Zeile.SubItems(Spalte).Text)
                         End If

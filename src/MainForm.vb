@@ -475,6 +475,7 @@ Partial Friend NotInheritable Class MainForm
         _backupSettings.SetPieBrushes(mybrushes)
         _backupSettings.Render()
         BoxGraficoQueijo.Image = _backupSettings.GetCanvas()
+        Graphics.Dispose()
 
     End Sub
 
@@ -580,8 +581,8 @@ Partial Friend NotInheritable Class MainForm
             .GridLines = False
             _detailSorter.Order = SortOrder.None
             .Dock = DockStyle.None
-            .Columns.Add(ResourceStrings.Strings(146))
             .Columns.Add(ResourceStrings.Strings(147))
+            .Columns.Add(ResourceStrings.Strings(146))
             If .Columns.Count > 1 Then
                 ' Same pattern as above: the first column is a fraction of Width - 4, and the
                 ' second takes whatever is left.
@@ -615,7 +616,7 @@ Partial Friend NotInheritable Class MainForm
                 .Columns(0).Width = (.Width * _quadColumnRatioFirst)
                 .Columns(1).Width = (.Width * _averageValue)
                 .Columns(2).Width = (.Width * _elapsedSeconds)
-                .Columns(3).Width = .Width - 4 - .Columns(0).Width * 3
+                .Columns(3).Width = .Width - 4 - .Columns(0).Width - .Columns(1).Width - .Columns(2).Width
             End If
 
             .HideSelection = False

@@ -41,7 +41,7 @@ Friend NotInheritable Class SortComparer
     '// (1): Compare the key.
     Friend Function Compare(ByVal x As Object, ByVal y As Object) As Integer Implements IComparer.Compare
 
-        ' If a conversion fails, the comparison stays zero and the two items count as equal.
+        ' Text that is not a number counts as zero in the number and size columns.
         On Error Resume Next
 
         Dim result As Integer
@@ -53,18 +53,20 @@ Friend NotInheritable Class SortComparer
 
         Select Case m_SortType
             Case "WholeNumber"
-                ' An empty cell counts as zero, so blank entries sort with zeros.
-                If xText = String.Empty Then
+                ' An empty or non-numeric cell counts as zero, so such entries sort with zeros.
+                If Not IsNumeric(xText) Then
                     xText = "0"
                 End If
-                If yText = String.Empty Then
+                If Not IsNumeric(yText) Then
                     yText = "0"
                 End If
                 ' // Number is a whole number
                 m_ObjectCompare = m_Comparer.Compare(Int(xText), Int(yText))
             Case "Size"
                 ' Size is represented by numbers + a string. We want to sort by the numbers
-                m_ObjectCompare = m_Comparer.Compare(Int(xText.Replace(" kb", String.Empty)), Int(yText.Replace(" kb", String.Empty)))
+                xText = xText.Replace(" kb", String.Empty)
+                yText = yText.Replace(" kb", String.Empty)
+                m_ObjectCompare = m_Comparer.Compare(Int(If(IsNumeric(xText), xText, "0")), Int(If(IsNumeric(yText), yText, "0")))
             Case Else
                 ' // Text is fine
                 m_ObjectCompare = m_Comparer.Compare(xText, yText)

@@ -61,7 +61,7 @@ Friend NotInheritable Class SpanFinder
         End If
 
         ' _End is the index of the end marker itself, so the marker stays outside the selection.
-        _End = input.IndexOf(overlimits, tmpPos)
+        _End = input.IndexOf(overlimits, tmpPos + 1)
         _Success = True
 
     End Sub

@@ -1,7 +1,7 @@
 Module TextHelpers
   Friend Keywords As String = ""
-  Friend FirstPart As String = "(?<![a-z0-9_-])(?:\*{1,2})(?=[a-z0-9_<\\-])(.*?)(?<=[a-z0-9_-])\1(?![a-z0-9_])"
-  Friend SecondPart As String = "(?<![\w\/>])(?:_|-)(?=[\w<\\])(.*?)(?<=[\w])\1(?![\w])(?![^<]*?<\/a>)"
+  Friend FirstPart As String = "(?<![a-z0-9_-])(\*{1,2})(?=[a-z0-9_<\\-])(.*?)(?<=[a-z0-9_-])\1(?![a-z0-9_])"
+  Friend SecondPart As String = "(?<![\w\/>])(_|-)(?=[\w<\\])(.*?)(?<=[\w])\1(?![\w])(?![^<]*?<\/a>)"
   Friend JoinedParts As String = String.Concat(FirstPart, SecondPart, "!")
 
   ''' <summary>
@@ -91,7 +91,7 @@ Module TextHelpers
     On Error Resume Next
     ' The comparisons are ordinal, so case matters.
     Return ((Not String.CompareOrdinal(pTratamento, "itálico") = 0) And
-            (Not String.CompareOrdinal(pTratamento, "NEGRITO") = 0) And
+            (Not String.CompareOrdinal(pTratamento, "negrito") = 0) And
             (Not String.CompareOrdinal(pTratamento, "sublinhado") = 0))
   End Function
 End Module

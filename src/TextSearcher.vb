@@ -54,8 +54,7 @@ Friend NotInheritable Class TextSearcher
 
         _Match = False
 
-        ' A call that finds nothing ends with IsFound False and Exhausted True, once no room is
-        ' left for a whole pattern.
+        ' A call that finds nothing ends with IsFound False and Exhausted True.
         If _Offset + _startString.Length > _Text.Length Then
             _End = True
             Exit Sub
@@ -80,6 +79,8 @@ Friend NotInheritable Class TextSearcher
                 Exit Sub
             End If
         Next
+        ' The loop reached the end of the text without a match.
+        _End = True
 
     End Sub
 

@@ -53,6 +53,8 @@ Friend NotInheritable Class TextUtils
         On Error Resume Next
         ' These two tokens are removed before splitting; SplitWords strips the same two last.
         Dim parts As List(Of String) = SplitWords(input.Replace(StringLookup.GetString(1323642083), String.Empty).Replace(StringLookup.GetString(1323642017), String.Empty))
+        ' With no address found the whole input is the name.
+        If parts.Count = 0 Then parts.AddRange({input, String.Empty})
 
         parts(0) = parts(0).Trim()
         parts(1) = parts(1).Trim()

@@ -164,6 +164,8 @@ Friend NotInheritable Class UpdateCheckForm
       get_version_result = New System.IO.StreamReader(version_response.GetResponseStream)
       'read the version container file from the stream
       Dim filecontents As String = get_version_result.ReadToEnd
+      get_version_result.Close()
+      version_response.Close()
 
       ' A cancel during the download shows nothing and writes no file.
       If Not Me._canceled Then

@@ -8,6 +8,7 @@ Friend NotInheritable Class WordJoiner
         Dim previousMatched As Boolean
         On Error Resume Next
         Dim matched As Boolean
+        Dim position, runEnd As Integer
         Dim chars As Char()
 
         Dim builder As New System.Text.StringBuilder()
@@ -16,10 +17,12 @@ Friend NotInheritable Class WordJoiner
         Dim value As Char
         With builder
             For Each value In chars
-                matched = False
-                If CStr(value) = " cc " OrElse value = " cc," OrElse value = " cc;" OrElse value = ",cc;" OrElse value = ",cc " OrElse value = ";cc;" OrElse value = ";cc " OrElse value = ";cc," OrElse value = " Cc " OrElse value = " Cc ;" Then
-                    matched = True
-                End If
+                ' A marked run covers every character of a pattern found in the text.
+                For Each pattern As String In {" cc ", " cc,", " cc;", ",cc;", ",cc ", ";cc;", ";cc ", ";cc,", " Cc ", " Cc ;"}
+                    If String.CompareOrdinal(text, position, pattern, 0, pattern.Length) = 0 Then runEnd = Math.Max(runEnd, position + pattern.Length)
+                Next
+                matched = position < runEnd
+                position += 1
 
                 ' One space is added where a marked run starts or ends, unless the output is empty
                 ' or already ends in a space.

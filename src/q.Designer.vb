@@ -319,8 +319,8 @@ Partial Class q
         '
         Me.ApagarToolStripMenuItem.Image = CType(Resources2.GetBitmap08(), System.Drawing.Image)
         Me.ApagarToolStripMenuItem.Name = StringLookup.bqj(1323645296)
-        Me.ApagarToolStripMenuItem.ShortcutKeyDisplayString = StringLookup.bqj(1323646404)
-        Me.ApagarToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.A
+        Me.ApagarToolStripMenuItem.ShortcutKeyDisplayString = Nothing
+        Me.ApagarToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Shift Or System.Windows.Forms.Keys.A
         Me.ApagarToolStripMenuItem.Size = New System.Drawing.Size(206, 22)
         Me.ApagarToolStripMenuItem.Text = StringLookup.bqj(1323645330)
         '
@@ -333,8 +333,8 @@ Partial Class q
         '
         Me.SeleccionarTudoToolStripMenuItem.Image = CType(Resources2.GetBitmap47(), System.Drawing.Image)
         Me.SeleccionarTudoToolStripMenuItem.Name = StringLookup.bqj(1323645387)
-        Me.SeleccionarTudoToolStripMenuItem.ShortcutKeyDisplayString = StringLookup.bqj(1323646863)
-        Me.SeleccionarTudoToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.T
+        Me.SeleccionarTudoToolStripMenuItem.ShortcutKeyDisplayString = Nothing
+        Me.SeleccionarTudoToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Shift Or System.Windows.Forms.Keys.T
         Me.SeleccionarTudoToolStripMenuItem.Size = New System.Drawing.Size(206, 22)
         Me.SeleccionarTudoToolStripMenuItem.Text = StringLookup.bqj(1323645410)
         '
@@ -347,8 +347,8 @@ Partial Class q
         '
         Me.LocalizarToolStripMenuItem.Image = CType(Resources2.GetBitmap40(), System.Drawing.Image)
         Me.LocalizarToolStripMenuItem.Name = StringLookup.bqj(1323645457)
-        Me.LocalizarToolStripMenuItem.ShortcutKeyDisplayString = StringLookup.bqj(1323645290)
-        Me.LocalizarToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.L
+        Me.LocalizarToolStripMenuItem.ShortcutKeyDisplayString = Nothing
+        Me.LocalizarToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Shift Or System.Windows.Forms.Keys.L
         Me.LocalizarToolStripMenuItem.Size = New System.Drawing.Size(206, 22)
         Me.LocalizarToolStripMenuItem.Text = StringLookup.bqj(1323645494)
         '
@@ -366,8 +366,8 @@ Partial Class q
         '
         Me.AmpliarToolStripMenuItem.Image = CType(Resources2.GetBitmap07(), System.Drawing.Image)
         Me.AmpliarToolStripMenuItem.Name = StringLookup.bqj(1323645557)
-        Me.AmpliarToolStripMenuItem.ShortcutKeyDisplayString = StringLookup.bqj(1323646404)
-        Me.AmpliarToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.A
+        Me.AmpliarToolStripMenuItem.ShortcutKeyDisplayString = Nothing
+        Me.AmpliarToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Add
         Me.AmpliarToolStripMenuItem.Size = New System.Drawing.Size(158, 22)
         Me.AmpliarToolStripMenuItem.Text = StringLookup.bqj(1323645588)
         '
@@ -375,8 +375,8 @@ Partial Class q
         '
         Me.ReduzirToolStripMenuItem.Image = CType(Resources2.GetBitmap42(), System.Drawing.Image)
         Me.ReduzirToolStripMenuItem.Name = StringLookup.bqj(1323645607)
-        Me.ReduzirToolStripMenuItem.ShortcutKeyDisplayString = StringLookup.bqj(1323646648)
-        Me.ReduzirToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.R
+        Me.ReduzirToolStripMenuItem.ShortcutKeyDisplayString = Nothing
+        Me.ReduzirToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Subtract
         Me.ReduzirToolStripMenuItem.Size = New System.Drawing.Size(158, 22)
         Me.ReduzirToolStripMenuItem.Text = StringLookup.bqj(1323645638)
         '
@@ -403,8 +403,8 @@ Partial Class q
         '
         Me.CorToolStripMenuItem.Image = CType(Resources2.GetBitmap15(), System.Drawing.Image)
         Me.CorToolStripMenuItem.Name = StringLookup.bqj(1323645764)
-        Me.CorToolStripMenuItem.ShortcutKeyDisplayString = StringLookup.bqj(1323645157)
-        Me.CorToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.C
+        Me.CorToolStripMenuItem.ShortcutKeyDisplayString = Nothing
+        Me.CorToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Shift Or System.Windows.Forms.Keys.C
         Me.CorToolStripMenuItem.Size = New System.Drawing.Size(212, 22)
         Me.CorToolStripMenuItem.Text = StringLookup.bqj(1323645795)
         '
@@ -418,8 +418,8 @@ Partial Class q
         Me.NegritoToolStripMenuItem.CheckOnClick = True
         Me.NegritoToolStripMenuItem.Image = CType(Resources2.GetBitmap33(), System.Drawing.Image)
         Me.NegritoToolStripMenuItem.Name = StringLookup.bqj(1323645828)
-        Me.NegritoToolStripMenuItem.ShortcutKeyDisplayString = StringLookup.bqj(1323646354)
-        Me.NegritoToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.N
+        Me.NegritoToolStripMenuItem.ShortcutKeyDisplayString = Nothing
+        Me.NegritoToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.B
         Me.NegritoToolStripMenuItem.Size = New System.Drawing.Size(212, 22)
         Me.NegritoToolStripMenuItem.Text = StringLookup.bqj(1323645863)
         '
@@ -428,8 +428,8 @@ Partial Class q
         Me.ItalicoToolStripMenuItem.CheckOnClick = True
         Me.ItalicoToolStripMenuItem.Image = CType(Resources2.GetBitmap31(), System.Drawing.Image)
         Me.ItalicoToolStripMenuItem.Name = StringLookup.bqj(1323645878)
-        Me.ItalicoToolStripMenuItem.ShortcutKeyDisplayString = StringLookup.bqj(1323646758)
-        Me.ItalicoToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.I
+        Me.ItalicoToolStripMenuItem.ShortcutKeyDisplayString = Nothing
+        Me.ItalicoToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Shift Or System.Windows.Forms.Keys.I
         Me.ItalicoToolStripMenuItem.Size = New System.Drawing.Size(212, 22)
         Me.ItalicoToolStripMenuItem.Text = StringLookup.bqj(1323645905)
         '
@@ -438,8 +438,8 @@ Partial Class q
         Me.SublinhadoToolStripMenuItem.CheckOnClick = True
         Me.SublinhadoToolStripMenuItem.Image = CType(Resources2.GetBitmap48(), System.Drawing.Image)
         Me.SublinhadoToolStripMenuItem.Name = StringLookup.bqj(1323645920)
-        Me.SublinhadoToolStripMenuItem.ShortcutKeyDisplayString = StringLookup.bqj(1323646951)
-        Me.SublinhadoToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.S
+        Me.SublinhadoToolStripMenuItem.ShortcutKeyDisplayString = Nothing
+        Me.SublinhadoToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.U
         Me.SublinhadoToolStripMenuItem.Size = New System.Drawing.Size(212, 22)
         Me.SublinhadoToolStripMenuItem.Text = StringLookup.bqj(1323639814)
         '
@@ -452,8 +452,8 @@ Partial Class q
         '
         Me.CentrarToolStripMenuItem.Image = CType(Resources2.GetBitmap04(), System.Drawing.Image)
         Me.CentrarToolStripMenuItem.Name = StringLookup.bqj(1323639859)
-        Me.CentrarToolStripMenuItem.ShortcutKeyDisplayString = StringLookup.bqj(1323646404)
-        Me.CentrarToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.A
+        Me.CentrarToolStripMenuItem.ShortcutKeyDisplayString = Nothing
+        Me.CentrarToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.M
         Me.CentrarToolStripMenuItem.Size = New System.Drawing.Size(212, 22)
         Me.CentrarToolStripMenuItem.Text = StringLookup.bqj(1323639890)
         '
@@ -489,8 +489,8 @@ Partial Class q
         '
         Me.AjudaSubToolStripMenuItem.Image = CType(Resources2.GetBitmap03(), System.Drawing.Image)
         Me.AjudaSubToolStripMenuItem.Name = StringLookup.bqj(1323640137)
-        Me.AjudaSubToolStripMenuItem.ShortcutKeyDisplayString = StringLookup.bqj(1323646404)
-        Me.AjudaSubToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.A
+        Me.AjudaSubToolStripMenuItem.ShortcutKeyDisplayString = Nothing
+        Me.AjudaSubToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.F1
         Me.AjudaSubToolStripMenuItem.Size = New System.Drawing.Size(152, 22)
         Me.AjudaSubToolStripMenuItem.Text = StringLookup.bqj(1323640124)
         '
@@ -503,8 +503,8 @@ Partial Class q
         '
         Me.AcercaToolStripMenuItem.Image = CType(Resources2.GetBitmap29(), System.Drawing.Image)
         Me.AcercaToolStripMenuItem.Name = StringLookup.bqj(1323640180)
-        Me.AcercaToolStripMenuItem.ShortcutKeyDisplayString = StringLookup.bqj(1323645157)
-        Me.AcercaToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.C
+        Me.AcercaToolStripMenuItem.ShortcutKeyDisplayString = Nothing
+        Me.AcercaToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.F1
         Me.AcercaToolStripMenuItem.Size = New System.Drawing.Size(152, 22)
         Me.AcercaToolStripMenuItem.Text = StringLookup.bqj(1323640214)
         '

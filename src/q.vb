@@ -23,11 +23,11 @@ Friend NotInheritable Class q
     End Sub
 
     ''' <summary>
-    ''' ConfirmClose may save, but e.Cancel is never set, so the form closes whatever the answer.
+    ''' ConfirmClose may save. The form stays open when the text was to be saved and was not.
     ''' </summary>
     Private Sub q_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         On Error Resume Next
-        ConfirmClose()
+        e.Cancel = Not ConfirmClose()
     End Sub
 
     Private Sub q_Load(sender As Object, e As EventArgs) Handles Me.Load
@@ -298,13 +298,13 @@ Friend NotInheritable Class q
     End Sub
 
     ''' <summary>
-    ''' ConfirmClose runs first so unsaved text can be saved before it is replaced. Its errors are
-    ''' reported but do not stop the open.
+    ''' ConfirmClose runs first so unsaved text can be saved before it is replaced; a save that
+    ''' was chosen and not done stops the open. Its errors are reported but do not stop the open.
     ''' </summary>
     Private Sub Open_Click(sender As Object, e As EventArgs) Handles BAbrir.Click
 
         Try
-            ConfirmClose()
+            If Not ConfirmClose() Then Return
         Catch ex As Exception
             MsgBox(ResourceStrings.bou(229), MsgBoxStyle.Critical, ResourceStrings.bou(230))
         End Try
@@ -327,6 +327,11 @@ Friend NotInheritable Class q
                     line = reader.ReadLine()
                 End While
                 reader.Close()
+                ' A rich-text file is loaded with its formatting, and Save writes back to the
+                ' opened file in its own format.
+                SaveFileDialog.FilterIndex = If(BoxEditorDeTexto.Text.StartsWith("{\rtf"), 1, 2)
+                If SaveFileDialog.FilterIndex = 1 Then BoxEditorDeTexto.LoadFile(OpenFileDialog.FileName, RichTextBoxStreamType.RichText)
+                SaveFileDialog.FileName = OpenFileDialog.FileName
                 ' Setting Text fires TextChanged, which enables Save. Disabling it after the loop
                 ' makes the freshly loaded file count as saved.
                 BGuardar.Enabled = False
@@ -369,13 +374,15 @@ Friend NotInheritable Class q
     Private Sub New_Click(sender As Object, e As EventArgs) Handles BNovo.Click
         On Error Resume Next
 
-        ' Saving is offered only when the editor has text, whatever the Save button state. The
-        ' text is cleared whatever the save outcome.
+        ' Saving is offered only when the editor has text, whatever the Save button state. A save
+        ' that was chosen and not done keeps the text.
         If BoxEditorDeTexto.Text <> String.Empty Then
-            If MessageBox.Show(ResourceStrings.bou(236), ResourceStrings.bou(237), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.Yes Then SaveDocument()
+            If MessageBox.Show(ResourceStrings.bou(236), ResourceStrings.bou(237), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.Yes Then SaveDocument() : If BGuardar.Enabled Then Return
         End If
 
         BoxEditorDeTexto.Clear()
+        ' The new text has no file yet, so Save asks for one.
+        SaveFileDialog.FileName = String.Empty
         BoxEditorDeTexto.Focus()
 
     End Sub
@@ -402,9 +409,11 @@ Friend NotInheritable Class q
     ''' </summary>
     Private Sub Exit_Click(sender As Object, e As EventArgs) Handles BSair.Click
         On Error Resume Next
-        ConfirmClose()
+        If Not ConfirmClose() Then Return
         BGuardar.Enabled = False
         NotifyIcon.Visible = False
+        ' Ends the wait of a window minimized to the tray.
+        _inTray = False
         Close()
     End Sub
 
@@ -526,12 +535,17 @@ Friend NotInheritable Class q
 
     End Sub
 
+    ''' <summary>
+    ''' False when the user chose to save and the text is still unsaved, for example after
+    ''' cancelling the save dialog.
+    ''' </summary>
     Friend Function ConfirmClose() As Boolean
         On Error Resume Next
 
         If BGuardar.Enabled Then
-            If MsgBox(ResourceStrings.bou(238), MsgBoxStyle.YesNo, ResourceStrings.bou(239)) = MsgBoxResult.Yes Then SaveDocument()
+            If MsgBox(ResourceStrings.bou(238), MsgBoxStyle.YesNo, ResourceStrings.bou(239)) = MsgBoxResult.Yes Then SaveDocument() : Return Not BGuardar.Enabled
         End If
+        Return True
 
     End Function
 
@@ -1082,20 +1096,20 @@ Friend NotInheritable Class q
 
         footerText = builder.ToString
 
-        ' The footer is measured inside the printable area but centred on the full paper width, 55
-        ' units above the paper's bottom edge. With paper 827 wide and text 200 wide, x =
-        ' CInt(413.5) - 100 = 314.
+        ' The footer is measured inside the printable area but centred on the full page width, 55
+        ' units above the page's bottom edge, as the page is turned. With a page 827 wide and text
+        ' 200 wide, x = CInt(413.5) - 100 = 314.
         textSize = e.Graphics.MeasureString(footerText, footerFont, New SizeF(printWidth, printHeight), format, footerText.Length, 1)
 
-        e.Graphics.DrawString(footerText, footerFont, Brushes.Black, CInt(PrintDocument.DefaultPageSettings.PaperSize.Width * 0.5) - CInt(textSize.Width * 0.5), PrintDocument.DefaultPageSettings.PaperSize.Height - textSize.Height - 55, New StringFormat(StringFormatFlags.LineLimit))
+        e.Graphics.DrawString(footerText, footerFont, Brushes.Black, CInt(e.PageBounds.Width * 0.5) - CInt(textSize.Width * 0.5), e.PageBounds.Height - textSize.Height - 55, New StringFormat(StringFormatFlags.LineLimit))
 
         PrintDocument.DocumentName = _documentTitle
 
         textSize = e.Graphics.MeasureString(_documentTitle, footerFont, New SizeF(printWidth, printHeight), format, _documentTitle.Length, 1)
 
-        ' The title is centred the same way and placed 10 units from the top edge of the paper,
+        ' The title is centred the same way and placed 10 units from the top edge of the page,
         ' inside the top margin.
-        e.Graphics.DrawString(_documentTitle, footerFont, Brushes.Black, CInt(PrintDocument.DefaultPageSettings.PaperSize.Width * 0.5) - CInt(textSize.Width * 0.5), 10, New StringFormat(StringFormatFlags.LineLimit))
+        e.Graphics.DrawString(_documentTitle, footerFont, Brushes.Black, CInt(e.PageBounds.Width * 0.5) - CInt(textSize.Width * 0.5), 10, New StringFormat(StringFormatFlags.LineLimit))
 
         builder = New StringBuilder()
         builder.Append(ResourceStrings.bou(241))
@@ -1104,13 +1118,15 @@ Friend NotInheritable Class q
 
         pageText = builder.ToString
 
+        footerFont.Dispose()
         footerFont = New Font(StringLookup.bqj(1323644550), 8.25F, FontStyle.Regular, GraphicsUnit.Point, Byte.MinValue)
 
         textSize = e.Graphics.MeasureString(pageText, footerFont, New SizeF(printWidth, printHeight), format, footerText.Length, 1)
 
-        ' The page label sits 65 units in from the right paper edge, on the same baseline as the
+        ' The page label sits 65 units in from the right page edge, on the same baseline as the
         ' footer.
-        e.Graphics.DrawString(pageText, footerFont, Brushes.Black, PrintDocument.DefaultPageSettings.PaperSize.Width - textSize.Width - 65, PrintDocument.DefaultPageSettings.PaperSize.Height - textSize.Height - 55, New StringFormat(StringFormatFlags.LineLimit))
+        e.Graphics.DrawString(pageText, footerFont, Brushes.Black, e.PageBounds.Width - textSize.Width - 65, e.PageBounds.Height - textSize.Height - 55, New StringFormat(StringFormatFlags.LineLimit))
+        footerFont.Dispose()
 
         ' The returned value is where the next page starts. Pages continue while it is below
         ' TextLength.

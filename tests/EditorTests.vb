@@ -42,18 +42,28 @@ Public Class EditorTests
         editor.Close()
     End Sub
 
-    ''' <summary>Answers the next modal dialog as OK once it shows, after running beforeAnswer.</summary>
-    Private Shared Sub AnswerNextDialog(beforeAnswer As Action)
+    ''' <summary>
+    ''' Answers the next modal dialogs in turn, each once it shows, with the answers given (OK when
+    ''' none is), after running beforeAnswer.
+    ''' </summary>
+    Private Shared Sub AnswerNextDialog(beforeAnswer As Action, ParamArray answers() As DialogResult)
+        If answers.Length = 0 Then answers = {DialogResult.OK}
+        Dim answered As New List(Of Form)
         Dim timer As New Timer With {.Interval = 100}
         AddHandler timer.Tick, Sub()
-                                   Dim dialog As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Modal)
+                                   Dim dialog As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Modal AndAlso f.Visible AndAlso Not answered.Contains(f))
                                    If dialog Is Nothing Then Return
-                                   timer.Stop()
+                                   answered.Add(dialog)
+                                   If answered.Count = answers.Length Then timer.Stop()
                                    If beforeAnswer IsNot Nothing Then beforeAnswer()
-                                   dialog.DialogResult = DialogResult.OK
+                                   dialog.DialogResult = answers(answered.Count - 1)
                                End Sub
         timer.Start()
     End Sub
+
+    Private Shared Function MenuItems(items As ToolStripItemCollection) As IEnumerable(Of ToolStripMenuItem)
+        Return items.OfType(Of ToolStripMenuItem)().SelectMany(Function(m) MenuItems(m.DropDownItems).Concat({m}))
+    End Function
 
     Private Shared Function Page(g As Graphics, lines As Integer, box As EditorBox) As PrintPageEventArgs
         Dim height As Integer = CInt(Math.Ceiling(box.Font.GetHeight(g) * lines)) + 1
@@ -93,6 +103,71 @@ Public Class EditorTests
     End Sub
 
     <Fact>
+    Public Sub EditorKeepsTextWhoseSaveIsCancelledAndSavesToTheFileItOpened()
+        Dim editor As q = OpenEditor("Dear friend")
+        Dim box As EditorBox = editor.BoxEditorDeTexto
+        box.AppendText("!")
+        AnswerNextDialog(Nothing, DialogResult.Yes, DialogResult.Cancel)
+        editor.Close()
+        Assert.True(editor.Visible)
+
+        ' An RTF file opens with its formatting, and Save writes back to it.
+        Dim rich As String = Path.GetTempFileName()
+        Using source As New RichTextBox With {.Text = "bold"}
+            source.SelectAll()
+            source.SelectionFont = New Font(source.Font, FontStyle.Bold)
+            source.SaveFile(rich, RichTextBoxStreamType.RichText)
+        End Using
+        editor.BGuardar.Enabled = False
+        editor.OpenFileDialog.FileName = rich
+        ' The file dialog's Open button, pressed as a user would once the dialog has filled in.
+        Dim opener As New Timer With {.Interval = 300}
+        AddHandler opener.Tick, Sub() Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Modal AndAlso f.Visible)?.AcceptButton.PerformClick()
+        opener.Start()
+        editor.BAbrir.PerformClick()
+        opener.Dispose()
+        Assert.Equal("bold", box.Text.TrimEnd())
+        box.Select(0, 4)
+        Assert.True(box.SelectionFont.Bold)
+        box.Select(4, 0)
+        box.SelectedText = " again"
+        editor.BGuardar.PerformClick()
+        Using reopened As New RichTextBox
+            reopened.LoadFile(rich, RichTextBoxStreamType.RichText)
+            Assert.Equal("bold again", reopened.Text.TrimEnd())
+        End Using
+
+        ' A new document has no file yet.
+        AnswerNextDialog(Nothing, DialogResult.No)
+        editor.BNovo.PerformClick()
+        Assert.Equal(String.Empty, box.Text)
+        Assert.Equal(String.Empty, editor.SaveFileDialog.FileName)
+        CloseEditor(editor)
+        File.Delete(rich)
+    End Sub
+
+    <Fact>
+    Public Sub ExitFromTheTrayMenuEndsTheTrayWait()
+        Dim editor As q = OpenEditor("tray")
+        editor.BGuardar.Enabled = False
+        Dim ticks As Integer, stuck As Boolean
+        Dim timer As New Timer With {.Interval = 300}
+        AddHandler timer.Tick, Sub()
+                                   ticks += 1
+                                   If ticks = 1 Then editor.MenuNotifySair.PerformClick() : Return
+                                   ' Still waiting a tick after Exit: the test ends the wait itself.
+                                   stuck = True
+                                   timer.Stop()
+                                   GetType(q).GetField("_inTray", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(editor, False)
+                               End Sub
+        timer.Start()
+        editor.BFBotSystemTray.PerformClick()
+        timer.Dispose()
+        Assert.False(stuck)
+        Assert.True(editor.IsDisposed)
+    End Sub
+
+    <Fact>
     Public Sub EditCommandsActOnTheText()
         Dim editor As q = OpenEditor("one two three")
         Dim box As EditorBox = editor.BoxEditorDeTexto
@@ -126,6 +201,9 @@ Public Class EditorTests
         Assert.Equal(2.0F, box.ZoomFactor)
         editor.BReduzir.PerformClick()
         Assert.Equal(1.0F, box.ZoomFactor)
+        ' Every menu shortcut runs one command.
+        Dim shortcuts = MenuItems(editor.MenuEditor.Items).Select(Function(m) m.ShortcutKeys).Where(Function(k) k <> Keys.None).ToList()
+        Assert.Equal(shortcuts.Count, shortcuts.Distinct().Count())
 
         box.Select(1, 5)
         editor.ColorDialog.Color = Color.Red
@@ -248,8 +326,9 @@ Public Class EditorTests
             TextHelpers.ToggleFontStyle(box, "other")
             Assert.Equal(FontStyle.Regular, box.SelectionFont.Style)
         End Using
-        Assert.False(TextHelpers.IsNotReserved("NEGRITO"))
-        Assert.True(TextHelpers.IsNotReserved("negrito"))
+        Assert.False(TextHelpers.IsNotReserved("negrito"))
+        Assert.True(TextHelpers.IsNotReserved("NEGRITO"))
+        Assert.Equal("bold", Text.RegularExpressions.Regex.Match("a *bold* b", TextHelpers.FirstPart).Groups(2).Value)
     End Sub
 
     <Fact>
@@ -288,6 +367,11 @@ Public Class EditorTests
             SpanFinder.SelectBetween(box, "[", "]")
             Assert.Equal(9, box.SelectionStart)
             Assert.Equal(0, box.SelectionLength)
+            ' An end marker just before the caret is not the one after it.
+            box.Text = "[ab] c]"
+            box.Select(4, 0)
+            SpanFinder.SelectBetween(box, "[", "]")
+            Assert.Equal("ab] c", box.SelectedText)
         End Using
     End Sub
 End Class

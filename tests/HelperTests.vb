@@ -28,8 +28,9 @@ Public Class HelperTests
     End Sub
 
     <Fact>
-    Public Sub SqueezeWordsKeepsPlainText()
+    Public Sub SqueezeWordsSetsCcMarkersApartAndKeepsPlainText()
         Assert.Equal("jane doe x", WordJoiner.SqueezeWords("jane doe x"))
+        Assert.Equal("ann ,cc; bob", WordJoiner.SqueezeWords("ann,cc;bob"))
     End Sub
 
     <Fact>
@@ -48,6 +49,11 @@ Public Class HelperTests
         exact.FindNext()
         Assert.Equal(3, exact.Position())
         Assert.True(New TextSearcher("abc", String.Empty, 0, True).Exhausted())
+        Dim one As New TextSearcher("ab", "a", 0, True)
+        one.FindNext()
+        one.FindNext()
+        Assert.False(one.IsFound())
+        Assert.True(one.Exhausted())
     End Sub
 
     <Fact>
@@ -74,6 +80,9 @@ Public Class HelperTests
         Assert.False(FileHelper.IsFile(IO.Path.Combine(folder, "missing")))
         FileHelper.WriteText(file, "one" & vbCrLf & "two")
         Assert.Equal(2, FileHelper.CountLines(file))
+        Dim missing As Threading.Tasks.Task(Of Integer) = Threading.Tasks.Task.Run(Function() FileHelper.CountLines(IO.Path.Combine(folder, "missing")))
+        Assert.True(missing.Wait(10000))
+        Assert.Equal(0, missing.Result)
         Assert.Equal("one|two", FileHelper.ReadLinesJoined(file, "|"))
         FileHelper.DeleteFile(file)
         Assert.Equal(String.Empty, FileHelper.ReadText(file))
@@ -143,7 +152,7 @@ Public Class HelperTests
     <Fact>
     Public Sub ListViewExporterWritesOneLinePerRowWithEveryColumn()
         Using list As ListView = NewList({"a", "1"}, {"b"})
-            Assert.Equal(";Name,Value" & vbCrLf & "a,1" & vbCrLf & "b,", ListViewExporter.BuildListViewCsv(list, True, ";"))
+            Assert.Equal("Name;Value" & vbCrLf & "a;1" & vbCrLf & "b;", ListViewExporter.BuildListViewCsv(list, True, ";"))
         End Using
     End Sub
 
@@ -165,6 +174,9 @@ Public Class HelperTests
         Assert.Equal(0, New SortComparer(SortOrder.None).Compare("a", "b"))
         Assert.True(New SortComparer(CType(7, SortOrder)).Compare("a", "b") < 0)
         Assert.True(New SortComparer(SortOrder.Ascending, "Size").Compare("10 KB", "9 KB") > 0)
+        ' Text that is no number counts as zero.
+        Assert.True(New SortComparer(SortOrder.Ascending, "WholeNumber").Compare("n/a", "5") < 0)
+        Assert.True(New SortComparer(SortOrder.Ascending, "Size").Compare("? KB", "3 KB") < 0)
     End Sub
 
     <Fact>

@@ -92,14 +92,8 @@ Public Class MainFormTests
         Return GetType(ChartRenderer).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(chart)
     End Function
 
-    <Theory>
-    <InlineData(1, New Double() {1, 5, 8, 9})>
-    <InlineData(2, New Double() {1, 2, 3, 4})>
-    <InlineData(3, New Double() {1, 3.5, 5.5, 6.5})>
-    <InlineData(4, New Double() {5, 8, 9, 7})>
-    Public Sub ChartRendererBucketsTheValuesByMode(ByVal mode As Integer, ByVal expected() As Double)
-        ' 41 pixels at 10 apart hold 4 points, so 8 values fall into the buckets [1] [2,3] [4,5]
-        ' [6,7]; the last mode takes the sample at which each bucket closes.
+    ''' <summary>A chart whose plot is 41 by 100 pixels: at 10 pixels apart it holds 4 points.</summary>
+    Private Shared Function SmallChart() As ChartRenderer
         Dim chart As New ChartRenderer(41, 100)
         chart.SetLeftMargin(0)
         chart.SetRightMargin(0)
@@ -107,7 +101,19 @@ Public Class MainFormTests
         chart.SetBottomMargin(0)
         chart.SetTickLength(0)
         chart.SetMinSpacing(10)
-        chart.SetValues(New Double() {1, 5, 2, 8, 3, 9, 4, 7})
+        Return chart
+    End Function
+
+    <Theory>
+    <InlineData(1, New Double() {5, 8, 9, 7})>
+    <InlineData(2, New Double() {1, 2, 3, 4})>
+    <InlineData(3, New Double() {3, 5, 6, 5.5})>
+    <InlineData(4, New Double() {5, 8, 9, 4})>
+    Public Sub ChartRendererBucketsTheValuesByMode(ByVal mode As Integer, ByVal expected() As Double)
+        ' 8 values fall into the 4 buckets [1,5] [2,8] [3,9] [7,4]; the last mode takes the sample
+        ' at which each bucket closes.
+        Dim chart As ChartRenderer = SmallChart()
+        chart.SetValues(New Double() {1, 5, 2, 8, 3, 9, 7, 4})
         chart.SetCategories(New String() {"a", "b", "c", "d", "e", "f", "g", "h"})
         chart.SetAggregationMode(mode)
         chart.ComputeLayout()
@@ -117,6 +123,46 @@ Public Class MainFormTests
         Dim drawn() As Double = CType(PrivateField(chart, "values"), Double())
         Assert.Equal(expected.Select(Function(v) Math.Round((v - low) * 100 / (high - low), 6)).ToArray(), drawn.Select(Function(v) Math.Round(v, 6)).ToArray())
         Assert.Equal(New String() {"b", "d", "f", "h"}, CType(PrivateField(chart, "categories"), String()))
+    End Sub
+
+    ''' <summary>The rows of the bitmap that hold a pixel of the colour.</summary>
+    Private Shared Function RowsWith(ByVal image As Bitmap, ByVal colour As Color, ByVal lastX As Integer) As List(Of Integer)
+        Dim rows As New List(Of Integer)
+        For y As Integer = 1 To image.Height - 2
+            For x As Integer = 1 To lastX
+                If image.GetPixel(x, y).ToArgb() = colour.ToArgb() AndAlso Not rows.Contains(y) Then rows.Add(y)
+            Next
+        Next
+        Return rows
+    End Function
+
+    <Fact>
+    Public Sub ChartRendererPadsTheDataLikeItsLabelsAndDrawsTheZeroLineAndLabelsOnlyWhenAsked()
+        ' As many values as points, with 10 % padding: labels run from -10 to 110 over 100 pixels,
+        ' and every value is drawn where its label falls.
+        Dim chart As ChartRenderer = SmallChart()
+        chart.SetPercentPadding(10)
+        chart.SetZeroLinePen(Pens.Red)
+        chart.SetValues(New Double() {0, 100, 50, 25})
+        chart.SetCategories(New String() {"a", "b", "c", "d"})
+        chart.ComputeLayout()
+        Dim drawn() As Double = CType(PrivateField(chart, "values"), Double())
+        Assert.Equal(New Double() {8.333, 91.667, 50, 29.167}, drawn.Select(Function(v) Math.Round(v, 3)).ToArray())
+        Assert.Empty(RowsWith(chart.GetBitmap(), Color.Red, 39))
+
+        ' Data below zero on the same chart: zero falls at (20 + 10) / 120 of the height.
+        chart.SetValues(New Double() {-20, 80, 0, 30})
+        chart.ComputeLayout()
+        Assert.Equal({100 - 25 + 1}, RowsWith(chart.GetBitmap(), Color.Red, 39))
+
+        ' Without y labels, nothing is drawn left of the tick marks (axisLeft 70 - 7).
+        chart = New ChartRenderer(300, 200)
+        chart.SetShowYLabels(False)
+        chart.SetValues(New Double() {1, 2, 3})
+        chart.SetCategories(New String() {"a", "b", "c"})
+        chart.ComputeLayout()
+        Dim image As Bitmap = chart.GetBitmap()
+        Assert.Empty(Enumerable.Range(1, 61).Where(Function(x) Enumerable.Range(1, 197).Any(Function(y) image.GetPixel(x, y).ToArgb() <> Color.White.ToArgb())))
     End Sub
 
     <Fact>
