@@ -9,6 +9,7 @@ Friend NotInheritable Class WordJoiner
         On Error Resume Next
         Dim matched As Boolean
         Dim position, runEnd As Integer
+        Dim patterns As String() = {" cc ", " cc,", " cc;", ",cc;", ",cc ", ";cc;", ";cc ", ";cc,", " Cc ", " Cc ;"}
         Dim chars As Char()
 
         Dim builder As New System.Text.StringBuilder()
@@ -18,7 +19,7 @@ Friend NotInheritable Class WordJoiner
         With builder
             For Each value In chars
                 ' A marked run covers every character of a pattern found in the text.
-                For Each pattern As String In {" cc ", " cc,", " cc;", ",cc;", ",cc ", ";cc;", ";cc ", ";cc,", " Cc ", " Cc ;"}
+                For Each pattern As String In patterns
                     If String.CompareOrdinal(text, position, pattern, 0, pattern.Length) = 0 Then runEnd = Math.Max(runEnd, position + pattern.Length)
                 Next
                 matched = position < runEnd
