@@ -70,7 +70,7 @@ Friend NotInheritable Class ChartRenderer
     'Axis labels
     Private tickMarkLength As Integer = 7
     Private axisLabelGap As Integer = 7
-    Private axisFont As Font = New Font(StringLookup.bqj(1323641224), 8, FontStyle.Regular)
+    Private axisFont As Font = New Font(StringLookup.GetString(1323641224), 8, FontStyle.Regular)
     Private decimalPlaces As Integer = 2
     Private useIntegerLabels As Boolean = True
     Private integerThreshold As Integer = 4
@@ -89,8 +89,8 @@ Friend NotInheritable Class ChartRenderer
     ''' </summary>
     Private minSpacing As Integer = 4
     'Title
-    Private title As String = StringLookup.bqj(1323641220)
-    Private titleFont As Font = New Font(StringLookup.bqj(1323641224), 11, FontStyle.Bold)
+    Private title As String = StringLookup.GetString(1323641220)
+    Private titleFont As Font = New Font(StringLookup.GetString(1323641224), 11, FontStyle.Bold)
     Private titleBrush As Brush = New SolidBrush(Color.Black)
     Private showTitleBox As Boolean = True
     Private titleBoxPaddingY As Integer = 2
@@ -105,11 +105,11 @@ Friend NotInheritable Class ChartRenderer
     Private pointerBrush As Brush = Brushes.Gray
     'Mode label
     Private modeLabel As String
-    Private modeLabel1 As String = StringLookup.bqj(1323641260)
+    Private modeLabel1 As String = StringLookup.GetString(1323641260)
     Private modeLabel2 As String
-    Private modeLabel3 As String = StringLookup.bqj(1323641260)
-    Private defaultModeLabel As String = StringLookup.bqj(1323641260)
-    Private labelFont As Font = New Font(StringLookup.bqj(1323641224), 9, FontStyle.Regular)
+    Private modeLabel3 As String = StringLookup.GetString(1323641260)
+    Private defaultModeLabel As String = StringLookup.GetString(1323641260)
+    Private labelFont As Font = New Font(StringLookup.GetString(1323641224), 9, FontStyle.Regular)
     Private labelTextBrush As Brush = New SolidBrush(Color.Black)
     Private showLabelBox As Boolean = True
     Private labelBoxPaddingY As Integer = 2
@@ -124,13 +124,13 @@ Friend NotInheritable Class ChartRenderer
     Private labelPointerBrush As Brush = Brushes.Gray
     'Subtitle
     Private subtitle As String = String.Empty
-    Private subtitleFont As Font = New Font(StringLookup.bqj(1323641224), 9, FontStyle.Regular)
+    Private subtitleFont As Font = New Font(StringLookup.GetString(1323641224), 9, FontStyle.Regular)
     Private subtitleBrush As Brush = New SolidBrush(Color.Black)
     Private subtitleOffsetX As Integer = 0
     Private subtitleOffsetY As Integer = 10
     'Footnote
     Private footnote As String = String.Empty
-    Private footnoteFont As Font = New Font(StringLookup.bqj(1323641224), 9, FontStyle.Regular)
+    Private footnoteFont As Font = New Font(StringLookup.GetString(1323641224), 9, FontStyle.Regular)
     Private footnoteBrush As Brush = New SolidBrush(Color.Black)
     Private footnoteOffsetX As Integer = 10
     Private footnoteOffsetY As Integer = 0
@@ -652,7 +652,7 @@ Friend NotInheritable Class ChartRenderer
             ' The label's bottom edge sits halfway between the row of category labels and the
             ' image bottom. With axisBottom 360, sample text 13 px high and both gaps 7, the row
             ' ends at 387 and the base is 393.5 in a 400 px image.
-            labelBase = imageHeight - (imageHeight - (axisBottom + chartGraphics.MeasureString(StringLookup.bqj(1323641289), axisFont).Height + labelTopGap + axisLabelGap)) * 0.5
+            labelBase = imageHeight - (imageHeight - (axisBottom + chartGraphics.MeasureString(StringLookup.GetString(1323641289), axisFont).Height + labelTopGap + axisLabelGap)) * 0.5
             labelY = CInt(labelBase - textSize.Height)
             If showLabelBox Then
                 labelLeft = labelX - labelBoxPaddingX

@@ -10,13 +10,13 @@ Friend NotInheritable Class DocumentSearch
     Private _target As TextBoxBase
 
     Public Sub New()
-        Text = ResourceStrings.bou(37)
+        Text = ResourceStrings.Strings(37)
         FormBorderStyle = FormBorderStyle.FixedToolWindow
         ShowInTaskbar = False
         ClientSize = New Size(300, 40)
         PesquisarCaixa.SetBounds(8, 10, 190, 20)
         BotLocalizar.SetBounds(206, 8, 86, 24)
-        BotLocalizar.Text = ResourceStrings.bou(37)
+        BotLocalizar.Text = ResourceStrings.Strings(37)
         Controls.AddRange(New Control() {PesquisarCaixa, BotLocalizar})
         AcceptButton = BotLocalizar
     End Sub

@@ -40,9 +40,9 @@ Friend NotInheritable Class FileHelper
             ' The extension starts after the first match of the looked-up separator, not the last.
             ' If there is no match, IndexOf gives -1 and the whole path is returned. hasName only
             ' controls lowercasing.
-            Return path.Substring(path.IndexOf(StringLookup.bqj(1323634903)) + 1, path.Length - (path.IndexOf(StringLookup.bqj(1323634903)) + 1)).ToLower()
+            Return path.Substring(path.IndexOf(StringLookup.GetString(1323634903)) + 1, path.Length - (path.IndexOf(StringLookup.GetString(1323634903)) + 1)).ToLower()
         Else
-            Return path.Substring(path.IndexOf(StringLookup.bqj(1323634903)) + 1, path.Length - (path.IndexOf(StringLookup.bqj(1323634903)) + 1))
+            Return path.Substring(path.IndexOf(StringLookup.GetString(1323634903)) + 1, path.Length - (path.IndexOf(StringLookup.GetString(1323634903)) + 1))
         End If
     End Function
 

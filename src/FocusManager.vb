@@ -107,8 +107,8 @@ Friend NotInheritable Class FocusManager
 
             ' The caption is resource 28 with the StringLookup token replaced by 282 for lists,
             ' 283 for text boxes, 284 for browsers, or nothing when none of these has focus.
-            mainWindow.GuardarDocumentoToolStripMenuItem.Text = ResourceStrings.Values(28).Replace(StringLookup.GetString(1323643918), ResourceStrings.Values(282))
-            mainWindow.BFBotGuardarDocumento.Text = ResourceStrings.Values(28).Replace(StringLookup.GetString(1323643918), ResourceStrings.Values(282))
+            mainWindow.GuardarDocumentoToolStripMenuItem.Text = ResourceStrings.Strings(28).Replace(StringLookup.GetString(1323643918), ResourceStrings.Strings(282))
+            mainWindow.BFBotGuardarDocumento.Text = ResourceStrings.Strings(28).Replace(StringLookup.GetString(1323643918), ResourceStrings.Strings(282))
 
             mainWindow.AumentarToolStripMenuItem.Enabled = False
             mainWindow.BFBotAmpliar.Enabled = False
@@ -119,8 +119,8 @@ Friend NotInheritable Class FocusManager
             mainWindow.EditarDadosToolStripMenuItem.Enabled = True
             mainWindow.BFBotEditar.Enabled = True
 
-            mainWindow.EditarDadosToolStripMenuItem.Text = ResourceStrings.Values(46)
-            mainWindow.BFBotEditar.Text = ResourceStrings.Values(46)
+            mainWindow.EditarDadosToolStripMenuItem.Text = ResourceStrings.Strings(46)
+            mainWindow.BFBotEditar.Text = ResourceStrings.Strings(46)
 
             ' This runs last in the branch, so anything it sets overrides the values assigned
             ' above.
@@ -147,8 +147,8 @@ Friend NotInheritable Class FocusManager
             mainWindow.GuardarDocumentoToolStripMenuItem.Enabled = True
             mainWindow.BFBotGuardarDocumento.Enabled = True
 
-            mainWindow.GuardarDocumentoToolStripMenuItem.Text = ResourceStrings.Values(28).Replace(StringLookup.GetString(1323643918), ResourceStrings.Values(283))
-            mainWindow.BFBotGuardarDocumento.Text = ResourceStrings.Values(28).Replace(StringLookup.GetString(1323643918), ResourceStrings.Values(283))
+            mainWindow.GuardarDocumentoToolStripMenuItem.Text = ResourceStrings.Strings(28).Replace(StringLookup.GetString(1323643918), ResourceStrings.Strings(283))
+            mainWindow.BFBotGuardarDocumento.Text = ResourceStrings.Strings(28).Replace(StringLookup.GetString(1323643918), ResourceStrings.Strings(283))
 
             mainWindow.AumentarToolStripMenuItem.Enabled = True
             mainWindow.BFBotAmpliar.Enabled = True
@@ -166,8 +166,8 @@ Friend NotInheritable Class FocusManager
                 mainWindow.BFBotEditar.Enabled = False
             End If
 
-            mainWindow.EditarDadosToolStripMenuItem.Text = ResourceStrings.Values(45)
-            mainWindow.BFBotEditar.Text = ResourceStrings.Values(45)
+            mainWindow.EditarDadosToolStripMenuItem.Text = ResourceStrings.Strings(45)
+            mainWindow.BFBotEditar.Text = ResourceStrings.Strings(45)
         ElseIf TypeOf focusedControl Is WebBrowser AndAlso focusedControl.Focused Then
             mainWindow.CopiarToolStripMenuItem.Enabled = True
             mainWindow.BFBotCopiar.Enabled = True
@@ -190,8 +190,8 @@ Friend NotInheritable Class FocusManager
             mainWindow.GuardarDocumentoToolStripMenuItem.Enabled = True
             mainWindow.BFBotGuardarDocumento.Enabled = True
 
-            mainWindow.GuardarDocumentoToolStripMenuItem.Text = ResourceStrings.Values(28).Replace(StringLookup.GetString(1323643918), ResourceStrings.Values(284))
-            mainWindow.BFBotGuardarDocumento.Text = ResourceStrings.Values(28).Replace(StringLookup.GetString(1323643918), ResourceStrings.Values(284))
+            mainWindow.GuardarDocumentoToolStripMenuItem.Text = ResourceStrings.Strings(28).Replace(StringLookup.GetString(1323643918), ResourceStrings.Strings(284))
+            mainWindow.BFBotGuardarDocumento.Text = ResourceStrings.Strings(28).Replace(StringLookup.GetString(1323643918), ResourceStrings.Strings(284))
 
             ' UpperLimit is tested first, so it wins when both limits are met. With LowerLimit 0
             ' and UpperLimit 5, Position 5 disables back, 0 disables forward, and 2 enables both.
@@ -219,8 +219,8 @@ Friend NotInheritable Class FocusManager
             mainWindow.EditarDadosToolStripMenuItem.Enabled = False
             mainWindow.BFBotEditar.Enabled = False
 
-            mainWindow.EditarDadosToolStripMenuItem.Text = ResourceStrings.Values(46)
-            mainWindow.BFBotEditar.Text = ResourceStrings.Values(46)
+            mainWindow.EditarDadosToolStripMenuItem.Text = ResourceStrings.Strings(46)
+            mainWindow.BFBotEditar.Text = ResourceStrings.Strings(46)
         Else
             ' No tracked control has focus, so every command is disabled and the caption token is
             ' removed.
@@ -245,8 +245,8 @@ Friend NotInheritable Class FocusManager
             mainWindow.GuardarDocumentoToolStripMenuItem.Enabled = False
             mainWindow.BFBotGuardarDocumento.Enabled = False
 
-            mainWindow.GuardarDocumentoToolStripMenuItem.Text = ResourceStrings.Values(28).Replace(StringLookup.GetString(1323643918), String.Empty)
-            mainWindow.BFBotGuardarDocumento.Text = ResourceStrings.Values(28).Replace(StringLookup.GetString(1323643918), String.Empty)
+            mainWindow.GuardarDocumentoToolStripMenuItem.Text = ResourceStrings.Strings(28).Replace(StringLookup.GetString(1323643918), String.Empty)
+            mainWindow.BFBotGuardarDocumento.Text = ResourceStrings.Strings(28).Replace(StringLookup.GetString(1323643918), String.Empty)
 
             mainWindow.BFBotAmpliar.Enabled = False
             mainWindow.BFBotReduzir.Enabled = False
@@ -257,8 +257,8 @@ Friend NotInheritable Class FocusManager
             mainWindow.EditarDadosToolStripMenuItem.Enabled = False
             mainWindow.BFBotEditar.Enabled = False
 
-            mainWindow.EditarDadosToolStripMenuItem.Text = ResourceStrings.Values(46)
-            mainWindow.BFBotEditar.Text = ResourceStrings.Values(46)
+            mainWindow.EditarDadosToolStripMenuItem.Text = ResourceStrings.Strings(46)
+            mainWindow.BFBotEditar.Text = ResourceStrings.Strings(46)
         End If
 
         mainWindow = Nothing

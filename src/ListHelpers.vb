@@ -111,6 +111,6 @@ Module ListHelpers
   End Function
 
   Friend Sub OpenLink()
-    Process.Start(String.Empty & ResourceStrings.Values(207) & ResourceStrings.Values(242))
+    Process.Start(String.Empty & ResourceStrings.Strings(207) & ResourceStrings.Strings(242))
   End Sub
 End Module

@@ -6,8 +6,8 @@ Partial Friend NotInheritable Class MainForm
     Private Sub BotMensagemEmailEditar_Click(sender As Object, e As EventArgs) Handles BotMensagemEmailEditar.Click
         Dim editor As New q With {
             ._initialText = BoxCorpoEmail.Text,
-            ._documentTitle = ResourceStrings.bou(235),
-            ._windowTitleText = ResourceStrings.bou(205)
+            ._documentTitle = ResourceStrings.Strings(235),
+            ._windowTitleText = ResourceStrings.Strings(205)
         }
         editor.Show()
     End Sub

@@ -1,5 +1,5 @@
 ''' <summary>
-''' The program's caption table, in English. Strings, Values, Items and bou read the same table.
+''' The program's caption table, in English.
 ''' </summary>
 Friend NotInheritable Class ResourceStrings
     Private Shared ReadOnly _table As New Dictionary(Of Integer, String) From {
@@ -257,20 +257,8 @@ Friend NotInheritable Class ResourceStrings
         Return _table(index)
     End Function
 
-    Friend Shared Function Values(ByVal index As Integer) As String
-        Return Strings(index)
-    End Function
-
-    Friend Shared Function Items(ByVal index As Integer) As String
-        Return Strings(index)
-    End Function
-
-    Friend Shared Function bou(ByVal index As Integer) As String
-        Return Strings(index)
-    End Function
-
     ''' <summary>The program's name, which opens a log entry.</summary>
-    Friend Shared Function bot() As String
+    Friend Shared Function ProgramName() As String
         Return Strings(22)
     End Function
 End Class

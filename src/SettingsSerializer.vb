@@ -188,9 +188,9 @@ Module SettingsSerializer
                 builder.Append(",")
 
                 If column.Owner = NameRecord.Account.comRepeticoes Then
-                    builder.Append(StringLookup.bqj(1323641374))
+                    builder.Append(StringLookup.GetString(1323641374))
                 Else
-                    builder.Append(StringLookup.bqj(1323641365))
+                    builder.Append(StringLookup.GetString(1323641365))
                 End If
 
                 builder.Append(",")
@@ -508,181 +508,181 @@ Module SettingsSerializer
         builder = New Text.StringBuilder
 
         With builder
-            .Append(StringLookup.bqj(1323641377))
+            .Append(StringLookup.GetString(1323641377))
             .Append("="c)
             .Append(escapeToken)
-            .Append(StringLookup.bqj(1323641395))
+            .Append(StringLookup.GetString(1323641395))
             .Append("="c)
             .Append(delimiterToken)
             ' The same lookup string also ends every entry built by FormatLogEntry.
-            .Append(StringLookup.bqj(1323641411))
-            .Append(StringLookup.bqj(1323641475))
+            .Append(StringLookup.GetString(1323641411))
+            .Append(StringLookup.GetString(1323641475))
             .Append(sendToContacts)
             .Append(delimiterToken)
-            .Append(StringLookup.bqj(1323641518))
+            .Append(StringLookup.GetString(1323641518))
             .Append(contactText)
             .Append(delimiterToken)
-            .Append(StringLookup.bqj(1323641523))
+            .Append(StringLookup.GetString(1323641523))
             .Append(contactIndex1)
             .Append(delimiterToken)
-            .Append(StringLookup.bqj(1323641562))
+            .Append(StringLookup.GetString(1323641562))
             .Append(contactIndex2)
             .Append(delimiterToken)
-            .Append(StringLookup.bqj(1323641570))
+            .Append(StringLookup.GetString(1323641570))
             .Append(contactOption1)
             .Append(delimiterToken)
-            .Append(StringLookup.bqj(1323641588))
+            .Append(StringLookup.GetString(1323641588))
             .Append(contactOption2)
             .Append(delimiterToken)
-            .Append(StringLookup.bqj(1323641617))
+            .Append(StringLookup.GetString(1323641617))
             .Append(contactOption3)
             .Append(delimiterToken)
-            .Append(StringLookup.bqj(1323641648))
+            .Append(StringLookup.GetString(1323641648))
             .Append(contactOption4)
             .Append(delimiterToken)
-            .Append(StringLookup.bqj(1323641683))
+            .Append(StringLookup.GetString(1323641683))
             .Append(contactNote)
             .Append(delimiterToken)
-            .Append(StringLookup.bqj(1323641727))
+            .Append(StringLookup.GetString(1323641727))
             .Append(contactFields)
             .Append(delimiterToken)
-            .Append(StringLookup.bqj(1323641731))
+            .Append(StringLookup.GetString(1323641731))
             .Append(contactColumns)
             .Append(delimiterToken)
-            .Append(StringLookup.bqj(1323641749))
+            .Append(StringLookup.GetString(1323641749))
             .Append(conditionText)
             .Append(delimiterToken)
-            .Append(StringLookup.bqj(1323641778))
+            .Append(StringLookup.GetString(1323641778))
             .Append(conditions)
             .Append(delimiterToken)
-            .Append(StringLookup.bqj(1323641818))
+            .Append(StringLookup.GetString(1323641818))
             .Append(emailOption1)
             .Append(delimiterToken)
-            .Append(StringLookup.bqj(1323641851))
+            .Append(StringLookup.GetString(1323641851))
             .Append(emailOption2)
             .Append(delimiterToken)
-            .Append(StringLookup.bqj(1323635740))
+            .Append(StringLookup.GetString(1323635740))
             .Append(emailOption3)
             .Append(delimiterToken)
-            .Append(StringLookup.bqj(1323635769))
+            .Append(StringLookup.GetString(1323635769))
             .Append(emailOption4)
             .Append(delimiterToken)
-            .Append(StringLookup.bqj(1323635794))
+            .Append(StringLookup.GetString(1323635794))
             .Append(messageFieldText)
             .Append(delimiterToken)
-            .Append(StringLookup.bqj(1323635834))
+            .Append(StringLookup.GetString(1323635834))
             .Append(messageFields)
             .Append(delimiterToken)
-            .Append(StringLookup.bqj(1323635842))
+            .Append(StringLookup.GetString(1323635842))
             .Append(messageOption1)
             .Append(delimiterToken)
-            .Append(StringLookup.bqj(1323635881))
+            .Append(StringLookup.GetString(1323635881))
             .Append(messageOption2)
             .Append(delimiterToken)
-            .Append(StringLookup.bqj(1323635892))
+            .Append(StringLookup.GetString(1323635892))
             .Append(messageSortIndex)
             .Append(delimiterToken)
-            .Append(StringLookup.bqj(1323635926))
+            .Append(StringLookup.GetString(1323635926))
             .Append(messageOption3)
             .Append(delimiterToken)
-            .Append(StringLookup.bqj(1323635954))
+            .Append(StringLookup.GetString(1323635954))
             .Append(logText1)
             .Append(delimiterToken)
             ' Written order does not follow capture order: logOption5 and logOption6 come right
             ' after logText1, and logOption1 to logOption3 come after logText3. Adding a field
             ' means adding its label, value and delimiter here as well as in both capture
             ' procedures.
-            .Append(StringLookup.bqj(1323635993))
+            .Append(StringLookup.GetString(1323635993))
             .Append(logOption5)
             .Append(delimiterToken)
-            .Append(StringLookup.bqj(1323636028))
+            .Append(StringLookup.GetString(1323636028))
             .Append(logOption6)
             .Append(delimiterToken)
-            .Append(StringLookup.bqj(1323636061))
+            .Append(StringLookup.GetString(1323636061))
             .Append(logText2)
             .Append(delimiterToken)
-            .Append(StringLookup.bqj(1323636092))
+            .Append(StringLookup.GetString(1323636092))
             .Append(logText3)
             .Append(delimiterToken)
-            .Append(StringLookup.bqj(1323636124))
+            .Append(StringLookup.GetString(1323636124))
             .Append(logOption1)
             .Append(delimiterToken)
-            .Append(StringLookup.bqj(1323636145))
+            .Append(StringLookup.GetString(1323636145))
             .Append(logOption2)
             .Append(delimiterToken)
-            .Append(StringLookup.bqj(1323636180))
+            .Append(StringLookup.GetString(1323636180))
             .Append(logOption3)
             .Append(delimiterToken)
-            .Append(StringLookup.bqj(1323636210))
+            .Append(StringLookup.GetString(1323636210))
             .Append(logText4)
             .Append(delimiterToken)
-            .Append(StringLookup.bqj(1323636251))
+            .Append(StringLookup.GetString(1323636251))
             .Append(logOption4)
             .Append(delimiterToken)
-            .Append(StringLookup.bqj(1323636261))
+            .Append(StringLookup.GetString(1323636261))
             .Append(logText5)
             .Append(delimiterToken)
-            .Append(StringLookup.bqj(1323636291))
+            .Append(StringLookup.GetString(1323636291))
             .Append(logText6)
             .Append(delimiterToken)
-            .Append(StringLookup.bqj(1323636334))
+            .Append(StringLookup.GetString(1323636334))
             .Append(logOption7)
             .Append(delimiterToken)
-            .Append(StringLookup.bqj(1323636350))
+            .Append(StringLookup.GetString(1323636350))
             .Append(logOption8)
             .Append(delimiterToken)
-            .Append(StringLookup.bqj(1323636379))
+            .Append(StringLookup.GetString(1323636379))
             .Append(logText7)
             .Append(delimiterToken)
-            .Append(StringLookup.bqj(1323636391))
+            .Append(StringLookup.GetString(1323636391))
             .Append(logText8)
             .Append(delimiterToken)
-            .Append(StringLookup.bqj(1323636420))
+            .Append(StringLookup.GetString(1323636420))
             .Append(scheduleText1)
             .Append(delimiterToken)
-            .Append(StringLookup.bqj(1323636453))
+            .Append(StringLookup.GetString(1323636453))
             .Append(scheduleText2)
             .Append(delimiterToken)
-            .Append(StringLookup.bqj(1323636485))
+            .Append(StringLookup.GetString(1323636485))
             .Append(scheduleText3)
             .Append(delimiterToken)
-            .Append(StringLookup.bqj(1323636518))
+            .Append(StringLookup.GetString(1323636518))
             .Append(scheduleText4)
             .Append(delimiterToken)
-            .Append(StringLookup.bqj(1323636546))
+            .Append(StringLookup.GetString(1323636546))
             .Append(scheduleText5)
             .Append(delimiterToken)
-            .Append(StringLookup.bqj(1323636585))
+            .Append(StringLookup.GetString(1323636585))
             .Append(scheduleText6)
             .Append(delimiterToken)
-            .Append(StringLookup.bqj(1323636605))
+            .Append(StringLookup.GetString(1323636605))
             .Append(scheduleOption1)
             .Append(delimiterToken)
-            .Append(StringLookup.bqj(1323636612))
+            .Append(StringLookup.GetString(1323636612))
             .Append(scheduleOption2)
             .Append(delimiterToken)
-            .Append(StringLookup.bqj(1323636655))
+            .Append(StringLookup.GetString(1323636655))
             .Append(scheduleOption3)
             .Append(delimiterToken)
-            .Append(StringLookup.bqj(1323636662))
+            .Append(StringLookup.GetString(1323636662))
             .Append(scheduleOption4)
             .Append(delimiterToken)
-            .Append(StringLookup.bqj(1323636697))
+            .Append(StringLookup.GetString(1323636697))
             .Append(scheduleOption5)
             .Append(delimiterToken)
-            .Append(StringLookup.bqj(1323636734))
+            .Append(StringLookup.GetString(1323636734))
             .Append(scheduleOption6)
             .Append(delimiterToken)
-            .Append(StringLookup.bqj(1323634718))
+            .Append(StringLookup.GetString(1323634718))
             .Append(scheduleOption7)
             .Append(delimiterToken)
-            .Append(StringLookup.bqj(1323634751))
+            .Append(StringLookup.GetString(1323634751))
             .Append(scheduleNumbers)
             .Append(delimiterToken)
-            .Append(StringLookup.bqj(1323634755))
+            .Append(StringLookup.GetString(1323634755))
             .Append(scheduleNames)
             .Append(delimiterToken)
-            .Append(StringLookup.bqj(1323634774))
+            .Append(StringLookup.GetString(1323634774))
             ' No delimiter follows the last value, so the text ends with the schedule values
             ' themselves.
             .Append(scheduleValues)
@@ -721,22 +721,22 @@ Module SettingsSerializer
 
             ' Replacement is done per value before the joining commas are added, so those commas
             ' are never replaced.
-            builder.Append(contactItem.SubItems(0).Text.Replace(StringLookup.bqj(1323643028), escapeToken))
+            builder.Append(contactItem.SubItems(0).Text.Replace(StringLookup.GetString(1323643028), escapeToken))
 
         Next
         sendToContacts = builder.ToString
 
-        contactText = AppHost.Forms.MainForm.BoxCorpoEmail.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
-        contactIndex1 = AppHost.Forms.MainForm.ComboPrioridade.SelectedIndex.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
-        contactIndex2 = AppHost.Forms.MainForm.ComboPrivacidade.SelectedIndex.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        contactText = AppHost.Forms.MainForm.BoxCorpoEmail.Text.Replace(StringLookup.GetString(1323643028), escapeToken)
+        contactIndex1 = AppHost.Forms.MainForm.ComboPrioridade.SelectedIndex.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
+        contactIndex2 = AppHost.Forms.MainForm.ComboPrivacidade.SelectedIndex.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
 
-        contactOption1 = AppHost.Forms.MainForm.CheckPedirReciboLeitura.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
-        contactOption2 = AppHost.Forms.MainForm.CheckPedirReciboEntrega.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
-        contactOption3 = AppHost.Forms.MainForm.CheckHTMLEmail.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
-        contactOption4 = AppHost.Forms.MainForm.CheckPlainTextVersion.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        contactOption1 = AppHost.Forms.MainForm.CheckPedirReciboLeitura.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
+        contactOption2 = AppHost.Forms.MainForm.CheckPedirReciboEntrega.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
+        contactOption3 = AppHost.Forms.MainForm.CheckHTMLEmail.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
+        contactOption4 = AppHost.Forms.MainForm.CheckPlainTextVersion.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
 
 
-        contactNote = AppHost.Forms.MainForm.BoxCamposExtraHeader.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
+        contactNote = AppHost.Forms.MainForm.BoxCamposExtraHeader.Text.Replace(StringLookup.GetString(1323643028), escapeToken)
 
         '=============================================
         '
@@ -766,11 +766,11 @@ Module SettingsSerializer
                     builder.Append(",")
                 End If
 
-                builder.Append(contactField.Key().Replace(StringLookup.bqj(1323643028), escapeToken))
+                builder.Append(contactField.Key().Replace(StringLookup.GetString(1323643028), escapeToken))
 
                 builder.Append(",")
 
-                builder.Append(contactField.Value().Replace(StringLookup.bqj(1323643028), escapeToken))
+                builder.Append(contactField.Value().Replace(StringLookup.GetString(1323643028), escapeToken))
 
                 contactField = Nothing
 
@@ -802,19 +802,19 @@ Module SettingsSerializer
                     builder.Append(",")
                 End If
 
-                builder.Append(column.Name().Replace(StringLookup.bqj(1323643028), escapeToken))
+                builder.Append(column.Name().Replace(StringLookup.GetString(1323643028), escapeToken))
 
                 builder.Append(",")
 
                 If column.Owner = NameRecord.Account.comRepeticoes Then
-                    builder.Append(StringLookup.bqj(1323641374))
+                    builder.Append(StringLookup.GetString(1323641374))
                 Else
-                    builder.Append(StringLookup.bqj(1323641365))
+                    builder.Append(StringLookup.GetString(1323641365))
                 End If
 
                 builder.Append(",")
 
-                builder.Append(column.Alias().Replace(StringLookup.bqj(1323643028), escapeToken))
+                builder.Append(column.Alias().Replace(StringLookup.GetString(1323643028), escapeToken))
 
                 column = Nothing
 
@@ -824,7 +824,7 @@ Module SettingsSerializer
 
         contactColumns = builder.ToString
 
-        conditionText = AppHost.Forms.MainForm.BoxDestinProcurar.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
+        conditionText = AppHost.Forms.MainForm.BoxDestinProcurar.Text.Replace(StringLookup.GetString(1323643028), escapeToken)
 
         '=============================================
         '
@@ -844,11 +844,11 @@ Module SettingsSerializer
                     builder.Append(",")
                 End If
 
-                builder.Append(condition.Key.Replace(StringLookup.bqj(1323643028), escapeToken))
+                builder.Append(condition.Key.Replace(StringLookup.GetString(1323643028), escapeToken))
 
                 builder.Append(",")
 
-                builder.Append(condition.Value.Replace(StringLookup.bqj(1323643028), escapeToken))
+                builder.Append(condition.Value.Replace(StringLookup.GetString(1323643028), escapeToken))
 
                 condition = Nothing
             Next
@@ -868,11 +868,11 @@ Module SettingsSerializer
                         builder.Append(",")
                     End If
 
-                    builder.Append(listedCondition.Key.Replace(StringLookup.bqj(1323643028), escapeToken))
+                    builder.Append(listedCondition.Key.Replace(StringLookup.GetString(1323643028), escapeToken))
 
                     builder.Append(",")
 
-                    builder.Append(listedCondition.Value.Replace(StringLookup.bqj(1323643028), escapeToken))
+                    builder.Append(listedCondition.Value.Replace(StringLookup.GetString(1323643028), escapeToken))
 
                     listedCondition = Nothing
 
@@ -888,12 +888,12 @@ Module SettingsSerializer
         '   GET EMAIL TAB
         '
         '=============================================
-        emailOption1 = AppHost.Forms.MainForm.CheckParaCriarNomesSemNumeros.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
-        emailOption2 = AppHost.Forms.MainForm.CheckParaPorUserQdSemNome.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
-        emailOption3 = AppHost.Forms.MainForm.RadioParaEnviarATodos.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
-        emailOption4 = AppHost.Forms.MainForm.RadioParaEnviarASeleccionados.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        emailOption1 = AppHost.Forms.MainForm.CheckParaCriarNomesSemNumeros.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
+        emailOption2 = AppHost.Forms.MainForm.CheckParaPorUserQdSemNome.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
+        emailOption3 = AppHost.Forms.MainForm.RadioParaEnviarATodos.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
+        emailOption4 = AppHost.Forms.MainForm.RadioParaEnviarASeleccionados.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
 
-        messageFieldText = AppHost.Forms.MainForm.BoxRemetProcurar.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
+        messageFieldText = AppHost.Forms.MainForm.BoxRemetProcurar.Text.Replace(StringLookup.GetString(1323643028), escapeToken)
 
         '=============================================
         '
@@ -913,31 +913,31 @@ Module SettingsSerializer
                     builder.Append(",")
                 End If
 
-                builder.Append(messageField.Source().Replace(StringLookup.bqj(1323643028), escapeToken))
+                builder.Append(messageField.Source().Replace(StringLookup.GetString(1323643028), escapeToken))
 
                 builder.Append(",")
 
-                builder.Append(messageField.Text().Replace(StringLookup.bqj(1323643028), escapeToken))
+                builder.Append(messageField.Text().Replace(StringLookup.GetString(1323643028), escapeToken))
 
                 builder.Append(",")
 
-                builder.Append(messageField.Label().Replace(StringLookup.bqj(1323643028), escapeToken))
+                builder.Append(messageField.Label().Replace(StringLookup.GetString(1323643028), escapeToken))
 
                 builder.Append(",")
 
-                builder.Append(messageField.Notes().Replace(StringLookup.bqj(1323643028), escapeToken))
+                builder.Append(messageField.Notes().Replace(StringLookup.GetString(1323643028), escapeToken))
 
                 builder.Append(",")
 
-                builder.Append(messageField.Hint().Replace(StringLookup.bqj(1323643028), escapeToken))
+                builder.Append(messageField.Hint().Replace(StringLookup.GetString(1323643028), escapeToken))
 
                 builder.Append(",")
 
-                builder.Append(messageField.IsEnabled.ToString.Replace(StringLookup.bqj(1323643028), escapeToken))
+                builder.Append(messageField.IsEnabled.ToString.Replace(StringLookup.GetString(1323643028), escapeToken))
 
                 builder.Append(",")
 
-                builder.Append(messageField.Tag().Replace(StringLookup.bqj(1323643028), escapeToken))
+                builder.Append(messageField.Tag().Replace(StringLookup.GetString(1323643028), escapeToken))
 
                 messageField = Nothing
 
@@ -959,31 +959,31 @@ Module SettingsSerializer
                         builder.Append(",")
                     End If
 
-                    builder.Append(listedMessageField.Source().Replace(StringLookup.bqj(1323643028), escapeToken))
+                    builder.Append(listedMessageField.Source().Replace(StringLookup.GetString(1323643028), escapeToken))
 
                     builder.Append(",")
 
-                    builder.Append(listedMessageField.Text().Replace(StringLookup.bqj(1323643028), escapeToken))
+                    builder.Append(listedMessageField.Text().Replace(StringLookup.GetString(1323643028), escapeToken))
 
                     builder.Append(",")
 
-                    builder.Append(listedMessageField.Label().Replace(StringLookup.bqj(1323643028), escapeToken))
+                    builder.Append(listedMessageField.Label().Replace(StringLookup.GetString(1323643028), escapeToken))
 
                     builder.Append(",")
 
-                    builder.Append(listedMessageField.Notes().Replace(StringLookup.bqj(1323643028), escapeToken))
+                    builder.Append(listedMessageField.Notes().Replace(StringLookup.GetString(1323643028), escapeToken))
 
                     builder.Append(",")
 
-                    builder.Append(listedMessageField.Hint().Replace(StringLookup.bqj(1323643028), escapeToken))
+                    builder.Append(listedMessageField.Hint().Replace(StringLookup.GetString(1323643028), escapeToken))
 
                     builder.Append(",")
 
-                    builder.Append(listedMessageField.IsEnabled.ToString.Replace(StringLookup.bqj(1323643028), escapeToken))
+                    builder.Append(listedMessageField.IsEnabled.ToString.Replace(StringLookup.GetString(1323643028), escapeToken))
 
                     builder.Append(",")
 
-                    builder.Append(listedMessageField.Tag().Replace(StringLookup.bqj(1323643028), escapeToken))
+                    builder.Append(listedMessageField.Tag().Replace(StringLookup.GetString(1323643028), escapeToken))
 
                     listedMessageField = Nothing
 
@@ -994,12 +994,12 @@ Module SettingsSerializer
 
         messageFields = builder.ToString
 
-        messageOption1 = AppHost.Forms.MainForm.RadioRemetUsarSelec.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
-        messageOption2 = AppHost.Forms.MainForm.RadioRemetUsarTodos.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        messageOption1 = AppHost.Forms.MainForm.RadioRemetUsarSelec.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
+        messageOption2 = AppHost.Forms.MainForm.RadioRemetUsarTodos.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
 
-        messageSortIndex = AppHost.Forms.MainForm.ComboRemetUsoAleatorio.SelectedIndex.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        messageSortIndex = AppHost.Forms.MainForm.ComboRemetUsoAleatorio.SelectedIndex.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
 
-        messageOption3 = AppHost.Forms.MainForm.CheckPanelEnviarCC.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        messageOption3 = AppHost.Forms.MainForm.CheckPanelEnviarCC.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
 
         '=============================================
         '
@@ -1007,45 +1007,45 @@ Module SettingsSerializer
         '
         '=============================================
 
-        logText1 = AppHost.Forms.MainForm.BoxBCCBulkNumEndEmailDe.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
-        logText2 = AppHost.Forms.MainForm.BoxBCCBulkNumEndEmailAte.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
-        logText3 = AppHost.Forms.MainForm.BoxBCCBulkParaComum.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
+        logText1 = AppHost.Forms.MainForm.BoxBCCBulkNumEndEmailDe.Text.Replace(StringLookup.GetString(1323643028), escapeToken)
+        logText2 = AppHost.Forms.MainForm.BoxBCCBulkNumEndEmailAte.Text.Replace(StringLookup.GetString(1323643028), escapeToken)
+        logText3 = AppHost.Forms.MainForm.BoxBCCBulkParaComum.Text.Replace(StringLookup.GetString(1323643028), escapeToken)
 
-        logOption1 = AppHost.Forms.MainForm.CheckPanelBccBulking.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
-        logOption2 = AppHost.Forms.MainForm.CheckBCCBulkMostrarBCCHeaders.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
-        logOption3 = AppHost.Forms.MainForm.CheckBCCBulkJuntarMesmoServ.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        logOption1 = AppHost.Forms.MainForm.CheckPanelBccBulking.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
+        logOption2 = AppHost.Forms.MainForm.CheckBCCBulkMostrarBCCHeaders.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
+        logOption3 = AppHost.Forms.MainForm.CheckBCCBulkJuntarMesmoServ.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
 
-        logText4 = AppHost.Forms.MainForm.BoxEnviarCCEmails.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
+        logText4 = AppHost.Forms.MainForm.BoxEnviarCCEmails.Text.Replace(StringLookup.GetString(1323643028), escapeToken)
 
-        logOption4 = AppHost.Forms.MainForm.CheckEnviarCCEmailsBCC.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
-        logOption5 = AppHost.Forms.MainForm.CheckPreverEnvioComBoldVars.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
-        logOption6 = AppHost.Forms.MainForm.CheckPreverEnvioVerOpcoes.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        logOption4 = AppHost.Forms.MainForm.CheckEnviarCCEmailsBCC.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
+        logOption5 = AppHost.Forms.MainForm.CheckPreverEnvioComBoldVars.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
+        logOption6 = AppHost.Forms.MainForm.CheckPreverEnvioVerOpcoes.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
 
-        logText5 = AppHost.Forms.MainForm.BoxOpEnvIntTempoDe.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
-        logText6 = AppHost.Forms.MainForm.BoxOpEnvIntTempoAte.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
+        logText5 = AppHost.Forms.MainForm.BoxOpEnvIntTempoDe.Text.Replace(StringLookup.GetString(1323643028), escapeToken)
+        logText6 = AppHost.Forms.MainForm.BoxOpEnvIntTempoAte.Text.Replace(StringLookup.GetString(1323643028), escapeToken)
 
-        logOption7 = AppHost.Forms.MainForm.CheckGravarRelatorios.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
-        logOption8 = AppHost.Forms.MainForm.CheckSom.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        logOption7 = AppHost.Forms.MainForm.CheckGravarRelatorios.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
+        logOption8 = AppHost.Forms.MainForm.CheckSom.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
 
-        logText7 = AppHost.Forms.MainForm.BoxGuardarRelatorios.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
-        logText8 = AppHost.Forms.MainForm.BoxRelatorio.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
+        logText7 = AppHost.Forms.MainForm.BoxGuardarRelatorios.Text.Replace(StringLookup.GetString(1323643028), escapeToken)
+        logText8 = AppHost.Forms.MainForm.BoxRelatorio.Text.Replace(StringLookup.GetString(1323643028), escapeToken)
 
-        scheduleText1 = AppHost.Forms.MainForm.LabEstatEndProcessadosVal.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
-        scheduleText2 = AppHost.Forms.MainForm.LabEstatEndAProcessarVal.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
+        scheduleText1 = AppHost.Forms.MainForm.LabEstatEndProcessadosVal.Text.Replace(StringLookup.GetString(1323643028), escapeToken)
+        scheduleText2 = AppHost.Forms.MainForm.LabEstatEndAProcessarVal.Text.Replace(StringLookup.GetString(1323643028), escapeToken)
 
-        scheduleText3 = AppHost.Forms.MainForm.LabEstatEmailsEnviadosVal.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
-        scheduleText4 = AppHost.Forms.MainForm.LabEstatEnvFalhaVal.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
-        scheduleText5 = AppHost.Forms.MainForm.LabEstatTempoDecorVal.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
+        scheduleText3 = AppHost.Forms.MainForm.LabEstatEmailsEnviadosVal.Text.Replace(StringLookup.GetString(1323643028), escapeToken)
+        scheduleText4 = AppHost.Forms.MainForm.LabEstatEnvFalhaVal.Text.Replace(StringLookup.GetString(1323643028), escapeToken)
+        scheduleText5 = AppHost.Forms.MainForm.LabEstatTempoDecorVal.Text.Replace(StringLookup.GetString(1323643028), escapeToken)
 
-        scheduleText6 = AppHost.Forms.MainForm.LabEstatTempoRestVal.Text.Replace(StringLookup.bqj(1323643028), escapeToken)
+        scheduleText6 = AppHost.Forms.MainForm.LabEstatTempoRestVal.Text.Replace(StringLookup.GetString(1323643028), escapeToken)
 
-        scheduleOption1 = AppHost.Forms.MainForm.CheckTipoValMax.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
-        scheduleOption2 = AppHost.Forms.MainForm.CheckTipoValMin.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
-        scheduleOption3 = AppHost.Forms.MainForm.CheckTipoValMed.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
-        scheduleOption4 = AppHost.Forms.MainForm.CheckTipoValUlt.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
-        scheduleOption5 = AppHost.Forms.MainForm.CheckPontosGraficoLinhas.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
-        scheduleOption6 = AppHost.Forms.MainForm.CheckAutoActGraficoLinhas.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
-        scheduleOption7 = AppHost.Forms.MainForm.CheckAutoActGraficoQueijo.Checked.ToString.Replace(StringLookup.bqj(1323643028), escapeToken)
+        scheduleOption1 = AppHost.Forms.MainForm.CheckTipoValMax.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
+        scheduleOption2 = AppHost.Forms.MainForm.CheckTipoValMin.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
+        scheduleOption3 = AppHost.Forms.MainForm.CheckTipoValMed.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
+        scheduleOption4 = AppHost.Forms.MainForm.CheckTipoValUlt.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
+        scheduleOption5 = AppHost.Forms.MainForm.CheckPontosGraficoLinhas.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
+        scheduleOption6 = AppHost.Forms.MainForm.CheckAutoActGraficoLinhas.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
+        scheduleOption7 = AppHost.Forms.MainForm.CheckAutoActGraficoQueijo.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
 
         builder = New Text.StringBuilder
 
@@ -1058,7 +1058,7 @@ Module SettingsSerializer
                 builder.Append(",")
             End If
 
-            builder.Append(numberItem.ToString.Replace(StringLookup.bqj(1323643028), escapeToken))
+            builder.Append(numberItem.ToString.Replace(StringLookup.GetString(1323643028), escapeToken))
 
         Next
 
@@ -1075,7 +1075,7 @@ Module SettingsSerializer
                 builder.Append(",")
             End If
 
-            builder.Append(nameItem.ToString.Replace(StringLookup.bqj(1323643028), escapeToken))
+            builder.Append(nameItem.ToString.Replace(StringLookup.GetString(1323643028), escapeToken))
 
         Next
 
@@ -1091,7 +1091,7 @@ Module SettingsSerializer
                 builder.Append(",")
             End If
 
-            builder.Append(valueItem.ToString.Replace(StringLookup.bqj(1323643028), escapeToken))
+            builder.Append(valueItem.ToString.Replace(StringLookup.GetString(1323643028), escapeToken))
 
         Next
 
@@ -1165,23 +1165,23 @@ Module SettingsSerializer
 
         Dim builder As New Text.StringBuilder()
         With builder
-            .Append(StringLookup.bqj(1323634827))
-            .Append(ResourceStrings.bot)
+            .Append(StringLookup.GetString(1323634827))
+            .Append(ResourceStrings.ProgramName)
             .Append(",")
-            .Append(StringLookup.bqj(1323634821))
+            .Append(StringLookup.GetString(1323634821))
             ' Pads the type to at least two digits: 5 gives "05", 12 stays "12", and 123 stays
             ' "123" because PadLeft never truncates.
             .Append(entryType.ToString.PadLeft(2, "0"c))
             .Append(",")
-            .Append(StringLookup.bqj(1323634858))
+            .Append(StringLookup.GetString(1323634858))
             ' Here the fixed lookup string is removed from details and information rather than
             ' escaped, so it cannot be recovered from the entry.
-            .Append(details.Replace(StringLookup.bqj(1323643028), String.Empty))
+            .Append(details.Replace(StringLookup.GetString(1323643028), String.Empty))
             .Append(",")
-            .Append(StringLookup.bqj(1323634875))
-            .Append(information.Replace(StringLookup.bqj(1323643028), String.Empty))
+            .Append(StringLookup.GetString(1323634875))
+            .Append(information.Replace(StringLookup.GetString(1323643028), String.Empty))
             .Append("'"c)
-            .Append(StringLookup.bqj(1323641411))
+            .Append(StringLookup.GetString(1323641411))
         End With
 
         Return builder.ToString
@@ -1223,7 +1223,7 @@ Module SettingsSerializer
 
         ' The value is lower-cased before it is compared with two fixed lookup strings. Anything
         ' else returns False and leaves the box unchanged.
-        If value.ToLower <> StringLookup.bqj(1323634892) AndAlso value.ToLower <> StringLookup.bqj(1323634907) Then
+        If value.ToLower <> StringLookup.GetString(1323634892) AndAlso value.ToLower <> StringLookup.GetString(1323634907) Then
             Return False
         End If
 

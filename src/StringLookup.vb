@@ -6,8 +6,4 @@ Friend NotInheritable Class StringLookup
     Friend Shared Function GetString(ByVal key As Integer) As String
         Return String.Empty
     End Function
-
-    Friend Shared Function bqj(ByVal key As Integer) As String
-        Return GetString(key)
-    End Function
 End Class

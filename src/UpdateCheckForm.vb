@@ -21,7 +21,7 @@ Friend NotInheritable Class UpdateCheckForm
   ''' </summary>
   Private _email As String
   Private _email_serial As Integer
-  Private VersionDownloadLocation As String = StringLookup.GetString(1323644828) & ResourceStrings.Items(255) & StringLookup.GetString(1323644890)
+  Private VersionDownloadLocation As String = StringLookup.GetString(1323644828) & ResourceStrings.Strings(255) & StringLookup.GetString(1323644890)
   Private infoLocation As String = StringLookup.GetString(1323644882)
   ''' <summary>
   ''' Number of one-second pauses the form stays open after a check that showed no message.
@@ -88,9 +88,9 @@ Friend NotInheritable Class UpdateCheckForm
     Me.Visible = False
     Me.TopMost = True
     With Me
-      .BotCancelar.Text = ResourceStrings.Items(60)
-      .Text = ResourceStrings.Items(22) & StringLookup.GetString(1323643038) & ResourceStrings.Items(264)
-      .LabProcurarActualizacoes.Text = ResourceStrings.Items(265)
+      .BotCancelar.Text = ResourceStrings.Strings(60)
+      .Text = ResourceStrings.Strings(22) & StringLookup.GetString(1323643038) & ResourceStrings.Strings(264)
+      .LabProcurarActualizacoes.Text = ResourceStrings.Strings(265)
     End With
     Me.Visible = True
     Me.TopLevel = True
@@ -199,7 +199,7 @@ Friend NotInheritable Class UpdateCheckForm
             End If
             ' Template placeholders are filled with the installed version, s, the last version and
             ' the info text.
-            System.Windows.Forms.MessageBox.Show(ResourceStrings.Items(262).Replace(StringLookup.GetString(1323643066), StringLookup.GetString(1323643060)).Replace(StringLookup.GetString(1323643085), each_version_number).Replace(StringLookup.GetString(1323643092), s).Replace(StringLookup.GetString(1323643131), last_version_number).Replace(StringLookup.GetString(1323643144), version_info), ResourceStrings.Items(263), MessageBoxButtons.OK, MessageBoxIcon.Information)
+            System.Windows.Forms.MessageBox.Show(ResourceStrings.Strings(262).Replace(StringLookup.GetString(1323643066), StringLookup.GetString(1323643060)).Replace(StringLookup.GetString(1323643085), each_version_number).Replace(StringLookup.GetString(1323643092), s).Replace(StringLookup.GetString(1323643131), last_version_number).Replace(StringLookup.GetString(1323643144), version_info), ResourceStrings.Strings(263), MessageBoxButtons.OK, MessageBoxIcon.Information)
             'set the variable indicating we won't do anything else on this thread
             Me._latestVersionInstalled = True
             sitio_web()
@@ -211,7 +211,7 @@ Friend NotInheritable Class UpdateCheckForm
             End If
           ElseIf Me._silent Then
             'Alert only if there's no new update available
-            System.Windows.Forms.MessageBox.Show(ResourceStrings.Items(260).Replace(StringLookup.GetString(1323643066), StringLookup.GetString(1323643060)).Replace(StringLookup.GetString(1323643085), each_version_number).Replace(StringLookup.GetString(1323643092), s).Replace(StringLookup.GetString(1323643131), last_version_number), ResourceStrings.Items(261), MessageBoxButtons.OK, MessageBoxIcon.Information)
+            System.Windows.Forms.MessageBox.Show(ResourceStrings.Strings(260).Replace(StringLookup.GetString(1323643066), StringLookup.GetString(1323643060)).Replace(StringLookup.GetString(1323643085), each_version_number).Replace(StringLookup.GetString(1323643092), s).Replace(StringLookup.GetString(1323643131), last_version_number), ResourceStrings.Strings(261), MessageBoxButtons.OK, MessageBoxIcon.Information)
             Me._latestVersionInstalled = True
           Else
             reader = New TripleDesCipher
@@ -227,7 +227,7 @@ Friend NotInheritable Class UpdateCheckForm
         Else
           ' A short or separator-free response is reported only in silent mode.
           If Me._silent Then
-            System.Windows.Forms.MessageBox.Show(ResourceStrings.Items(258), ResourceStrings.Items(259), MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            System.Windows.Forms.MessageBox.Show(ResourceStrings.Strings(258), ResourceStrings.Strings(259), MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Me._latestVersionInstalled = True
           End If
         End If
@@ -238,7 +238,7 @@ Friend NotInheritable Class UpdateCheckForm
     Catch
       ' Any exception from the request, parsing or file writes lands here.
       If Me._silent Then
-        System.Windows.Forms.MessageBox.Show(ResourceStrings.Items(256), ResourceStrings.Items(257), MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        System.Windows.Forms.MessageBox.Show(ResourceStrings.Strings(256), ResourceStrings.Strings(257), MessageBoxButtons.OK, MessageBoxIcon.Warning)
         Me._latestVersionInstalled = True
       End If
       Me._working = False
@@ -253,7 +253,7 @@ Friend NotInheritable Class UpdateCheckForm
   Private Sub sitio_web()
     On Error Resume Next
     'open the web page in the default web browser
-    System.Diagnostics.Process.Start(StringLookup.GetString(1323643159) & ResourceStrings.Items(207) & ResourceStrings.Items(242))
+    System.Diagnostics.Process.Start(StringLookup.GetString(1323643159) & ResourceStrings.Strings(207) & ResourceStrings.Strings(242))
   End Sub
 
 #End Region

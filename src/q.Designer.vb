@@ -131,7 +131,7 @@ Partial Class q
         Me.MenuNotifyIcon = New SubmenuContextMenu()
         Me.MenuNotifyRestaurar = New System.Windows.Forms.ToolStripMenuItem()
         Me.MenuNotifySair = New System.Windows.Forms.ToolStripMenuItem()
-        Me.MenuNotifyLabel = New HighlightedMenuItem(StringLookup.bqj(1323646235))
+        Me.MenuNotifyLabel = New HighlightedMenuItem(StringLookup.GetString(1323646235))
         Me.MenuEditor.SuspendLayout()
         Me.BarraDeFerramentas.SuspendLayout()
         Me.MenuDoEditor.SuspendLayout()
@@ -144,369 +144,369 @@ Partial Class q
         Me.MenuEditor.ImageScalingSize = New System.Drawing.Size(20, 20)
         Me.MenuEditor.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FicheiroToolStripMenuItem, Me.EditarToolStripMenuItem, Me.VerToolStripMenuItem, Me.FormatarToolStripMenuItem, Me.AjudaToolStripMenuItem})
         Me.MenuEditor.Location = New System.Drawing.Point(0, 0)
-        Me.MenuEditor.Name = StringLookup.bqj(1323646254)
+        Me.MenuEditor.Name = StringLookup.GetString(1323646254)
         Me.MenuEditor.Size = New System.Drawing.Size(915, 24)
         Me.MenuEditor.TabIndex = 5
-        Me.MenuEditor.Text = StringLookup.bqj(1323646271)
+        Me.MenuEditor.Text = StringLookup.GetString(1323646271)
         '
         'FicheiroToolStripMenuItem
         '
         Me.FicheiroToolStripMenuItem.DoubleClickEnabled = True
         Me.FicheiroToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.NovoToolStripMenuItem, Me.AbrirToolStripMenuItem, Me.GravarToolStripMenuItem, Me.GravarComoToolStripMenuItem, Me.ToolStripSeparator9, Me.PropriedadesImpressaoToolStripMenuItem, Me.PreverToolStripMenuItem, Me.ImprimirToolStripMenuItem, Me.ToolStripSeparator8, Me.SystemTrayToolStripMenuItem, Me.ToolStripSeparator18, Me.SairToolStripMenuItem})
-        Me.FicheiroToolStripMenuItem.Name = StringLookup.bqj(1323646282)
-        Me.FicheiroToolStripMenuItem.ShortcutKeyDisplayString = StringLookup.bqj(1323646314)
+        Me.FicheiroToolStripMenuItem.Name = StringLookup.GetString(1323646282)
+        Me.FicheiroToolStripMenuItem.ShortcutKeyDisplayString = StringLookup.GetString(1323646314)
         Me.FicheiroToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Alt Or System.Windows.Forms.Keys.F
         Me.FicheiroToolStripMenuItem.Size = New System.Drawing.Size(61, 20)
-        Me.FicheiroToolStripMenuItem.Text = StringLookup.bqj(1323646310)
+        Me.FicheiroToolStripMenuItem.Text = StringLookup.GetString(1323646310)
         '
         'NovoToolStripMenuItem
         '
         Me.NovoToolStripMenuItem.Image = CType(Resources2.GetBitmap34(), System.Drawing.Image)
-        Me.NovoToolStripMenuItem.Name = StringLookup.bqj(1323646326)
-        Me.NovoToolStripMenuItem.ShortcutKeyDisplayString = StringLookup.bqj(1323646354)
+        Me.NovoToolStripMenuItem.Name = StringLookup.GetString(1323646326)
+        Me.NovoToolStripMenuItem.ShortcutKeyDisplayString = StringLookup.GetString(1323646354)
         Me.NovoToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.N
         Me.NovoToolStripMenuItem.Size = New System.Drawing.Size(271, 22)
-        Me.NovoToolStripMenuItem.Text = StringLookup.bqj(1323646383)
+        Me.NovoToolStripMenuItem.Text = StringLookup.GetString(1323646383)
         '
         'AbrirToolStripMenuItem
         '
         Me.AbrirToolStripMenuItem.Image = CType(Resources2.GetBitmap02(), System.Drawing.Image)
-        Me.AbrirToolStripMenuItem.Name = StringLookup.bqj(1323646395)
-        Me.AbrirToolStripMenuItem.ShortcutKeyDisplayString = StringLookup.bqj(1323646404)
+        Me.AbrirToolStripMenuItem.Name = StringLookup.GetString(1323646395)
+        Me.AbrirToolStripMenuItem.ShortcutKeyDisplayString = StringLookup.GetString(1323646404)
         Me.AbrirToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.A
         Me.AbrirToolStripMenuItem.Size = New System.Drawing.Size(271, 22)
-        Me.AbrirToolStripMenuItem.Text = StringLookup.bqj(1323646417)
+        Me.AbrirToolStripMenuItem.Text = StringLookup.GetString(1323646417)
         '
         'GravarToolStripMenuItem
         '
         Me.GravarToolStripMenuItem.Image = CType(Resources2.GetBitmap24(), System.Drawing.Image)
-        Me.GravarToolStripMenuItem.Name = StringLookup.bqj(1323646434)
-        Me.GravarToolStripMenuItem.ShortcutKeyDisplayString = StringLookup.bqj(1323646476)
+        Me.GravarToolStripMenuItem.Name = StringLookup.GetString(1323646434)
+        Me.GravarToolStripMenuItem.ShortcutKeyDisplayString = StringLookup.GetString(1323646476)
         Me.GravarToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.G
         Me.GravarToolStripMenuItem.Size = New System.Drawing.Size(271, 22)
-        Me.GravarToolStripMenuItem.Text = StringLookup.bqj(1323646489)
+        Me.GravarToolStripMenuItem.Text = StringLookup.GetString(1323646489)
         '
         'GravarComoToolStripMenuItem
         '
         Me.GravarComoToolStripMenuItem.Image = CType(Resources2.GetBitmap25(), System.Drawing.Image)
-        Me.GravarComoToolStripMenuItem.Name = StringLookup.bqj(1323646504)
-        Me.GravarComoToolStripMenuItem.ShortcutKeyDisplayString = StringLookup.bqj(1323646542)
+        Me.GravarComoToolStripMenuItem.Name = StringLookup.GetString(1323646504)
+        Me.GravarComoToolStripMenuItem.ShortcutKeyDisplayString = StringLookup.GetString(1323646542)
         Me.GravarComoToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Shift Or System.Windows.Forms.Keys.G
         Me.GravarComoToolStripMenuItem.Size = New System.Drawing.Size(271, 22)
-        Me.GravarComoToolStripMenuItem.Text = StringLookup.bqj(1323646557)
+        Me.GravarComoToolStripMenuItem.Text = StringLookup.GetString(1323646557)
         '
         'ToolStripSeparator9
         '
-        Me.ToolStripSeparator9.Name = StringLookup.bqj(1323646561)
+        Me.ToolStripSeparator9.Name = StringLookup.GetString(1323646561)
         Me.ToolStripSeparator9.Size = New System.Drawing.Size(268, 6)
         '
         'PropriedadesImpressaoToolStripMenuItem
         '
         Me.PropriedadesImpressaoToolStripMenuItem.Image = CType(Resources2.GetBitmap41(), System.Drawing.Image)
-        Me.PropriedadesImpressaoToolStripMenuItem.Name = StringLookup.bqj(1323646607)
-        Me.PropriedadesImpressaoToolStripMenuItem.ShortcutKeyDisplayString = StringLookup.bqj(1323646648)
+        Me.PropriedadesImpressaoToolStripMenuItem.Name = StringLookup.GetString(1323646607)
+        Me.PropriedadesImpressaoToolStripMenuItem.ShortcutKeyDisplayString = StringLookup.GetString(1323646648)
         Me.PropriedadesImpressaoToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.R
         Me.PropriedadesImpressaoToolStripMenuItem.Size = New System.Drawing.Size(271, 22)
-        Me.PropriedadesImpressaoToolStripMenuItem.Text = StringLookup.bqj(1323646645)
+        Me.PropriedadesImpressaoToolStripMenuItem.Text = StringLookup.GetString(1323646645)
         '
         'PreverToolStripMenuItem
         '
         Me.PreverToolStripMenuItem.Image = CType(Resources2.GetBitmap39(), System.Drawing.Image)
-        Me.PreverToolStripMenuItem.Name = StringLookup.bqj(1323646681)
-        Me.PreverToolStripMenuItem.ShortcutKeyDisplayString = StringLookup.bqj(1323646715)
+        Me.PreverToolStripMenuItem.Name = StringLookup.GetString(1323646681)
+        Me.PreverToolStripMenuItem.ShortcutKeyDisplayString = StringLookup.GetString(1323646715)
         Me.PreverToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.P
         Me.PreverToolStripMenuItem.Size = New System.Drawing.Size(271, 22)
-        Me.PreverToolStripMenuItem.Text = StringLookup.bqj(1323646708)
+        Me.PreverToolStripMenuItem.Text = StringLookup.GetString(1323646708)
         '
         'ImprimirToolStripMenuItem
         '
         Me.ImprimirToolStripMenuItem.Image = CType(Resources2.GetBitmap28(), System.Drawing.Image)
-        Me.ImprimirToolStripMenuItem.Name = StringLookup.bqj(1323646726)
-        Me.ImprimirToolStripMenuItem.ShortcutKeyDisplayString = StringLookup.bqj(1323646758)
+        Me.ImprimirToolStripMenuItem.Name = StringLookup.GetString(1323646726)
+        Me.ImprimirToolStripMenuItem.ShortcutKeyDisplayString = StringLookup.GetString(1323646758)
         Me.ImprimirToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.I
         Me.ImprimirToolStripMenuItem.Size = New System.Drawing.Size(271, 22)
-        Me.ImprimirToolStripMenuItem.Text = StringLookup.bqj(1323646771)
+        Me.ImprimirToolStripMenuItem.Text = StringLookup.GetString(1323646771)
         '
         'ToolStripSeparator8
         '
-        Me.ToolStripSeparator8.Name = StringLookup.bqj(1323646787)
+        Me.ToolStripSeparator8.Name = StringLookup.GetString(1323646787)
         Me.ToolStripSeparator8.Size = New System.Drawing.Size(268, 6)
         '
         'SystemTrayToolStripMenuItem
         '
         Me.SystemTrayToolStripMenuItem.Image = CType(Resources2.GetBitmap49(), System.Drawing.Image)
-        Me.SystemTrayToolStripMenuItem.Name = StringLookup.bqj(1323646825)
-        Me.SystemTrayToolStripMenuItem.ShortcutKeyDisplayString = StringLookup.bqj(1323646863)
+        Me.SystemTrayToolStripMenuItem.Name = StringLookup.GetString(1323646825)
+        Me.SystemTrayToolStripMenuItem.ShortcutKeyDisplayString = StringLookup.GetString(1323646863)
         Me.SystemTrayToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.T
         Me.SystemTrayToolStripMenuItem.Size = New System.Drawing.Size(271, 22)
-        Me.SystemTrayToolStripMenuItem.Text = StringLookup.bqj(1323646872)
+        Me.SystemTrayToolStripMenuItem.Text = StringLookup.GetString(1323646872)
         '
         'ToolStripSeparator18
         '
-        Me.ToolStripSeparator18.Name = StringLookup.bqj(1323646908)
+        Me.ToolStripSeparator18.Name = StringLookup.GetString(1323646908)
         Me.ToolStripSeparator18.Size = New System.Drawing.Size(268, 6)
         '
         'SairToolStripMenuItem
         '
         Me.SairToolStripMenuItem.Image = CType(Resources2.GetBitmap46(), System.Drawing.Image)
-        Me.SairToolStripMenuItem.Name = StringLookup.bqj(1323646939)
-        Me.SairToolStripMenuItem.ShortcutKeyDisplayString = StringLookup.bqj(1323646951)
+        Me.SairToolStripMenuItem.Name = StringLookup.GetString(1323646939)
+        Me.SairToolStripMenuItem.ShortcutKeyDisplayString = StringLookup.GetString(1323646951)
         Me.SairToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.S
         Me.SairToolStripMenuItem.Size = New System.Drawing.Size(271, 22)
-        Me.SairToolStripMenuItem.Text = StringLookup.bqj(1323646960)
+        Me.SairToolStripMenuItem.Text = StringLookup.GetString(1323646960)
         '
         'EditarToolStripMenuItem
         '
         Me.EditarToolStripMenuItem.DoubleClickEnabled = True
         Me.EditarToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.AnularToolStripMenuItem, Me.RestaurarToolStripMenuItem, Me.ToolStripSeparator14, Me.CopiarToolStripMenuItem, Me.CortarToolStripMenuItem, Me.ColarToolStripMenuItem, Me.ApagarToolStripMenuItem, Me.ToolStripSeparator10, Me.SeleccionarTudoToolStripMenuItem, Me.ToolStripSeparator11, Me.LocalizarToolStripMenuItem})
-        Me.EditarToolStripMenuItem.Name = StringLookup.bqj(1323644940)
-        Me.EditarToolStripMenuItem.ShortcutKeyDisplayString = StringLookup.bqj(1323644974)
+        Me.EditarToolStripMenuItem.Name = StringLookup.GetString(1323644940)
+        Me.EditarToolStripMenuItem.ShortcutKeyDisplayString = StringLookup.GetString(1323644974)
         Me.EditarToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Alt Or System.Windows.Forms.Keys.E
         Me.EditarToolStripMenuItem.Size = New System.Drawing.Size(49, 20)
-        Me.EditarToolStripMenuItem.Text = StringLookup.bqj(1323644986)
+        Me.EditarToolStripMenuItem.Text = StringLookup.GetString(1323644986)
         '
         'AnularToolStripMenuItem
         '
         Me.AnularToolStripMenuItem.Image = CType(Resources2.GetBitmap17(), System.Drawing.Image)
-        Me.AnularToolStripMenuItem.Name = StringLookup.bqj(1323644980)
-        Me.AnularToolStripMenuItem.ShortcutKeyDisplayString = StringLookup.bqj(1323645014)
+        Me.AnularToolStripMenuItem.Name = StringLookup.GetString(1323644980)
+        Me.AnularToolStripMenuItem.ShortcutKeyDisplayString = StringLookup.GetString(1323645014)
         Me.AnularToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Z
         Me.AnularToolStripMenuItem.Size = New System.Drawing.Size(206, 22)
-        Me.AnularToolStripMenuItem.Text = StringLookup.bqj(1323645027)
+        Me.AnularToolStripMenuItem.Text = StringLookup.GetString(1323645027)
         '
         'RestaurarToolStripMenuItem
         '
         Me.RestaurarToolStripMenuItem.Image = CType(Resources2.GetBitmap43(), System.Drawing.Image)
-        Me.RestaurarToolStripMenuItem.Name = StringLookup.bqj(1323645053)
-        Me.RestaurarToolStripMenuItem.ShortcutKeyDisplayString = StringLookup.bqj(1323645074)
+        Me.RestaurarToolStripMenuItem.Name = StringLookup.GetString(1323645053)
+        Me.RestaurarToolStripMenuItem.ShortcutKeyDisplayString = StringLookup.GetString(1323645074)
         Me.RestaurarToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Y
         Me.RestaurarToolStripMenuItem.Size = New System.Drawing.Size(206, 22)
-        Me.RestaurarToolStripMenuItem.Text = StringLookup.bqj(1323645103)
+        Me.RestaurarToolStripMenuItem.Text = StringLookup.GetString(1323645103)
         '
         'ToolStripSeparator14
         '
-        Me.ToolStripSeparator14.Name = StringLookup.bqj(1323645116)
+        Me.ToolStripSeparator14.Name = StringLookup.GetString(1323645116)
         Me.ToolStripSeparator14.Size = New System.Drawing.Size(203, 6)
         '
         'CopiarToolStripMenuItem
         '
         Me.CopiarToolStripMenuItem.Image = CType(Resources2.GetBitmap14(), System.Drawing.Image)
-        Me.CopiarToolStripMenuItem.Name = StringLookup.bqj(1323645147)
-        Me.CopiarToolStripMenuItem.ShortcutKeyDisplayString = StringLookup.bqj(1323645157)
+        Me.CopiarToolStripMenuItem.Name = StringLookup.GetString(1323645147)
+        Me.CopiarToolStripMenuItem.ShortcutKeyDisplayString = StringLookup.GetString(1323645157)
         Me.CopiarToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.C
         Me.CopiarToolStripMenuItem.Size = New System.Drawing.Size(206, 22)
-        Me.CopiarToolStripMenuItem.Text = StringLookup.bqj(1323645174)
+        Me.CopiarToolStripMenuItem.Text = StringLookup.GetString(1323645174)
         '
         'CortarToolStripMenuItem
         '
         Me.CortarToolStripMenuItem.Image = CType(Resources2.GetBitmap16(), System.Drawing.Image)
-        Me.CortarToolStripMenuItem.Name = StringLookup.bqj(1323645184)
-        Me.CortarToolStripMenuItem.ShortcutKeyDisplayString = StringLookup.bqj(1323645218)
+        Me.CortarToolStripMenuItem.Name = StringLookup.GetString(1323645184)
+        Me.CortarToolStripMenuItem.ShortcutKeyDisplayString = StringLookup.GetString(1323645218)
         Me.CortarToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.O
         Me.CortarToolStripMenuItem.Size = New System.Drawing.Size(206, 22)
-        Me.CortarToolStripMenuItem.Text = StringLookup.bqj(1323645247)
+        Me.CortarToolStripMenuItem.Text = StringLookup.GetString(1323645247)
         '
         'ColarToolStripMenuItem
         '
         Me.ColarToolStripMenuItem.Image = CType(Resources2.GetBitmap13(), System.Drawing.Image)
-        Me.ColarToolStripMenuItem.Name = StringLookup.bqj(1323645257)
-        Me.ColarToolStripMenuItem.ShortcutKeyDisplayString = StringLookup.bqj(1323645290)
+        Me.ColarToolStripMenuItem.Name = StringLookup.GetString(1323645257)
+        Me.ColarToolStripMenuItem.ShortcutKeyDisplayString = StringLookup.GetString(1323645290)
         Me.ColarToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.L
         Me.ColarToolStripMenuItem.Size = New System.Drawing.Size(206, 22)
-        Me.ColarToolStripMenuItem.Text = StringLookup.bqj(1323645287)
+        Me.ColarToolStripMenuItem.Text = StringLookup.GetString(1323645287)
         '
         'ApagarToolStripMenuItem
         '
         Me.ApagarToolStripMenuItem.Image = CType(Resources2.GetBitmap08(), System.Drawing.Image)
-        Me.ApagarToolStripMenuItem.Name = StringLookup.bqj(1323645296)
+        Me.ApagarToolStripMenuItem.Name = StringLookup.GetString(1323645296)
         Me.ApagarToolStripMenuItem.ShortcutKeyDisplayString = Nothing
         Me.ApagarToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Shift Or System.Windows.Forms.Keys.A
         Me.ApagarToolStripMenuItem.Size = New System.Drawing.Size(206, 22)
-        Me.ApagarToolStripMenuItem.Text = StringLookup.bqj(1323645330)
+        Me.ApagarToolStripMenuItem.Text = StringLookup.GetString(1323645330)
         '
         'ToolStripSeparator10
         '
-        Me.ToolStripSeparator10.Name = StringLookup.bqj(1323645356)
+        Me.ToolStripSeparator10.Name = StringLookup.GetString(1323645356)
         Me.ToolStripSeparator10.Size = New System.Drawing.Size(203, 6)
         '
         'SeleccionarTudoToolStripMenuItem
         '
         Me.SeleccionarTudoToolStripMenuItem.Image = CType(Resources2.GetBitmap47(), System.Drawing.Image)
-        Me.SeleccionarTudoToolStripMenuItem.Name = StringLookup.bqj(1323645387)
+        Me.SeleccionarTudoToolStripMenuItem.Name = StringLookup.GetString(1323645387)
         Me.SeleccionarTudoToolStripMenuItem.ShortcutKeyDisplayString = Nothing
         Me.SeleccionarTudoToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Shift Or System.Windows.Forms.Keys.T
         Me.SeleccionarTudoToolStripMenuItem.Size = New System.Drawing.Size(206, 22)
-        Me.SeleccionarTudoToolStripMenuItem.Text = StringLookup.bqj(1323645410)
+        Me.SeleccionarTudoToolStripMenuItem.Text = StringLookup.GetString(1323645410)
         '
         'ToolStripSeparator11
         '
-        Me.ToolStripSeparator11.Name = StringLookup.bqj(1323645450)
+        Me.ToolStripSeparator11.Name = StringLookup.GetString(1323645450)
         Me.ToolStripSeparator11.Size = New System.Drawing.Size(203, 6)
         '
         'LocalizarToolStripMenuItem
         '
         Me.LocalizarToolStripMenuItem.Image = CType(Resources2.GetBitmap40(), System.Drawing.Image)
-        Me.LocalizarToolStripMenuItem.Name = StringLookup.bqj(1323645457)
+        Me.LocalizarToolStripMenuItem.Name = StringLookup.GetString(1323645457)
         Me.LocalizarToolStripMenuItem.ShortcutKeyDisplayString = Nothing
         Me.LocalizarToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Shift Or System.Windows.Forms.Keys.L
         Me.LocalizarToolStripMenuItem.Size = New System.Drawing.Size(206, 22)
-        Me.LocalizarToolStripMenuItem.Text = StringLookup.bqj(1323645494)
+        Me.LocalizarToolStripMenuItem.Text = StringLookup.GetString(1323645494)
         '
         'VerToolStripMenuItem
         '
         Me.VerToolStripMenuItem.DoubleClickEnabled = True
         Me.VerToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.AmpliarToolStripMenuItem, Me.ReduzirToolStripMenuItem})
-        Me.VerToolStripMenuItem.Name = StringLookup.bqj(1323645511)
-        Me.VerToolStripMenuItem.ShortcutKeyDisplayString = StringLookup.bqj(1323645538)
+        Me.VerToolStripMenuItem.Name = StringLookup.GetString(1323645511)
+        Me.VerToolStripMenuItem.ShortcutKeyDisplayString = StringLookup.GetString(1323645538)
         Me.VerToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Alt Or System.Windows.Forms.Keys.V
         Me.VerToolStripMenuItem.Size = New System.Drawing.Size(36, 20)
-        Me.VerToolStripMenuItem.Text = StringLookup.bqj(1323645566)
+        Me.VerToolStripMenuItem.Text = StringLookup.GetString(1323645566)
         '
         'AmpliarToolStripMenuItem
         '
         Me.AmpliarToolStripMenuItem.Image = CType(Resources2.GetBitmap07(), System.Drawing.Image)
-        Me.AmpliarToolStripMenuItem.Name = StringLookup.bqj(1323645557)
+        Me.AmpliarToolStripMenuItem.Name = StringLookup.GetString(1323645557)
         Me.AmpliarToolStripMenuItem.ShortcutKeyDisplayString = Nothing
         Me.AmpliarToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Add
         Me.AmpliarToolStripMenuItem.Size = New System.Drawing.Size(158, 22)
-        Me.AmpliarToolStripMenuItem.Text = StringLookup.bqj(1323645588)
+        Me.AmpliarToolStripMenuItem.Text = StringLookup.GetString(1323645588)
         '
         'ReduzirToolStripMenuItem
         '
         Me.ReduzirToolStripMenuItem.Image = CType(Resources2.GetBitmap42(), System.Drawing.Image)
-        Me.ReduzirToolStripMenuItem.Name = StringLookup.bqj(1323645607)
+        Me.ReduzirToolStripMenuItem.Name = StringLookup.GetString(1323645607)
         Me.ReduzirToolStripMenuItem.ShortcutKeyDisplayString = Nothing
         Me.ReduzirToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Subtract
         Me.ReduzirToolStripMenuItem.Size = New System.Drawing.Size(158, 22)
-        Me.ReduzirToolStripMenuItem.Text = StringLookup.bqj(1323645638)
+        Me.ReduzirToolStripMenuItem.Text = StringLookup.GetString(1323645638)
         '
         'FormatarToolStripMenuItem
         '
         Me.FormatarToolStripMenuItem.DoubleClickEnabled = True
         Me.FormatarToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FonteToolStripMenuItem, Me.CorToolStripMenuItem, Me.ToolStripSeparator7, Me.NegritoToolStripMenuItem, Me.ItalicoToolStripMenuItem, Me.SublinhadoToolStripMenuItem, Me.ToolStripSeparator12, Me.CentrarToolStripMenuItem, Me.AlinharAEsquerdaToolStripMenuItem, Me.AlinharADireitaToolStripMenuItem})
-        Me.FormatarToolStripMenuItem.Name = StringLookup.bqj(1323645649)
-        Me.FormatarToolStripMenuItem.ShortcutKeyDisplayString = StringLookup.bqj(1323645681)
+        Me.FormatarToolStripMenuItem.Name = StringLookup.GetString(1323645649)
+        Me.FormatarToolStripMenuItem.ShortcutKeyDisplayString = StringLookup.GetString(1323645681)
         Me.FormatarToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Alt Or System.Windows.Forms.Keys.O
         Me.FormatarToolStripMenuItem.Size = New System.Drawing.Size(67, 20)
-        Me.FormatarToolStripMenuItem.Text = StringLookup.bqj(1323645709)
+        Me.FormatarToolStripMenuItem.Text = StringLookup.GetString(1323645709)
         '
         'FonteToolStripMenuItem
         '
         Me.FonteToolStripMenuItem.Image = CType(Resources2.GetBitmap21(), System.Drawing.Image)
-        Me.FonteToolStripMenuItem.Name = StringLookup.bqj(1323645725)
-        Me.FonteToolStripMenuItem.ShortcutKeyDisplayString = StringLookup.bqj(1323645758)
+        Me.FonteToolStripMenuItem.Name = StringLookup.GetString(1323645725)
+        Me.FonteToolStripMenuItem.ShortcutKeyDisplayString = StringLookup.GetString(1323645758)
         Me.FonteToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.F
         Me.FonteToolStripMenuItem.Size = New System.Drawing.Size(212, 22)
-        Me.FonteToolStripMenuItem.Text = StringLookup.bqj(1323645771)
+        Me.FonteToolStripMenuItem.Text = StringLookup.GetString(1323645771)
         '
         'CorToolStripMenuItem
         '
         Me.CorToolStripMenuItem.Image = CType(Resources2.GetBitmap15(), System.Drawing.Image)
-        Me.CorToolStripMenuItem.Name = StringLookup.bqj(1323645764)
+        Me.CorToolStripMenuItem.Name = StringLookup.GetString(1323645764)
         Me.CorToolStripMenuItem.ShortcutKeyDisplayString = Nothing
         Me.CorToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Shift Or System.Windows.Forms.Keys.C
         Me.CorToolStripMenuItem.Size = New System.Drawing.Size(212, 22)
-        Me.CorToolStripMenuItem.Text = StringLookup.bqj(1323645795)
+        Me.CorToolStripMenuItem.Text = StringLookup.GetString(1323645795)
         '
         'ToolStripSeparator7
         '
-        Me.ToolStripSeparator7.Name = StringLookup.bqj(1323645822)
+        Me.ToolStripSeparator7.Name = StringLookup.GetString(1323645822)
         Me.ToolStripSeparator7.Size = New System.Drawing.Size(209, 6)
         '
         'NegritoToolStripMenuItem
         '
         Me.NegritoToolStripMenuItem.CheckOnClick = True
         Me.NegritoToolStripMenuItem.Image = CType(Resources2.GetBitmap33(), System.Drawing.Image)
-        Me.NegritoToolStripMenuItem.Name = StringLookup.bqj(1323645828)
+        Me.NegritoToolStripMenuItem.Name = StringLookup.GetString(1323645828)
         Me.NegritoToolStripMenuItem.ShortcutKeyDisplayString = Nothing
         Me.NegritoToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.B
         Me.NegritoToolStripMenuItem.Size = New System.Drawing.Size(212, 22)
-        Me.NegritoToolStripMenuItem.Text = StringLookup.bqj(1323645863)
+        Me.NegritoToolStripMenuItem.Text = StringLookup.GetString(1323645863)
         '
         'ItalicoToolStripMenuItem
         '
         Me.ItalicoToolStripMenuItem.CheckOnClick = True
         Me.ItalicoToolStripMenuItem.Image = CType(Resources2.GetBitmap31(), System.Drawing.Image)
-        Me.ItalicoToolStripMenuItem.Name = StringLookup.bqj(1323645878)
+        Me.ItalicoToolStripMenuItem.Name = StringLookup.GetString(1323645878)
         Me.ItalicoToolStripMenuItem.ShortcutKeyDisplayString = Nothing
         Me.ItalicoToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Shift Or System.Windows.Forms.Keys.I
         Me.ItalicoToolStripMenuItem.Size = New System.Drawing.Size(212, 22)
-        Me.ItalicoToolStripMenuItem.Text = StringLookup.bqj(1323645905)
+        Me.ItalicoToolStripMenuItem.Text = StringLookup.GetString(1323645905)
         '
         'SublinhadoToolStripMenuItem
         '
         Me.SublinhadoToolStripMenuItem.CheckOnClick = True
         Me.SublinhadoToolStripMenuItem.Image = CType(Resources2.GetBitmap48(), System.Drawing.Image)
-        Me.SublinhadoToolStripMenuItem.Name = StringLookup.bqj(1323645920)
+        Me.SublinhadoToolStripMenuItem.Name = StringLookup.GetString(1323645920)
         Me.SublinhadoToolStripMenuItem.ShortcutKeyDisplayString = Nothing
         Me.SublinhadoToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.U
         Me.SublinhadoToolStripMenuItem.Size = New System.Drawing.Size(212, 22)
-        Me.SublinhadoToolStripMenuItem.Text = StringLookup.bqj(1323639814)
+        Me.SublinhadoToolStripMenuItem.Text = StringLookup.GetString(1323639814)
         '
         'ToolStripSeparator12
         '
-        Me.ToolStripSeparator12.Name = StringLookup.bqj(1323639828)
+        Me.ToolStripSeparator12.Name = StringLookup.GetString(1323639828)
         Me.ToolStripSeparator12.Size = New System.Drawing.Size(209, 6)
         '
         'CentrarToolStripMenuItem
         '
         Me.CentrarToolStripMenuItem.Image = CType(Resources2.GetBitmap04(), System.Drawing.Image)
-        Me.CentrarToolStripMenuItem.Name = StringLookup.bqj(1323639859)
+        Me.CentrarToolStripMenuItem.Name = StringLookup.GetString(1323639859)
         Me.CentrarToolStripMenuItem.ShortcutKeyDisplayString = Nothing
         Me.CentrarToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.M
         Me.CentrarToolStripMenuItem.Size = New System.Drawing.Size(212, 22)
-        Me.CentrarToolStripMenuItem.Text = StringLookup.bqj(1323639890)
+        Me.CentrarToolStripMenuItem.Text = StringLookup.GetString(1323639890)
         '
         'AlinharAEsquerdaToolStripMenuItem
         '
         Me.AlinharAEsquerdaToolStripMenuItem.Image = CType(Resources2.GetBitmap06(), System.Drawing.Image)
-        Me.AlinharAEsquerdaToolStripMenuItem.Name = StringLookup.bqj(1323639931)
-        Me.AlinharAEsquerdaToolStripMenuItem.ShortcutKeyDisplayString = StringLookup.bqj(1323639955)
+        Me.AlinharAEsquerdaToolStripMenuItem.Name = StringLookup.GetString(1323639931)
+        Me.AlinharAEsquerdaToolStripMenuItem.ShortcutKeyDisplayString = StringLookup.GetString(1323639955)
         Me.AlinharAEsquerdaToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.E
         Me.AlinharAEsquerdaToolStripMenuItem.Size = New System.Drawing.Size(212, 22)
-        Me.AlinharAEsquerdaToolStripMenuItem.Text = StringLookup.bqj(1323639980)
+        Me.AlinharAEsquerdaToolStripMenuItem.Text = StringLookup.GetString(1323639980)
         '
         'AlinharADireitaToolStripMenuItem
         '
         Me.AlinharADireitaToolStripMenuItem.Image = CType(Resources2.GetBitmap05(), System.Drawing.Image)
-        Me.AlinharADireitaToolStripMenuItem.Name = StringLookup.bqj(1323640010)
-        Me.AlinharADireitaToolStripMenuItem.ShortcutKeyDisplayString = StringLookup.bqj(1323640045)
+        Me.AlinharADireitaToolStripMenuItem.Name = StringLookup.GetString(1323640010)
+        Me.AlinharADireitaToolStripMenuItem.ShortcutKeyDisplayString = StringLookup.GetString(1323640045)
         Me.AlinharADireitaToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.D
         Me.AlinharADireitaToolStripMenuItem.Size = New System.Drawing.Size(212, 22)
-        Me.AlinharADireitaToolStripMenuItem.Text = StringLookup.bqj(1323640062)
+        Me.AlinharADireitaToolStripMenuItem.Text = StringLookup.GetString(1323640062)
         '
         'AjudaToolStripMenuItem
         '
         Me.AjudaToolStripMenuItem.DoubleClickEnabled = True
         Me.AjudaToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.AjudaSubToolStripMenuItem, Me.ToolStripSeparator17, Me.AcercaToolStripMenuItem})
-        Me.AjudaToolStripMenuItem.Name = StringLookup.bqj(1323640071)
-        Me.AjudaToolStripMenuItem.ShortcutKeyDisplayString = StringLookup.bqj(1323640096)
+        Me.AjudaToolStripMenuItem.Name = StringLookup.GetString(1323640071)
+        Me.AjudaToolStripMenuItem.ShortcutKeyDisplayString = StringLookup.GetString(1323640096)
         Me.AjudaToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Alt Or System.Windows.Forms.Keys.A
         Me.AjudaToolStripMenuItem.Size = New System.Drawing.Size(50, 20)
-        Me.AjudaToolStripMenuItem.Text = StringLookup.bqj(1323640124)
+        Me.AjudaToolStripMenuItem.Text = StringLookup.GetString(1323640124)
         '
         'AjudaSubToolStripMenuItem
         '
         Me.AjudaSubToolStripMenuItem.Image = CType(Resources2.GetBitmap03(), System.Drawing.Image)
-        Me.AjudaSubToolStripMenuItem.Name = StringLookup.bqj(1323640137)
+        Me.AjudaSubToolStripMenuItem.Name = StringLookup.GetString(1323640137)
         Me.AjudaSubToolStripMenuItem.ShortcutKeyDisplayString = Nothing
         Me.AjudaSubToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.F1
         Me.AjudaSubToolStripMenuItem.Size = New System.Drawing.Size(152, 22)
-        Me.AjudaSubToolStripMenuItem.Text = StringLookup.bqj(1323640124)
+        Me.AjudaSubToolStripMenuItem.Text = StringLookup.GetString(1323640124)
         '
         'ToolStripSeparator17
         '
-        Me.ToolStripSeparator17.Name = StringLookup.bqj(1323640169)
+        Me.ToolStripSeparator17.Name = StringLookup.GetString(1323640169)
         Me.ToolStripSeparator17.Size = New System.Drawing.Size(149, 6)
         '
         'AcercaToolStripMenuItem
         '
         Me.AcercaToolStripMenuItem.Image = CType(Resources2.GetBitmap29(), System.Drawing.Image)
-        Me.AcercaToolStripMenuItem.Name = StringLookup.bqj(1323640180)
+        Me.AcercaToolStripMenuItem.Name = StringLookup.GetString(1323640180)
         Me.AcercaToolStripMenuItem.ShortcutKeyDisplayString = Nothing
         Me.AcercaToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.F1
         Me.AcercaToolStripMenuItem.Size = New System.Drawing.Size(152, 22)
-        Me.AcercaToolStripMenuItem.Text = StringLookup.bqj(1323640214)
+        Me.AcercaToolStripMenuItem.Text = StringLookup.GetString(1323640214)
         '
         'BarraDeFerramentas
         '
@@ -514,7 +514,7 @@ Partial Class q
         Me.BarraDeFerramentas.ImageScalingSize = New System.Drawing.Size(25, 25)
         Me.BarraDeFerramentas.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.BNovo, Me.BAbrir, Me.BGuardar, Me.BGuardarComo, Me.ToolStripSeparator15, Me.BPropriedadesImpressao, Me.BPreVisualizar, Me.BImprimir, Me.ToolStripSeparator13, Me.BSeleccionarTudo, Me.BCopiar, Me.BCortar, Me.BColar, Me.BApagar, Me.ToolStripSeparator1, Me.BLocalizar, Me.ToolStripSeparator19, Me.BReduzir, Me.BAmpliar, Me.ToolStripSeparator6, Me.BAnular, Me.BRestaurar, Me.ToolStripSeparator2, Me.BNegrito, Me.BItalico, Me.BSublinhar, Me.ToolStripSeparator5, Me.BFormatacao, Me.BCorLetras, Me.ToolStripSeparator3, Me.BAlinharEsquerda, Me.BCentrar, Me.BAlinharDireita, Me.ToolStripSeparator4, Me.BAjuda, Me.BFBotSystemTray, Me.BSair})
         Me.BarraDeFerramentas.Location = New System.Drawing.Point(0, 24)
-        Me.BarraDeFerramentas.Name = StringLookup.bqj(1323640224)
+        Me.BarraDeFerramentas.Name = StringLookup.GetString(1323640224)
         Me.BarraDeFerramentas.Size = New System.Drawing.Size(915, 32)
         Me.BarraDeFerramentas.Stretch = True
         Me.BarraDeFerramentas.TabIndex = 6
@@ -525,7 +525,7 @@ Partial Class q
         Me.BNovo.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
         Me.BNovo.Image = CType(Resources2.GetBitmap34(), System.Drawing.Image)
         Me.BNovo.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.BNovo.Name = StringLookup.bqj(1323640265)
+        Me.BNovo.Name = StringLookup.GetString(1323640265)
         Me.BNovo.Size = New System.Drawing.Size(29, 29)
         '
         'BAbrir
@@ -533,7 +533,7 @@ Partial Class q
         Me.BAbrir.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
         Me.BAbrir.Image = CType(Resources2.GetBitmap02(), System.Drawing.Image)
         Me.BAbrir.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.BAbrir.Name = StringLookup.bqj(1323640261)
+        Me.BAbrir.Name = StringLookup.GetString(1323640261)
         Me.BAbrir.Size = New System.Drawing.Size(29, 29)
         '
         'BGuardar
@@ -542,7 +542,7 @@ Partial Class q
         Me.BGuardar.Enabled = False
         Me.BGuardar.Image = CType(Resources2.GetBitmap24(), System.Drawing.Image)
         Me.BGuardar.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.BGuardar.Name = StringLookup.bqj(1323640278)
+        Me.BGuardar.Name = StringLookup.GetString(1323640278)
         Me.BGuardar.Size = New System.Drawing.Size(29, 29)
         '
         'BGuardarComo
@@ -550,12 +550,12 @@ Partial Class q
         Me.BGuardarComo.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
         Me.BGuardarComo.Image = CType(Resources2.GetBitmap25(), System.Drawing.Image)
         Me.BGuardarComo.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.BGuardarComo.Name = StringLookup.bqj(1323640289)
+        Me.BGuardarComo.Name = StringLookup.GetString(1323640289)
         Me.BGuardarComo.Size = New System.Drawing.Size(29, 29)
         '
         'ToolStripSeparator15
         '
-        Me.ToolStripSeparator15.Name = StringLookup.bqj(1323640308)
+        Me.ToolStripSeparator15.Name = StringLookup.GetString(1323640308)
         Me.ToolStripSeparator15.Size = New System.Drawing.Size(6, 32)
         '
         'BPropriedadesImpressao
@@ -563,7 +563,7 @@ Partial Class q
         Me.BPropriedadesImpressao.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
         Me.BPropriedadesImpressao.Image = CType(Resources2.GetBitmap41(), System.Drawing.Image)
         Me.BPropriedadesImpressao.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.BPropriedadesImpressao.Name = StringLookup.bqj(1323640339)
+        Me.BPropriedadesImpressao.Name = StringLookup.GetString(1323640339)
         Me.BPropriedadesImpressao.Size = New System.Drawing.Size(29, 29)
         '
         'BPreVisualizar
@@ -571,7 +571,7 @@ Partial Class q
         Me.BPreVisualizar.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
         Me.BPreVisualizar.Image = CType(Resources2.GetBitmap39(), System.Drawing.Image)
         Me.BPreVisualizar.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.BPreVisualizar.Name = StringLookup.bqj(1323640380)
+        Me.BPreVisualizar.Name = StringLookup.GetString(1323640380)
         Me.BPreVisualizar.Size = New System.Drawing.Size(29, 29)
         '
         'BImprimir
@@ -579,12 +579,12 @@ Partial Class q
         Me.BImprimir.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
         Me.BImprimir.Image = CType(Resources2.GetBitmap28(), System.Drawing.Image)
         Me.BImprimir.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.BImprimir.Name = StringLookup.bqj(1323640385)
+        Me.BImprimir.Name = StringLookup.GetString(1323640385)
         Me.BImprimir.Size = New System.Drawing.Size(29, 29)
         '
         'ToolStripSeparator13
         '
-        Me.ToolStripSeparator13.Name = StringLookup.bqj(1323640401)
+        Me.ToolStripSeparator13.Name = StringLookup.GetString(1323640401)
         Me.ToolStripSeparator13.Size = New System.Drawing.Size(6, 32)
         '
         'BSeleccionarTudo
@@ -592,7 +592,7 @@ Partial Class q
         Me.BSeleccionarTudo.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
         Me.BSeleccionarTudo.Image = CType(Resources2.GetBitmap47(), System.Drawing.Image)
         Me.BSeleccionarTudo.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.BSeleccionarTudo.Name = StringLookup.bqj(1323640444)
+        Me.BSeleccionarTudo.Name = StringLookup.GetString(1323640444)
         Me.BSeleccionarTudo.Size = New System.Drawing.Size(29, 29)
         '
         'BCopiar
@@ -600,7 +600,7 @@ Partial Class q
         Me.BCopiar.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
         Me.BCopiar.Image = CType(Resources2.GetBitmap14(), System.Drawing.Image)
         Me.BCopiar.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.BCopiar.Name = StringLookup.bqj(1323640455)
+        Me.BCopiar.Name = StringLookup.GetString(1323640455)
         Me.BCopiar.Size = New System.Drawing.Size(29, 29)
         '
         'BCortar
@@ -608,7 +608,7 @@ Partial Class q
         Me.BCortar.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
         Me.BCortar.Image = CType(Resources2.GetBitmap16(), System.Drawing.Image)
         Me.BCortar.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.BCortar.Name = StringLookup.bqj(1323640465)
+        Me.BCortar.Name = StringLookup.GetString(1323640465)
         Me.BCortar.Size = New System.Drawing.Size(29, 29)
         '
         'BColar
@@ -616,7 +616,7 @@ Partial Class q
         Me.BColar.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
         Me.BColar.Image = CType(Resources2.GetBitmap13(), System.Drawing.Image)
         Me.BColar.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.BColar.Name = StringLookup.bqj(1323640483)
+        Me.BColar.Name = StringLookup.GetString(1323640483)
         Me.BColar.Size = New System.Drawing.Size(29, 29)
         '
         'BApagar
@@ -624,12 +624,12 @@ Partial Class q
         Me.BApagar.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
         Me.BApagar.Image = CType(Resources2.GetBitmap08(), System.Drawing.Image)
         Me.BApagar.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.BApagar.Name = StringLookup.bqj(1323640508)
+        Me.BApagar.Name = StringLookup.GetString(1323640508)
         Me.BApagar.Size = New System.Drawing.Size(29, 29)
         '
         'ToolStripSeparator1
         '
-        Me.ToolStripSeparator1.Name = StringLookup.bqj(1323640526)
+        Me.ToolStripSeparator1.Name = StringLookup.GetString(1323640526)
         Me.ToolStripSeparator1.Size = New System.Drawing.Size(6, 32)
         '
         'BLocalizar
@@ -637,12 +637,12 @@ Partial Class q
         Me.BLocalizar.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
         Me.BLocalizar.Image = CType(Resources2.GetBitmap40(), System.Drawing.Image)
         Me.BLocalizar.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.BLocalizar.Name = StringLookup.bqj(1323640532)
+        Me.BLocalizar.Name = StringLookup.GetString(1323640532)
         Me.BLocalizar.Size = New System.Drawing.Size(29, 29)
         '
         'ToolStripSeparator19
         '
-        Me.ToolStripSeparator19.Name = StringLookup.bqj(1323640549)
+        Me.ToolStripSeparator19.Name = StringLookup.GetString(1323640549)
         Me.ToolStripSeparator19.Size = New System.Drawing.Size(6, 32)
         '
         'BReduzir
@@ -650,7 +650,7 @@ Partial Class q
         Me.BReduzir.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
         Me.BReduzir.Image = CType(Resources2.GetBitmap42(), System.Drawing.Image)
         Me.BReduzir.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.BReduzir.Name = StringLookup.bqj(1323640576)
+        Me.BReduzir.Name = StringLookup.GetString(1323640576)
         Me.BReduzir.Size = New System.Drawing.Size(29, 29)
         '
         'BAmpliar
@@ -658,12 +658,12 @@ Partial Class q
         Me.BAmpliar.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
         Me.BAmpliar.Image = CType(Resources2.GetBitmap07(), System.Drawing.Image)
         Me.BAmpliar.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.BAmpliar.Name = StringLookup.bqj(1323640595)
+        Me.BAmpliar.Name = StringLookup.GetString(1323640595)
         Me.BAmpliar.Size = New System.Drawing.Size(29, 29)
         '
         'ToolStripSeparator6
         '
-        Me.ToolStripSeparator6.Name = StringLookup.bqj(1323640610)
+        Me.ToolStripSeparator6.Name = StringLookup.GetString(1323640610)
         Me.ToolStripSeparator6.Size = New System.Drawing.Size(6, 32)
         '
         'BAnular
@@ -671,7 +671,7 @@ Partial Class q
         Me.BAnular.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
         Me.BAnular.Image = CType(Resources2.GetBitmap17(), System.Drawing.Image)
         Me.BAnular.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.BAnular.Name = StringLookup.bqj(1323640648)
+        Me.BAnular.Name = StringLookup.GetString(1323640648)
         Me.BAnular.Size = New System.Drawing.Size(29, 29)
         '
         'BRestaurar
@@ -679,12 +679,12 @@ Partial Class q
         Me.BRestaurar.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
         Me.BRestaurar.Image = CType(Resources2.GetBitmap43(), System.Drawing.Image)
         Me.BRestaurar.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.BRestaurar.Name = StringLookup.bqj(1323640666)
+        Me.BRestaurar.Name = StringLookup.GetString(1323640666)
         Me.BRestaurar.Size = New System.Drawing.Size(29, 29)
         '
         'ToolStripSeparator2
         '
-        Me.ToolStripSeparator2.Name = StringLookup.bqj(1323640683)
+        Me.ToolStripSeparator2.Name = StringLookup.GetString(1323640683)
         Me.ToolStripSeparator2.Size = New System.Drawing.Size(6, 32)
         '
         'BNegrito
@@ -693,7 +693,7 @@ Partial Class q
         Me.BNegrito.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
         Me.BNegrito.Image = CType(Resources2.GetBitmap33(), System.Drawing.Image)
         Me.BNegrito.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.BNegrito.Name = StringLookup.bqj(1323640689)
+        Me.BNegrito.Name = StringLookup.GetString(1323640689)
         Me.BNegrito.Size = New System.Drawing.Size(29, 29)
         '
         'BItalico
@@ -702,7 +702,7 @@ Partial Class q
         Me.BItalico.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
         Me.BItalico.Image = CType(Resources2.GetBitmap31(), System.Drawing.Image)
         Me.BItalico.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.BItalico.Name = StringLookup.bqj(1323640704)
+        Me.BItalico.Name = StringLookup.GetString(1323640704)
         Me.BItalico.Size = New System.Drawing.Size(29, 29)
         '
         'BSublinhar
@@ -711,12 +711,12 @@ Partial Class q
         Me.BSublinhar.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
         Me.BSublinhar.Image = CType(Resources2.GetBitmap48(), System.Drawing.Image)
         Me.BSublinhar.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.BSublinhar.Name = StringLookup.bqj(1323640723)
+        Me.BSublinhar.Name = StringLookup.GetString(1323640723)
         Me.BSublinhar.Size = New System.Drawing.Size(29, 29)
         '
         'ToolStripSeparator5
         '
-        Me.ToolStripSeparator5.Name = StringLookup.bqj(1323640736)
+        Me.ToolStripSeparator5.Name = StringLookup.GetString(1323640736)
         Me.ToolStripSeparator5.Size = New System.Drawing.Size(6, 32)
         '
         'BFormatacao
@@ -724,22 +724,22 @@ Partial Class q
         Me.BFormatacao.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
         Me.BFormatacao.Image = CType(Resources2.GetBitmap21(), System.Drawing.Image)
         Me.BFormatacao.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.BFormatacao.Name = StringLookup.bqj(1323640782)
+        Me.BFormatacao.Name = StringLookup.GetString(1323640782)
         Me.BFormatacao.Size = New System.Drawing.Size(29, 29)
-        Me.BFormatacao.Text = StringLookup.bqj(1323640796)
+        Me.BFormatacao.Text = StringLookup.GetString(1323640796)
         '
         'BCorLetras
         '
         Me.BCorLetras.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
         Me.BCorLetras.Image = CType(Resources2.GetBitmap15(), System.Drawing.Image)
         Me.BCorLetras.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.BCorLetras.Name = StringLookup.bqj(1323640801)
+        Me.BCorLetras.Name = StringLookup.GetString(1323640801)
         Me.BCorLetras.Size = New System.Drawing.Size(29, 29)
-        Me.BCorLetras.Text = StringLookup.bqj(1323640822)
+        Me.BCorLetras.Text = StringLookup.GetString(1323640822)
         '
         'ToolStripSeparator3
         '
-        Me.ToolStripSeparator3.Name = StringLookup.bqj(1323638813)
+        Me.ToolStripSeparator3.Name = StringLookup.GetString(1323638813)
         Me.ToolStripSeparator3.Size = New System.Drawing.Size(6, 32)
         '
         'BAlinharEsquerda
@@ -747,7 +747,7 @@ Partial Class q
         Me.BAlinharEsquerda.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
         Me.BAlinharEsquerda.Image = CType(Resources2.GetBitmap06(), System.Drawing.Image)
         Me.BAlinharEsquerda.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.BAlinharEsquerda.Name = StringLookup.bqj(1323638843)
+        Me.BAlinharEsquerda.Name = StringLookup.GetString(1323638843)
         Me.BAlinharEsquerda.Size = New System.Drawing.Size(29, 29)
         '
         'BCentrar
@@ -755,7 +755,7 @@ Partial Class q
         Me.BCentrar.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
         Me.BCentrar.Image = CType(Resources2.GetBitmap04(), System.Drawing.Image)
         Me.BCentrar.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.BCentrar.Name = StringLookup.bqj(1323638850)
+        Me.BCentrar.Name = StringLookup.GetString(1323638850)
         Me.BCentrar.Size = New System.Drawing.Size(29, 29)
         '
         'BAlinharDireita
@@ -763,12 +763,12 @@ Partial Class q
         Me.BAlinharDireita.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
         Me.BAlinharDireita.Image = CType(Resources2.GetBitmap05(), System.Drawing.Image)
         Me.BAlinharDireita.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.BAlinharDireita.Name = StringLookup.bqj(1323638877)
+        Me.BAlinharDireita.Name = StringLookup.GetString(1323638877)
         Me.BAlinharDireita.Size = New System.Drawing.Size(29, 29)
         '
         'ToolStripSeparator4
         '
-        Me.ToolStripSeparator4.Name = StringLookup.bqj(1323638887)
+        Me.ToolStripSeparator4.Name = StringLookup.GetString(1323638887)
         Me.ToolStripSeparator4.Size = New System.Drawing.Size(6, 32)
         '
         'BAjuda
@@ -776,7 +776,7 @@ Partial Class q
         Me.BAjuda.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
         Me.BAjuda.Image = CType(Resources2.GetBitmap03(), System.Drawing.Image)
         Me.BAjuda.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.BAjuda.Name = StringLookup.bqj(1323638925)
+        Me.BAjuda.Name = StringLookup.GetString(1323638925)
         Me.BAjuda.Size = New System.Drawing.Size(29, 29)
         '
         'BFBotSystemTray
@@ -784,7 +784,7 @@ Partial Class q
         Me.BFBotSystemTray.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
         Me.BFBotSystemTray.Image = CType(Resources2.GetBitmap49(), System.Drawing.Image)
         Me.BFBotSystemTray.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.BFBotSystemTray.Name = StringLookup.bqj(1323638942)
+        Me.BFBotSystemTray.Name = StringLookup.GetString(1323638942)
         Me.BFBotSystemTray.Size = New System.Drawing.Size(29, 29)
         '
         'BSair
@@ -792,7 +792,7 @@ Partial Class q
         Me.BSair.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
         Me.BSair.Image = CType(Resources2.GetBitmap46(), System.Drawing.Image)
         Me.BSair.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.BSair.Name = StringLookup.bqj(1323638944)
+        Me.BSair.Name = StringLookup.GetString(1323638944)
         Me.BSair.Size = New System.Drawing.Size(29, 29)
         '
         'ColorDialog
@@ -804,112 +804,112 @@ Partial Class q
         '
         Me.MenuDoEditor.ImageScalingSize = New System.Drawing.Size(20, 20)
         Me.MenuDoEditor.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MenuCopiar, Me.MenuCortar, Me.MenuColar, Me.MenuEliminar, Me.Separador2, Me.MenuSeleccionarTudo, Me.Separador3, Me.MenuNegrito, Me.MenuItalico, Me.MenuSublinhado, Me.Separador4, Me.MenuFormatarTexto, Me.MenuAlterarCor, Me.ToolStripSeparator16, Me.MenuGravar, Me.MenuImprimir})
-        Me.MenuDoEditor.Name = StringLookup.bqj(1323638972)
+        Me.MenuDoEditor.Name = StringLookup.GetString(1323638972)
         Me.MenuDoEditor.Size = New System.Drawing.Size(170, 340)
         '
         'MenuCopiar
         '
         Me.MenuCopiar.Image = CType(Resources2.GetBitmap14(), System.Drawing.Image)
-        Me.MenuCopiar.Name = StringLookup.bqj(1323638979)
+        Me.MenuCopiar.Name = StringLookup.GetString(1323638979)
         Me.MenuCopiar.Size = New System.Drawing.Size(169, 26)
-        Me.MenuCopiar.Text = StringLookup.bqj(1323638992)
+        Me.MenuCopiar.Text = StringLookup.GetString(1323638992)
         '
         'MenuCortar
         '
         Me.MenuCortar.Image = CType(Resources2.GetBitmap16(), System.Drawing.Image)
-        Me.MenuCortar.Name = StringLookup.bqj(1323639021)
+        Me.MenuCortar.Name = StringLookup.GetString(1323639021)
         Me.MenuCortar.Size = New System.Drawing.Size(169, 26)
-        Me.MenuCortar.Text = StringLookup.bqj(1323639026)
+        Me.MenuCortar.Text = StringLookup.GetString(1323639026)
         '
         'MenuColar
         '
         Me.MenuColar.Image = CType(Resources2.GetBitmap13(), System.Drawing.Image)
-        Me.MenuColar.Name = StringLookup.bqj(1323639055)
+        Me.MenuColar.Name = StringLookup.GetString(1323639055)
         Me.MenuColar.Size = New System.Drawing.Size(169, 26)
-        Me.MenuColar.Text = StringLookup.bqj(1323639071)
+        Me.MenuColar.Text = StringLookup.GetString(1323639071)
         '
         'MenuEliminar
         '
         Me.MenuEliminar.Image = CType(Resources2.GetBitmap08(), System.Drawing.Image)
-        Me.MenuEliminar.Name = StringLookup.bqj(1323639083)
+        Me.MenuEliminar.Name = StringLookup.GetString(1323639083)
         Me.MenuEliminar.Size = New System.Drawing.Size(169, 26)
-        Me.MenuEliminar.Text = StringLookup.bqj(1323639102)
+        Me.MenuEliminar.Text = StringLookup.GetString(1323639102)
         '
         'Separador2
         '
-        Me.Separador2.Name = StringLookup.bqj(1323639113)
+        Me.Separador2.Name = StringLookup.GetString(1323639113)
         Me.Separador2.Size = New System.Drawing.Size(166, 6)
         '
         'MenuSeleccionarTudo
         '
         Me.MenuSeleccionarTudo.Image = CType(Resources2.GetBitmap47(), System.Drawing.Image)
-        Me.MenuSeleccionarTudo.Name = StringLookup.bqj(1323639134)
+        Me.MenuSeleccionarTudo.Name = StringLookup.GetString(1323639134)
         Me.MenuSeleccionarTudo.Size = New System.Drawing.Size(169, 26)
-        Me.MenuSeleccionarTudo.Text = StringLookup.bqj(1323639140)
+        Me.MenuSeleccionarTudo.Text = StringLookup.GetString(1323639140)
         '
         'Separador3
         '
-        Me.Separador3.Name = StringLookup.bqj(1323639183)
+        Me.Separador3.Name = StringLookup.GetString(1323639183)
         Me.Separador3.Size = New System.Drawing.Size(166, 6)
         '
         'MenuNegrito
         '
         Me.MenuNegrito.Image = CType(Resources2.GetBitmap33(), System.Drawing.Image)
-        Me.MenuNegrito.Name = StringLookup.bqj(1323639196)
+        Me.MenuNegrito.Name = StringLookup.GetString(1323639196)
         Me.MenuNegrito.Size = New System.Drawing.Size(169, 26)
-        Me.MenuNegrito.Text = StringLookup.bqj(1323639202)
+        Me.MenuNegrito.Text = StringLookup.GetString(1323639202)
         '
         'MenuItalico
         '
         Me.MenuItalico.Image = CType(Resources2.GetBitmap31(), System.Drawing.Image)
-        Me.MenuItalico.Name = StringLookup.bqj(1323639228)
+        Me.MenuItalico.Name = StringLookup.GetString(1323639228)
         Me.MenuItalico.Size = New System.Drawing.Size(169, 26)
-        Me.MenuItalico.Text = StringLookup.bqj(1323639234)
+        Me.MenuItalico.Text = StringLookup.GetString(1323639234)
         '
         'MenuSublinhado
         '
         Me.MenuSublinhado.Image = CType(Resources2.GetBitmap48(), System.Drawing.Image)
-        Me.MenuSublinhado.Name = StringLookup.bqj(1323639260)
+        Me.MenuSublinhado.Name = StringLookup.GetString(1323639260)
         Me.MenuSublinhado.Size = New System.Drawing.Size(169, 26)
-        Me.MenuSublinhado.Text = StringLookup.bqj(1323639265)
+        Me.MenuSublinhado.Text = StringLookup.GetString(1323639265)
         '
         'Separador4
         '
-        Me.Separador4.Name = StringLookup.bqj(1323639286)
+        Me.Separador4.Name = StringLookup.GetString(1323639286)
         Me.Separador4.Size = New System.Drawing.Size(166, 6)
         '
         'MenuFormatarTexto
         '
         Me.MenuFormatarTexto.Image = CType(Resources2.GetBitmap21(), System.Drawing.Image)
-        Me.MenuFormatarTexto.Name = StringLookup.bqj(1323639303)
+        Me.MenuFormatarTexto.Name = StringLookup.GetString(1323639303)
         Me.MenuFormatarTexto.Size = New System.Drawing.Size(169, 26)
-        Me.MenuFormatarTexto.Text = StringLookup.bqj(1323640796)
+        Me.MenuFormatarTexto.Text = StringLookup.GetString(1323640796)
         '
         'MenuAlterarCor
         '
         Me.MenuAlterarCor.Image = CType(Resources2.GetBitmap15(), System.Drawing.Image)
-        Me.MenuAlterarCor.Name = StringLookup.bqj(1323639343)
+        Me.MenuAlterarCor.Name = StringLookup.GetString(1323639343)
         Me.MenuAlterarCor.Size = New System.Drawing.Size(169, 26)
-        Me.MenuAlterarCor.Text = StringLookup.bqj(1323639344)
+        Me.MenuAlterarCor.Text = StringLookup.GetString(1323639344)
         '
         'ToolStripSeparator16
         '
-        Me.ToolStripSeparator16.Name = StringLookup.bqj(1323639366)
+        Me.ToolStripSeparator16.Name = StringLookup.GetString(1323639366)
         Me.ToolStripSeparator16.Size = New System.Drawing.Size(166, 6)
         '
         'MenuGravar
         '
         Me.MenuGravar.Image = CType(Resources2.GetBitmap24(), System.Drawing.Image)
-        Me.MenuGravar.Name = StringLookup.bqj(1323639405)
+        Me.MenuGravar.Name = StringLookup.GetString(1323639405)
         Me.MenuGravar.Size = New System.Drawing.Size(169, 26)
-        Me.MenuGravar.Text = StringLookup.bqj(1323639410)
+        Me.MenuGravar.Text = StringLookup.GetString(1323639410)
         '
         'MenuImprimir
         '
         Me.MenuImprimir.Image = CType(Resources2.GetBitmap28(), System.Drawing.Image)
-        Me.MenuImprimir.Name = StringLookup.bqj(1323639436)
+        Me.MenuImprimir.Name = StringLookup.GetString(1323639436)
         Me.MenuImprimir.Size = New System.Drawing.Size(169, 26)
-        Me.MenuImprimir.Text = StringLookup.bqj(1323639443)
+        Me.MenuImprimir.Text = StringLookup.GetString(1323639443)
         '
         'PageSetupDialog
         '
@@ -918,9 +918,9 @@ Partial Class q
         'SaveFileDialog
         '
         Me.SaveFileDialog.AddExtension = False
-        Me.SaveFileDialog.DefaultExt = StringLookup.bqj(1323639458)
-        Me.SaveFileDialog.FileName = StringLookup.bqj(1323639480)
-        Me.SaveFileDialog.Filter = StringLookup.bqj(1323639476)
+        Me.SaveFileDialog.DefaultExt = StringLookup.GetString(1323639458)
+        Me.SaveFileDialog.FileName = StringLookup.GetString(1323639480)
+        Me.SaveFileDialog.Filter = StringLookup.GetString(1323639476)
         '
         'PrintDialog
         '
@@ -936,9 +936,9 @@ Partial Class q
         '
         'OpenFileDialog
         '
-        Me.OpenFileDialog.DefaultExt = StringLookup.bqj(1323639458)
-        Me.OpenFileDialog.Filter = StringLookup.bqj(1323639524)
-        Me.OpenFileDialog.InitialDirectory = StringLookup.bqj(1323639642)
+        Me.OpenFileDialog.DefaultExt = StringLookup.GetString(1323639458)
+        Me.OpenFileDialog.Filter = StringLookup.GetString(1323639524)
+        Me.OpenFileDialog.InitialDirectory = StringLookup.GetString(1323639642)
         '
         'PrintPreviewDialog
         '
@@ -947,19 +947,19 @@ Partial Class q
         Me.PrintPreviewDialog.ClientSize = New System.Drawing.Size(400, 300)
         Me.PrintPreviewDialog.Document = Me.PrintDocument
         Me.PrintPreviewDialog.Enabled = True
-        Me.PrintPreviewDialog.Icon = CType(resources.GetObject(StringLookup.bqj(1323639632)), System.Drawing.Icon)
-        Me.PrintPreviewDialog.Name = StringLookup.bqj(1323639666)
+        Me.PrintPreviewDialog.Icon = CType(resources.GetObject(StringLookup.GetString(1323639632)), System.Drawing.Icon)
+        Me.PrintPreviewDialog.Name = StringLookup.GetString(1323639666)
         Me.PrintPreviewDialog.Visible = False
         '
         'NotifyIcon
         '
         Me.NotifyIcon.ContextMenuStrip = Me.MenuNotifyIcon
-        Me.NotifyIcon.Icon = CType(resources.GetObject(StringLookup.bqj(1323639704)), System.Drawing.Icon)
+        Me.NotifyIcon.Icon = CType(resources.GetObject(StringLookup.GetString(1323639704)), System.Drawing.Icon)
         '
         'BoxEditorDeTexto
         '
         Me.BoxEditorDeTexto.Location = New System.Drawing.Point(12, 69)
-        Me.BoxEditorDeTexto.Name = StringLookup.bqj(1323639714)
+        Me.BoxEditorDeTexto.Name = StringLookup.GetString(1323639714)
         Me.BoxEditorDeTexto.Size = New System.Drawing.Size(798, 372)
         Me.BoxEditorDeTexto.TabIndex = 0
         Me.BoxEditorDeTexto.Text = ""
@@ -968,31 +968,31 @@ Partial Class q
         '
         Me.MenuNotifyIcon.ImageScalingSize = New System.Drawing.Size(20, 20)
         Me.MenuNotifyIcon.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MenuNotifyLabel, Me.MenuNotifyRestaurar, Me.MenuNotifySair})
-        Me.MenuNotifyIcon.Name = StringLookup.bqj(1323639733)
+        Me.MenuNotifyIcon.Name = StringLookup.GetString(1323639733)
         Me.MenuNotifyIcon.Size = New System.Drawing.Size(128, 56)
         '
         'MenuNotifyLabel
         '
         Me.MenuNotifyLabel.BackColor = System.Drawing.SystemColors.GradientInactiveCaption
-        Me.MenuNotifyLabel.Font = New System.Drawing.Font(StringLookup.bqj(1323639774), 9.0!, System.Drawing.FontStyle.Bold)
+        Me.MenuNotifyLabel.Font = New System.Drawing.Font(StringLookup.GetString(1323639774), 9.0!, System.Drawing.FontStyle.Bold)
         Me.MenuNotifyLabel.ForeColor = System.Drawing.SystemColors.MenuText
-        Me.MenuNotifyLabel.Name = StringLookup.bqj(1323639785)
+        Me.MenuNotifyLabel.Name = StringLookup.GetString(1323639785)
         Me.MenuNotifyLabel.Size = New System.Drawing.Size(144, 26)
-        Me.MenuNotifyLabel.Text = StringLookup.bqj(1323646235)
+        Me.MenuNotifyLabel.Text = StringLookup.GetString(1323646235)
         '
         'MenuNotifyRestaurar
         '
         Me.MenuNotifyRestaurar.Image = CType(Resources2.GetBitmap32(), System.Drawing.Image)
-        Me.MenuNotifyRestaurar.Name = StringLookup.bqj(1323639795)
+        Me.MenuNotifyRestaurar.Name = StringLookup.GetString(1323639795)
         Me.MenuNotifyRestaurar.Size = New System.Drawing.Size(156, 26)
-        Me.MenuNotifyRestaurar.Text = StringLookup.bqj(1323641881)
+        Me.MenuNotifyRestaurar.Text = StringLookup.GetString(1323641881)
         '
         'MenuNotifySair
         '
         Me.MenuNotifySair.Image = CType(Resources2.GetBitmap46(), System.Drawing.Image)
-        Me.MenuNotifySair.Name = StringLookup.bqj(1323641897)
+        Me.MenuNotifySair.Name = StringLookup.GetString(1323641897)
         Me.MenuNotifySair.Size = New System.Drawing.Size(156, 26)
-        Me.MenuNotifySair.Text = StringLookup.bqj(1323641906)
+        Me.MenuNotifySair.Text = StringLookup.GetString(1323641906)
         '
         'q
         '
@@ -1004,13 +1004,13 @@ Partial Class q
         Me.Controls.Add(Me.BoxEditorDeTexto)
         Me.DoubleBuffered = True
         Me.ForeColor = System.Drawing.Color.Black
-        Me.Icon = CType(resources.GetObject(StringLookup.bqj(1323642969)), System.Drawing.Icon)
+        Me.Icon = CType(resources.GetObject(StringLookup.GetString(1323642969)), System.Drawing.Icon)
         Me.MainMenuStrip = Me.MenuEditor
         Me.MinimumSize = New System.Drawing.Size(500, 450)
-        Me.Name = StringLookup.bqj(1323641929)
+        Me.Name = StringLookup.GetString(1323641929)
         Me.SizeGripStyle = System.Windows.Forms.SizeGripStyle.Show
         Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
-        Me.Text = StringLookup.bqj(1323641929)
+        Me.Text = StringLookup.GetString(1323641929)
         Me.MenuEditor.ResumeLayout(False)
         Me.MenuEditor.PerformLayout()
         Me.BarraDeFerramentas.ResumeLayout(False)

@@ -111,101 +111,101 @@ Friend NotInheritable Class q
     ''' </summary>
     Private Sub ApplyLanguage()
 
-        Text = ResourceStrings.bou(22) & StringLookup.bqj(1323643038) & ResourceStrings.bou(205)
-        BAbrir.Text = ResourceStrings.bou(208)
-        BAnular.Text = ResourceStrings.bou(209)
-        BRestaurar.Text = ResourceStrings.bou(210)
-        BCopiar.Text = ResourceStrings.bou(33)
-        BColar.Text = ResourceStrings.bou(34)
-        BNegrito.Text = ResourceStrings.bou(211)
-        BItalico.Text = ResourceStrings.bou(213)
-        BSublinhar.Text = ResourceStrings.bou(212)
-        BNovo.Text = ResourceStrings.bou(214)
-        BImprimir.Text = ResourceStrings.bou(215)
-        BPropriedadesImpressao.Text = ResourceStrings.bou(216)
-        BPreVisualizar.Text = ResourceStrings.bou(217)
-        BAjuda.Text = ResourceStrings.bou(50)
-        BGuardar.Text = ResourceStrings.bou(218)
-        BGuardarComo.Text = ResourceStrings.bou(219)
-        BSair.Text = ResourceStrings.bou(30)
-        BAmpliar.Text = ResourceStrings.bou(220)
-        BReduzir.Text = ResourceStrings.bou(221)
-        BCortar.Text = ResourceStrings.bou(32)
-        BLocalizar.Text = ResourceStrings.bou(37)
-        BAlinharDireita.Text = ResourceStrings.bou(222)
-        BAlinharEsquerda.Text = ResourceStrings.bou(223)
-        BCentrar.Text = ResourceStrings.bou(224)
-        BApagar.Text = ResourceStrings.bou(35)
-        BSeleccionarTudo.Text = ResourceStrings.bou(36)
-        BFormatacao.Text = ResourceStrings.bou(225)
-        BCorLetras.Text = ResourceStrings.bou(226)
-        BFBotSystemTray.Text = ResourceStrings.bou(29)
-        MenuImprimir.Text = ResourceStrings.bou(215)
-        MenuGravar.Text = ResourceStrings.bou(218)
+        Text = ResourceStrings.Strings(22) & StringLookup.GetString(1323643038) & ResourceStrings.Strings(205)
+        BAbrir.Text = ResourceStrings.Strings(208)
+        BAnular.Text = ResourceStrings.Strings(209)
+        BRestaurar.Text = ResourceStrings.Strings(210)
+        BCopiar.Text = ResourceStrings.Strings(33)
+        BColar.Text = ResourceStrings.Strings(34)
+        BNegrito.Text = ResourceStrings.Strings(211)
+        BItalico.Text = ResourceStrings.Strings(213)
+        BSublinhar.Text = ResourceStrings.Strings(212)
+        BNovo.Text = ResourceStrings.Strings(214)
+        BImprimir.Text = ResourceStrings.Strings(215)
+        BPropriedadesImpressao.Text = ResourceStrings.Strings(216)
+        BPreVisualizar.Text = ResourceStrings.Strings(217)
+        BAjuda.Text = ResourceStrings.Strings(50)
+        BGuardar.Text = ResourceStrings.Strings(218)
+        BGuardarComo.Text = ResourceStrings.Strings(219)
+        BSair.Text = ResourceStrings.Strings(30)
+        BAmpliar.Text = ResourceStrings.Strings(220)
+        BReduzir.Text = ResourceStrings.Strings(221)
+        BCortar.Text = ResourceStrings.Strings(32)
+        BLocalizar.Text = ResourceStrings.Strings(37)
+        BAlinharDireita.Text = ResourceStrings.Strings(222)
+        BAlinharEsquerda.Text = ResourceStrings.Strings(223)
+        BCentrar.Text = ResourceStrings.Strings(224)
+        BApagar.Text = ResourceStrings.Strings(35)
+        BSeleccionarTudo.Text = ResourceStrings.Strings(36)
+        BFormatacao.Text = ResourceStrings.Strings(225)
+        BCorLetras.Text = ResourceStrings.Strings(226)
+        BFBotSystemTray.Text = ResourceStrings.Strings(29)
+        MenuImprimir.Text = ResourceStrings.Strings(215)
+        MenuGravar.Text = ResourceStrings.Strings(218)
 
         ' Both file dialogs get the same filter. The save methods depend on entry 2 being the
         ' plain-text type.
-        SaveFileDialog.Filter = ResourceStrings.bou(227) & StringLookup.bqj(1323641949) & ResourceStrings.bou(183) & StringLookup.bqj(1323641959) & ResourceStrings.bou(185) & StringLookup.bqj(1323641993)
+        SaveFileDialog.Filter = ResourceStrings.Strings(227) & StringLookup.GetString(1323641949) & ResourceStrings.Strings(183) & StringLookup.GetString(1323641959) & ResourceStrings.Strings(185) & StringLookup.GetString(1323641993)
         SaveFileDialog.InitialDirectory = AppHost.GetApplication().Info.DirectoryPath
-        SaveFileDialog.DefaultExt = StringLookup.bqj(1323642014)
+        SaveFileDialog.DefaultExt = StringLookup.GetString(1323642014)
         ' An empty FileName is what makes SaveDocument fall through to SaveDocumentAs.
         SaveFileDialog.FileName = String.Empty
 
-        OpenFileDialog.Filter = ResourceStrings.bou(227) & StringLookup.bqj(1323641949) & ResourceStrings.bou(183) & StringLookup.bqj(1323641959) & ResourceStrings.bou(185) & StringLookup.bqj(1323641993)
+        OpenFileDialog.Filter = ResourceStrings.Strings(227) & StringLookup.GetString(1323641949) & ResourceStrings.Strings(183) & StringLookup.GetString(1323641959) & ResourceStrings.Strings(185) & StringLookup.GetString(1323641993)
         OpenFileDialog.InitialDirectory = AppHost.GetApplication().Info.DirectoryPath
-        OpenFileDialog.DefaultExt = StringLookup.bqj(1323642014)
-        OpenFileDialog.FileName = StringLookup.bqj(1323642014)
+        OpenFileDialog.DefaultExt = StringLookup.GetString(1323642014)
+        OpenFileDialog.FileName = StringLookup.GetString(1323642014)
 
-        FicheiroToolStripMenuItem.Text = ResourceStrings.bou(23)
-        NovoToolStripMenuItem.Text = ResourceStrings.bou(214)
-        AbrirToolStripMenuItem.Text = ResourceStrings.bou(208)
-        GravarToolStripMenuItem.Text = ResourceStrings.bou(218)
-        GravarComoToolStripMenuItem.Text = ResourceStrings.bou(219)
-        PropriedadesImpressaoToolStripMenuItem.Text = ResourceStrings.bou(216)
-        ImprimirToolStripMenuItem.Text = ResourceStrings.bou(215)
-        PreverToolStripMenuItem.Text = ResourceStrings.bou(217)
-        SairToolStripMenuItem.Text = ResourceStrings.bou(30)
-        EditarToolStripMenuItem.Text = ResourceStrings.bou(31)
-        AnularToolStripMenuItem.Text = ResourceStrings.bou(209)
-        RestaurarToolStripMenuItem.Text = ResourceStrings.bou(210)
-        CopiarToolStripMenuItem.Text = ResourceStrings.bou(33)
-        CortarToolStripMenuItem.Text = ResourceStrings.bou(32)
-        ColarToolStripMenuItem.Text = ResourceStrings.bou(34)
-        ApagarToolStripMenuItem.Text = ResourceStrings.bou(35)
-        SeleccionarTudoToolStripMenuItem.Text = ResourceStrings.bou(36)
-        LocalizarToolStripMenuItem.Text = ResourceStrings.bou(37)
-        VerToolStripMenuItem.Text = ResourceStrings.bou(38)
-        AmpliarToolStripMenuItem.Text = ResourceStrings.bou(220)
-        ReduzirToolStripMenuItem.Text = ResourceStrings.bou(221)
-        FormatarToolStripMenuItem.Text = ResourceStrings.bou(228)
-        FonteToolStripMenuItem.Text = ResourceStrings.bou(225)
-        CorToolStripMenuItem.Text = ResourceStrings.bou(226)
-        NegritoToolStripMenuItem.Text = ResourceStrings.bou(211)
-        ItalicoToolStripMenuItem.Text = ResourceStrings.bou(213)
-        SublinhadoToolStripMenuItem.Text = ResourceStrings.bou(212)
-        CentrarToolStripMenuItem.Text = ResourceStrings.bou(224)
-        AlinharAEsquerdaToolStripMenuItem.Text = ResourceStrings.bou(223)
-        AlinharADireitaToolStripMenuItem.Text = ResourceStrings.bou(222)
-        AjudaToolStripMenuItem.Text = ResourceStrings.bou(49)
-        AjudaSubToolStripMenuItem.Text = ResourceStrings.bou(50)
-        AcercaToolStripMenuItem.Text = ResourceStrings.bou(51)
-        SystemTrayToolStripMenuItem.Text = ResourceStrings.bou(29)
+        FicheiroToolStripMenuItem.Text = ResourceStrings.Strings(23)
+        NovoToolStripMenuItem.Text = ResourceStrings.Strings(214)
+        AbrirToolStripMenuItem.Text = ResourceStrings.Strings(208)
+        GravarToolStripMenuItem.Text = ResourceStrings.Strings(218)
+        GravarComoToolStripMenuItem.Text = ResourceStrings.Strings(219)
+        PropriedadesImpressaoToolStripMenuItem.Text = ResourceStrings.Strings(216)
+        ImprimirToolStripMenuItem.Text = ResourceStrings.Strings(215)
+        PreverToolStripMenuItem.Text = ResourceStrings.Strings(217)
+        SairToolStripMenuItem.Text = ResourceStrings.Strings(30)
+        EditarToolStripMenuItem.Text = ResourceStrings.Strings(31)
+        AnularToolStripMenuItem.Text = ResourceStrings.Strings(209)
+        RestaurarToolStripMenuItem.Text = ResourceStrings.Strings(210)
+        CopiarToolStripMenuItem.Text = ResourceStrings.Strings(33)
+        CortarToolStripMenuItem.Text = ResourceStrings.Strings(32)
+        ColarToolStripMenuItem.Text = ResourceStrings.Strings(34)
+        ApagarToolStripMenuItem.Text = ResourceStrings.Strings(35)
+        SeleccionarTudoToolStripMenuItem.Text = ResourceStrings.Strings(36)
+        LocalizarToolStripMenuItem.Text = ResourceStrings.Strings(37)
+        VerToolStripMenuItem.Text = ResourceStrings.Strings(38)
+        AmpliarToolStripMenuItem.Text = ResourceStrings.Strings(220)
+        ReduzirToolStripMenuItem.Text = ResourceStrings.Strings(221)
+        FormatarToolStripMenuItem.Text = ResourceStrings.Strings(228)
+        FonteToolStripMenuItem.Text = ResourceStrings.Strings(225)
+        CorToolStripMenuItem.Text = ResourceStrings.Strings(226)
+        NegritoToolStripMenuItem.Text = ResourceStrings.Strings(211)
+        ItalicoToolStripMenuItem.Text = ResourceStrings.Strings(213)
+        SublinhadoToolStripMenuItem.Text = ResourceStrings.Strings(212)
+        CentrarToolStripMenuItem.Text = ResourceStrings.Strings(224)
+        AlinharAEsquerdaToolStripMenuItem.Text = ResourceStrings.Strings(223)
+        AlinharADireitaToolStripMenuItem.Text = ResourceStrings.Strings(222)
+        AjudaToolStripMenuItem.Text = ResourceStrings.Strings(49)
+        AjudaSubToolStripMenuItem.Text = ResourceStrings.Strings(50)
+        AcercaToolStripMenuItem.Text = ResourceStrings.Strings(51)
+        SystemTrayToolStripMenuItem.Text = ResourceStrings.Strings(29)
 
         With MenuDoEditor
-            MenuSeleccionarTudo.Text = ResourceStrings.bou(36)
-            MenuCopiar.Text = ResourceStrings.bou(33)
-            MenuCortar.Text = ResourceStrings.bou(32)
-            MenuColar.Text = ResourceStrings.bou(34)
-            MenuEliminar.Text = ResourceStrings.bou(35)
-            MenuNegrito.Text = ResourceStrings.bou(211)
-            MenuItalico.Text = ResourceStrings.bou(213)
-            MenuSublinhado.Text = ResourceStrings.bou(212)
-            MenuGravar.Text = ResourceStrings.bou(218)
-            MenuAlterarCor.Text = ResourceStrings.bou(226)
-            MenuFormatarTexto.Text = ResourceStrings.bou(225)
-            MenuNotifyLabel.Text = ResourceStrings.bou(22)
-            MenuNotifyRestaurar.Text = ResourceStrings.bou(369)
-            MenuNotifySair.Text = ResourceStrings.bou(370)
+            MenuSeleccionarTudo.Text = ResourceStrings.Strings(36)
+            MenuCopiar.Text = ResourceStrings.Strings(33)
+            MenuCortar.Text = ResourceStrings.Strings(32)
+            MenuColar.Text = ResourceStrings.Strings(34)
+            MenuEliminar.Text = ResourceStrings.Strings(35)
+            MenuNegrito.Text = ResourceStrings.Strings(211)
+            MenuItalico.Text = ResourceStrings.Strings(213)
+            MenuSublinhado.Text = ResourceStrings.Strings(212)
+            MenuGravar.Text = ResourceStrings.Strings(218)
+            MenuAlterarCor.Text = ResourceStrings.Strings(226)
+            MenuFormatarTexto.Text = ResourceStrings.Strings(225)
+            MenuNotifyLabel.Text = ResourceStrings.Strings(22)
+            MenuNotifyRestaurar.Text = ResourceStrings.Strings(369)
+            MenuNotifySair.Text = ResourceStrings.Strings(370)
         End With
 
     End Sub
@@ -251,7 +251,7 @@ Friend NotInheritable Class q
                 End If
             End With
         Catch ex As Exception
-            MsgBox(ResourceStrings.bou(229), MsgBoxStyle.Critical, ResourceStrings.bou(230))
+            MsgBox(ResourceStrings.Strings(229), MsgBoxStyle.Critical, ResourceStrings.Strings(230))
         End Try
     End Sub
 
@@ -259,7 +259,7 @@ Friend NotInheritable Class q
         Dim pathParts As String()
         Try
             With SaveFileDialog
-                If .FileName = String.Empty Then .FileName = ResourceStrings.bou(231) & StringLookup.bqj(1323642026)
+                If .FileName = String.Empty Then .FileName = ResourceStrings.Strings(231) & StringLookup.GetString(1323642026)
                 .InitialDirectory = .FileName
                 ' Only the last path segment is kept for the dialog. For example, C:\docs\a.rtf
                 ' becomes a.rtf.
@@ -269,7 +269,7 @@ Friend NotInheritable Class q
                     ' Picking plain text asks for confirmation first. Cancel reopens the dialog
                     ' recursively, and cancelling the dialog itself returns without saving and
                     ' leaves Save enabled.
-                    If .FilterIndex = 2 AndAlso MsgBox(ResourceStrings.bou(232), MsgBoxStyle.OkCancel, ResourceStrings.bou(234) & StringLookup.bqj(1323643038) & ResourceStrings.bou(233)) = MsgBoxResult.Cancel Then
+                    If .FilterIndex = 2 AndAlso MsgBox(ResourceStrings.Strings(232), MsgBoxStyle.OkCancel, ResourceStrings.Strings(234) & StringLookup.GetString(1323643038) & ResourceStrings.Strings(233)) = MsgBoxResult.Cancel Then
                         SaveDocumentAs()
                         Return
                     End If
@@ -283,7 +283,7 @@ Friend NotInheritable Class q
                 End If
             End With
         Catch ex As Exception
-            MsgBox(ResourceStrings.bou(229), MsgBoxStyle.Critical, ResourceStrings.bou(230))
+            MsgBox(ResourceStrings.Strings(229), MsgBoxStyle.Critical, ResourceStrings.Strings(230))
         End Try
     End Sub
 
@@ -306,7 +306,7 @@ Friend NotInheritable Class q
         Try
             If Not ConfirmClose() Then Return
         Catch ex As Exception
-            MsgBox(ResourceStrings.bou(229), MsgBoxStyle.Critical, ResourceStrings.bou(230))
+            MsgBox(ResourceStrings.Strings(229), MsgBoxStyle.Critical, ResourceStrings.Strings(230))
         End Try
 
         Dim stream As FileStream
@@ -323,7 +323,7 @@ Friend NotInheritable Class q
                 While line IsNot Nothing
                     ' The file is read as plain lines into Text rather than through LoadFile.
                     ' Every line, including the last, is followed by the separator string.
-                    BoxEditorDeTexto.Text &= line & StringLookup.bqj(1323642017)
+                    BoxEditorDeTexto.Text &= line & StringLookup.GetString(1323642017)
                     line = reader.ReadLine()
                 End While
                 reader.Close()
@@ -338,7 +338,7 @@ Friend NotInheritable Class q
                 GravarToolStripMenuItem.Enabled = False
             End If
         Catch ex As Exception
-            MsgBox(ResourceStrings.bou(245), MsgBoxStyle.Critical, ResourceStrings.bou(246))
+            MsgBox(ResourceStrings.Strings(245), MsgBoxStyle.Critical, ResourceStrings.Strings(246))
         End Try
 
     End Sub
@@ -355,19 +355,19 @@ Friend NotInheritable Class q
 
     Private Sub Bold_Click(sender As Object, e As EventArgs) Handles BNegrito.Click
         On Error Resume Next
-        TextHelpers.ToggleFontStyle(BoxEditorDeTexto, StringLookup.bqj(1323642041))
+        TextHelpers.ToggleFontStyle(BoxEditorDeTexto, StringLookup.GetString(1323642041))
         UpdateFormatChecks(BoxEditorDeTexto)
     End Sub
 
     Private Sub Italic_Click(sender As Object, e As EventArgs) Handles BItalico.Click
         On Error Resume Next
-        TextHelpers.ToggleFontStyle(BoxEditorDeTexto, StringLookup.bqj(1323642056))
+        TextHelpers.ToggleFontStyle(BoxEditorDeTexto, StringLookup.GetString(1323642056))
         UpdateFormatChecks(BoxEditorDeTexto)
     End Sub
 
     Private Sub Underline_Click(sender As Object, e As EventArgs) Handles BSublinhar.Click
         On Error Resume Next
-        TextHelpers.ToggleFontStyle(BoxEditorDeTexto, StringLookup.bqj(1323642075))
+        TextHelpers.ToggleFontStyle(BoxEditorDeTexto, StringLookup.GetString(1323642075))
         UpdateFormatChecks(BoxEditorDeTexto)
     End Sub
 
@@ -377,7 +377,7 @@ Friend NotInheritable Class q
         ' Saving is offered only when the editor has text, whatever the Save button state. A save
         ' that was chosen and not done keeps the text.
         If BoxEditorDeTexto.Text <> String.Empty Then
-            If MessageBox.Show(ResourceStrings.bou(236), ResourceStrings.bou(237), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.Yes Then SaveDocument() : If BGuardar.Enabled Then Return
+            If MessageBox.Show(ResourceStrings.Strings(236), ResourceStrings.Strings(237), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.Yes Then SaveDocument() : If BGuardar.Enabled Then Return
         End If
 
         BoxEditorDeTexto.Clear()
@@ -543,7 +543,7 @@ Friend NotInheritable Class q
         On Error Resume Next
 
         If BGuardar.Enabled Then
-            If MsgBox(ResourceStrings.bou(238), MsgBoxStyle.YesNo, ResourceStrings.bou(239)) = MsgBoxResult.Yes Then SaveDocument() : Return Not BGuardar.Enabled
+            If MsgBox(ResourceStrings.Strings(238), MsgBoxStyle.YesNo, ResourceStrings.Strings(239)) = MsgBoxResult.Yes Then SaveDocument() : Return Not BGuardar.Enabled
         End If
         Return True
 
@@ -644,7 +644,7 @@ Friend NotInheritable Class q
     End Sub
 
     Private Sub OpenHelp()
-        Process.Start(StringLookup.bqj(1323643159) & ResourceStrings.bou(207) & ResourceStrings.bou(242))
+        Process.Start(StringLookup.GetString(1323643159) & ResourceStrings.Strings(207) & ResourceStrings.Strings(242))
     End Sub
 
     ''' <summary>
@@ -657,7 +657,7 @@ Friend NotInheritable Class q
         Dim caret As Integer = BoxEditorDeTexto.SelectionStart, selected As String = BoxEditorDeTexto.SelectedText
 
         If e.Button = MouseButtons.Left Then
-            If Not (selected.Contains(StringLookup.bqj(1323642017)) Or selected.Contains(StringLookup.bqj(1323642017))) Then SpanFinder.SelectBetween(BoxEditorDeTexto, StringLookup.bqj(1323642017), StringLookup.bqj(1323642017))
+            If Not (selected.Contains(StringLookup.GetString(1323642017)) Or selected.Contains(StringLookup.GetString(1323642017))) Then SpanFinder.SelectBetween(BoxEditorDeTexto, StringLookup.GetString(1323642017), StringLookup.GetString(1323642017))
         End If
 
         With BoxEditorDeTexto
@@ -694,18 +694,18 @@ Friend NotInheritable Class q
 
                 If .SelectionStart < .TextLength Then
 
-                    cleaned = .SelectedText.Replace(StringLookup.bqj(1323642091), String.Empty).Replace(StringLookup.bqj(1323642083), String.Empty).Replace(StringLookup.bqj(1323642017), String.Empty)
+                    cleaned = .SelectedText.Replace(StringLookup.GetString(1323642091), String.Empty).Replace(StringLookup.GetString(1323642083), String.Empty).Replace(StringLookup.GetString(1323642017), String.Empty)
 
                     If cleaned.Length > 0 Then
                         If .Text.Substring(.SelectionStart, 1).Replace(" "c, Nothing) <> String.Empty Then
                             cleaned = .Text.Substring(.SelectionStart, 1)
-                            If cleaned = StringLookup.bqj(1323642091) Or cleaned = StringLookup.bqj(1323642083) Or cleaned = StringLookup.bqj(1323642017) Then
+                            If cleaned = StringLookup.GetString(1323642091) Or cleaned = StringLookup.GetString(1323642083) Or cleaned = StringLookup.GetString(1323642017) Then
                                 ' Each step moves the start forward by one and shortens the length
                                 ' by one while the end stays inside the text, so the right end
                                 ' stays fixed. For example, start 5, length 6 with two leading
                                 ' separators becomes start 7, length 4. The loop stops at the end
                                 ' of the text.
-                                While .Text.Substring(.SelectionStart, 1) = StringLookup.bqj(1323642091) Or .Text.Substring(.SelectionStart, 1) = StringLookup.bqj(1323642083) Or .Text.Substring(.SelectionStart, 1) = StringLookup.bqj(1323642017)
+                                While .Text.Substring(.SelectionStart, 1) = StringLookup.GetString(1323642091) Or .Text.Substring(.SelectionStart, 1) = StringLookup.GetString(1323642083) Or .Text.Substring(.SelectionStart, 1) = StringLookup.GetString(1323642017)
                                     If .SelectionStart <= .TextLength Then .SelectionStart += 1
                                     If .SelectionStart = .TextLength Then Exit While
                                     If .SelectionStart + .SelectionLength < .TextLength Then .SelectionLength -= 1
@@ -805,17 +805,17 @@ Friend NotInheritable Class q
 
     Private Sub ContextBold_Click(sender As Object, e As EventArgs) Handles MenuNegrito.Click
         On Error Resume Next
-        TextHelpers.ToggleFontStyle(BoxEditorDeTexto, StringLookup.bqj(1323642041))
+        TextHelpers.ToggleFontStyle(BoxEditorDeTexto, StringLookup.GetString(1323642041))
     End Sub
 
     Private Sub ContextItalic_Click(sender As Object, e As EventArgs) Handles MenuItalico.Click
         On Error Resume Next
-        TextHelpers.ToggleFontStyle(BoxEditorDeTexto, StringLookup.bqj(1323642056))
+        TextHelpers.ToggleFontStyle(BoxEditorDeTexto, StringLookup.GetString(1323642056))
     End Sub
 
     Private Sub ContextUnderline_Click(sender As Object, e As EventArgs) Handles MenuSublinhado.Click
         On Error Resume Next
-        TextHelpers.ToggleFontStyle(BoxEditorDeTexto, StringLookup.bqj(1323642075))
+        TextHelpers.ToggleFontStyle(BoxEditorDeTexto, StringLookup.GetString(1323642075))
     End Sub
 
     Private Sub ContextFont_Click(sender As Object, e As EventArgs) Handles MenuFormatarTexto.Click
@@ -1077,7 +1077,7 @@ Friend NotInheritable Class q
             topMargin = .Margins.Top
         End With
 
-        PrintDocument.DocumentName = ResourceStrings.bou(22) & StringLookup.bqj(1323643038) & ResourceStrings.bou(235)
+        PrintDocument.DocumentName = ResourceStrings.Strings(22) & StringLookup.GetString(1323643038) & ResourceStrings.Strings(235)
 
         ' In landscape the two extents swap, so text is measured against the wide side.
         If PrintDocument.DefaultPageSettings.Landscape Then
@@ -1089,10 +1089,10 @@ Friend NotInheritable Class q
         format = New StringFormat(StringFormatFlags.LineLimit)
 
         builder = New StringBuilder
-        footerFont = New Font(StringLookup.bqj(1323644550), 8.25F, FontStyle.Regular, GraphicsUnit.Point, Byte.MinValue)
+        footerFont = New Font(StringLookup.GetString(1323644550), 8.25F, FontStyle.Regular, GraphicsUnit.Point, Byte.MinValue)
 
-        builder.Append(ResourceStrings.bou(240))
-        builder.Append(StringLookup.bqj(1323642091) & ResourceStrings.bou(22) & StringLookup.bqj(1323642107) & ResourceStrings.bou(207) & StringLookup.bqj(1323642096))
+        builder.Append(ResourceStrings.Strings(240))
+        builder.Append(StringLookup.GetString(1323642091) & ResourceStrings.Strings(22) & StringLookup.GetString(1323642107) & ResourceStrings.Strings(207) & StringLookup.GetString(1323642096))
 
         footerText = builder.ToString
 
@@ -1112,14 +1112,14 @@ Friend NotInheritable Class q
         e.Graphics.DrawString(_documentTitle, footerFont, Brushes.Black, CInt(e.PageBounds.Width * 0.5) - CInt(textSize.Width * 0.5), 10, New StringFormat(StringFormatFlags.LineLimit))
 
         builder = New StringBuilder()
-        builder.Append(ResourceStrings.bou(241))
+        builder.Append(ResourceStrings.Strings(241))
         builder.Append(" "c)
         builder.Append(pageNumber.ToString)
 
         pageText = builder.ToString
 
         footerFont.Dispose()
-        footerFont = New Font(StringLookup.bqj(1323644550), 8.25F, FontStyle.Regular, GraphicsUnit.Point, Byte.MinValue)
+        footerFont = New Font(StringLookup.GetString(1323644550), 8.25F, FontStyle.Regular, GraphicsUnit.Point, Byte.MinValue)
 
         textSize = e.Graphics.MeasureString(pageText, footerFont, New SizeF(printWidth, printHeight), format, footerText.Length, 1)
 
@@ -1232,11 +1232,11 @@ Friend NotInheritable Class q
     End Sub
 
     ''' <summary>
-    ''' Setting the title to ResourceStrings.bou(4) re-runs ApplyLanguage, which then overwrites the
+    ''' Setting the title to ResourceStrings.Strings(4) re-runs ApplyLanguage, which then overwrites the
     ''' title itself.
     ''' </summary>
     Private Sub q_TextChanged(sender As Object, e As EventArgs) Handles Me.TextChanged
-        If Text = ResourceStrings.bou(4) Then ApplyLanguage()
+        If Text = ResourceStrings.Strings(4) Then ApplyLanguage()
     End Sub
 
     Private Sub NotifyRestore_Click(sender As Object, e As EventArgs) Handles MenuNotifyRestaurar.Click

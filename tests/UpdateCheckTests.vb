@@ -10,7 +10,7 @@ Public Class UpdateCheckTests
     Public Sub MenuItemAndToolBarButtonRunTheCheckAndReportTheServerUnreachable()
         Using main As New MainForm
             main.Show()
-            Dim unreachable As String = ResourceStrings.Items(257) & ": " & ResourceStrings.Items(256)
+            Dim unreachable As String = ResourceStrings.Strings(257) & ": " & ResourceStrings.Strings(256)
             Assert.Equal({unreachable}, MessagesWhileClicking(main.CheckForUpdatesToolStripMenuItem))
             Assert.Equal({unreachable}, MessagesWhileClicking(main.BFBotCheckUpdates))
             Assert.False(Application.OpenForms.OfType(Of UpdateCheckForm).Any())
