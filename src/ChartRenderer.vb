@@ -532,8 +532,8 @@ Friend NotInheritable Class ChartRenderer
             categories = newCategories
         End If
         range = New ValueRange(values)
-        maxValue = range.ama()
-        minValue = range.amb()
+        maxValue = range.Maximum()
+        minValue = range.Minimum()
         padFraction = percentPadding / 100
         padding = (maxValue - minValue) * padFraction
         ' Labels run from min - padding to max + padding. For min 0, max 100 and 10 % padding, the
@@ -561,8 +561,8 @@ Friend NotInheritable Class ChartRenderer
             values(k) = values(k) + valueOffset
         Next
         range = New ValueRange(values)
-        maxValue = range.ama()
-        minValue = range.amb()
+        maxValue = range.Maximum()
+        minValue = range.Minimum()
         span = maxValue - minValue
         ' All-equal values give a span of 0. A scale of 1 avoids dividing by it. The plot height
         ' covers the labels' range, span plus padding above and below.

@@ -1,6 +1,6 @@
 ''' <summary>
-''' The editor's find window: finds the text of PesquisarCaixa, in any case, in the box that gj
-''' names, from the end of its selection on, and selects the match.
+''' The editor's find window: finds the text of PesquisarCaixa, in any case, in the box given to
+''' AttachTo, from the end of its selection on, and selects the match.
 ''' </summary>
 Friend NotInheritable Class DocumentSearch
     Inherits Form
@@ -22,13 +22,13 @@ Friend NotInheritable Class DocumentSearch
     End Sub
 
     ''' <summary>The box whose text is searched; it keeps showing its selection while the search has the focus.</summary>
-    Friend Sub gj(ByVal target As TextBoxBase)
+    Friend Sub AttachTo(ByVal target As TextBoxBase)
         _target = target
         _target.HideSelection = False
     End Sub
 
     ''' <summary>The window the search belongs to: it closes with it.</summary>
-    Friend Sub gj(ByVal window As Form)
+    Friend Sub AttachTo(ByVal window As Form)
         Owner = window
     End Sub
 

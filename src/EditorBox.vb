@@ -11,7 +11,7 @@ Friend Class EditorBox
     ''' Lays out the text from fromChar up to toChar on one page, draws it unless measureOnly, and
     ''' returns the index where the next page starts (toChar once all of it fits).
     ''' </summary>
-    Friend Function bnb(ByVal measureOnly As Boolean, ByVal e As PrintPageEventArgs, ByVal fromChar As Integer, ByVal toChar As Integer) As Integer
+    Friend Function FormatRange(ByVal measureOnly As Boolean, ByVal e As PrintPageEventArgs, ByVal fromChar As Integer, ByVal toChar As Integer) As Integer
         Dim area As Rectangle = e.MarginBounds
         Dim format As StringFormat = StringFormat.GenericTypographic
         Dim lineHeight As Single = Font.GetHeight(e.Graphics)
@@ -61,6 +61,6 @@ Friend Class EditorBox
     ''' <summary>
     ''' Ends the print job. Drawing keeps nothing between pages, so there is nothing to release.
     ''' </summary>
-    Friend Sub bnb()
+    Friend Sub FormatRangeDone()
     End Sub
 End Class

@@ -130,7 +130,7 @@ Friend NotInheritable Class FileHelper
         On Error Resume Next
 
         If IsFile(path) = True Then
-            Dim fileStructure As FileInfo = AppHost.amz().FileSystem.GetFileInfo(path)
+            Dim fileStructure As FileInfo = My.Computer.FileSystem.GetFileInfo(path)
 
             ' Only used as the starting capacity. Files over 2,147,483,647 bytes overflow CInt
             ' here.
@@ -182,7 +182,7 @@ Friend NotInheritable Class FileHelper
 
         Dim fileReader As Integer
 
-        Dim fileStructure As FileInfo = AppHost.amz().FileSystem.GetFileInfo(path)
+        Dim fileStructure As FileInfo = My.Computer.FileSystem.GetFileInfo(path)
         ' Above 2,147,483,647 bytes CInt overflows. The error is skipped and 0 is returned.
         fileReader = CInt(fileStructure.Length)
 
@@ -194,7 +194,7 @@ Friend NotInheritable Class FileHelper
 
         Dim fileReader As Date
 
-        Dim fileStructure As FileInfo = AppHost.amz().FileSystem.GetFileInfo(path)
+        Dim fileStructure As FileInfo = My.Computer.FileSystem.GetFileInfo(path)
         ' If the lookup fails, Date's default value is returned.
         fileReader = fileStructure.LastWriteTime
 

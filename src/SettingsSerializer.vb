@@ -134,12 +134,12 @@ Module SettingsSerializer
             keyParts.Add(fieldItem.SubItems(1).Text)
 
             ' Rows are matched by a hash of their first two columns, so a row is written only if
-            ' SharedState.bpk holds that exact pair. Each match adds key and value as two items.
+            ' SharedState.Attachments holds that exact pair. Each match adds key and value as two items.
             fieldKey = ListHelpers.JoinAndHash(keyParts)
 
-            If SharedState.bpk.ContainsKey(fieldKey) = True Then
+            If SharedState.Attachments.ContainsKey(fieldKey) = True Then
 
-                contactField = SharedState.bpk.Item(fieldKey)
+                contactField = SharedState.Attachments.Item(fieldKey)
 
                 If builder.Length > 0 Then
                     builder.Append(",")
@@ -758,9 +758,9 @@ Module SettingsSerializer
 
             fieldKey = ListHelpers.JoinAndHash(keyParts)
 
-            If SharedState.bpk.ContainsKey(fieldKey) = True Then
+            If SharedState.Attachments.ContainsKey(fieldKey) = True Then
 
-                contactField = SharedState.bpk.Item(fieldKey)
+                contactField = SharedState.Attachments.Item(fieldKey)
 
                 If builder.Length > 0 Then
                     builder.Append(",")
@@ -1198,7 +1198,7 @@ Module SettingsSerializer
         On Error Resume Next
 
         Dim index As Integer
-        index = IntParser.bpa(value)
+        index = IntParser.ToInteger(value)
 
         With target
             ' Only the upper bound is checked. An index of -1 passes and clears the selection, and
@@ -1228,9 +1228,9 @@ Module SettingsSerializer
         End If
 
         Dim isChecked As Boolean
-        ' Conversion happens only after that check, so btz only ever receives one of the two
+        ' Conversion happens only after that check, so ToBoolean only ever receives one of the two
         ' accepted forms, in any letter case.
-        isChecked = IntParser.btz(value)
+        isChecked = IntParser.ToBoolean(value)
 
         With target
             If isChecked = True Then

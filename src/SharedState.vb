@@ -13,7 +13,7 @@ Friend NotInheritable Class SharedState
     ''' <summary>Addresses of the recipients list.</summary>
     Friend Shared EmailsAdicionados As New List(Of String)
     ''' <summary>Attachments list rows under ListHelpers.JoinAndHash of their two columns.</summary>
-    Friend Shared bpk As New Dictionary(Of String, KeyValueItem)
+    Friend Shared Attachments As New Dictionary(Of String, KeyValueItem)
     ''' <summary>Recipients under their address: Key is the address, Value the name.</summary>
     Friend Shared EmailsSalvos As New Dictionary(Of String, NamePair)
 End Class

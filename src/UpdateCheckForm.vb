@@ -190,7 +190,7 @@ Friend NotInheritable Class UpdateCheckForm
           End If
 
           'load the each_version_number with the current version number
-          each_version_number = AppHost.GetApplication().Info.Version.ToString
+          each_version_number = My.Application.Info.Version.ToString
           'call the class that will handle the version check
           If VersionComparer(s, each_version_number) Then
             ' An empty info text falls back to a fixed lookup string.

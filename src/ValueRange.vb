@@ -1,5 +1,5 @@
 ''' <summary>
-''' The largest (ama) and smallest (amb) of a set of values.
+''' The largest and smallest of a set of values.
 ''' </summary>
 Friend NotInheritable Class ValueRange
     Private ReadOnly _values As Double()
@@ -8,11 +8,11 @@ Friend NotInheritable Class ValueRange
         _values = values.ToArray()
     End Sub
 
-    Friend Function ama() As Double
+    Friend Function Maximum() As Double
         Return _values.Max()
     End Function
 
-    Friend Function amb() As Double
+    Friend Function Minimum() As Double
         Return _values.Min()
     End Function
 End Class

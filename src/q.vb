@@ -146,13 +146,13 @@ Friend NotInheritable Class q
         ' Both file dialogs get the same filter. The save methods depend on entry 2 being the
         ' plain-text type.
         SaveFileDialog.Filter = ResourceStrings.Strings(227) & StringLookup.GetString(1323641949) & ResourceStrings.Strings(183) & StringLookup.GetString(1323641959) & ResourceStrings.Strings(185) & StringLookup.GetString(1323641993)
-        SaveFileDialog.InitialDirectory = AppHost.GetApplication().Info.DirectoryPath
+        SaveFileDialog.InitialDirectory = My.Application.Info.DirectoryPath
         SaveFileDialog.DefaultExt = StringLookup.GetString(1323642014)
         ' An empty FileName is what makes SaveDocument fall through to SaveDocumentAs.
         SaveFileDialog.FileName = String.Empty
 
         OpenFileDialog.Filter = ResourceStrings.Strings(227) & StringLookup.GetString(1323641949) & ResourceStrings.Strings(183) & StringLookup.GetString(1323641959) & ResourceStrings.Strings(185) & StringLookup.GetString(1323641993)
-        OpenFileDialog.InitialDirectory = AppHost.GetApplication().Info.DirectoryPath
+        OpenFileDialog.InitialDirectory = My.Application.Info.DirectoryPath
         OpenFileDialog.DefaultExt = StringLookup.GetString(1323642014)
         OpenFileDialog.FileName = StringLookup.GetString(1323642014)
 
@@ -564,8 +564,8 @@ Friend NotInheritable Class q
             AppHost.Forms.DocumentSearch.PesquisarCaixa.Text = String.Empty
         End If
 
-        AppHost.Forms.DocumentSearch.gj(BoxEditorDeTexto)
-        AppHost.Forms.DocumentSearch.gj(Me)
+        AppHost.Forms.DocumentSearch.AttachTo(BoxEditorDeTexto)
+        AppHost.Forms.DocumentSearch.AttachTo(Me)
 
         BoxEditorDeTexto.Focus()
 
@@ -1130,7 +1130,7 @@ Friend NotInheritable Class q
 
         ' The returned value is where the next page starts. Pages continue while it is below
         ' TextLength.
-        _printPosition = BoxEditorDeTexto.bnb(False, e, _printPosition, BoxEditorDeTexto.TextLength)
+        _printPosition = BoxEditorDeTexto.FormatRange(False, e, _printPosition, BoxEditorDeTexto.TextLength)
 
         If _printPosition < BoxEditorDeTexto.TextLength Then
             e.HasMorePages = True
@@ -1145,7 +1145,7 @@ Friend NotInheritable Class q
 
     Private Sub PrintDocument_EndPrint(sender As Object, e As PrintEventArgs) Handles PrintDocument.EndPrint
         On Error Resume Next
-        BoxEditorDeTexto.bnb()
+        BoxEditorDeTexto.FormatRangeDone()
     End Sub
 
     Private Sub PageSetup_Click(sender As Object, e As EventArgs) Handles BPropriedadesImpressao.Click

@@ -277,23 +277,23 @@ Public Class EditorTests
         Using bitmap As New Bitmap(240, 400), g As Graphics = Graphics.FromImage(bitmap), box As New EditorBox
             box.Text = "a" & vbLf & "b" & vbLf & "c" & vbLf & "d"
             Dim e As PrintPageEventArgs = Page(g, 3, box)
-            Assert.Equal(6, box.bnb(False, e, 0, box.TextLength))
+            Assert.Equal(6, box.FormatRange(False, e, 0, box.TextLength))
             Assert.True(e.HasMorePages)
-            Assert.Equal(box.TextLength, box.bnb(False, e, 6, box.TextLength))
+            Assert.Equal(box.TextLength, box.FormatRange(False, e, 6, box.TextLength))
             Assert.False(e.HasMorePages)
 
             box.Text = String.Join(" ", Enumerable.Repeat("alpha beta gamma", 60))
             Dim position As Integer = 0, pages As Integer = 0
             Do While position < box.TextLength
-                Dim nextPage As Integer = box.bnb(True, e, position, box.TextLength)
-                Assert.Equal(nextPage, box.bnb(False, e, position, box.TextLength))
+                Dim nextPage As Integer = box.FormatRange(True, e, position, box.TextLength)
+                Assert.Equal(nextPage, box.FormatRange(False, e, position, box.TextLength))
                 Assert.True(nextPage = box.TextLength OrElse box.Text(nextPage - 1) = " "c)
                 position = nextPage : pages += 1
             Loop
             Assert.True(pages > 1)
 
             box.Text = New String("x"c, 500)
-            Dim cut As Integer = box.bnb(True, Page(g, 1, box), 0, box.TextLength)
+            Dim cut As Integer = box.FormatRange(True, Page(g, 1, box), 0, box.TextLength)
             Assert.InRange(cut, 1, 499)
         End Using
     End Sub

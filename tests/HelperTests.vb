@@ -223,11 +223,11 @@ Public Class HelperTests
 
     <Fact>
     Public Sub IntParserReadsNumbersAndTextFlags()
-        Assert.Equal(12, IntParser.bpa("12"))
-        Assert.Equal(-1, IntParser.bpa("twelve"))
-        Assert.True(IntParser.btz("True"))
-        Assert.False(IntParser.btz("false"))
-        Assert.False(IntParser.btz("yes"))
+        Assert.Equal(12, IntParser.ToInteger("12"))
+        Assert.Equal(-1, IntParser.ToInteger("twelve"))
+        Assert.True(IntParser.ToBoolean("True"))
+        Assert.False(IntParser.ToBoolean("false"))
+        Assert.False(IntParser.ToBoolean("yes"))
     End Sub
 
     Private Shared Function NewList(ParamArray rows As String()()) As ListView

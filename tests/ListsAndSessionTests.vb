@@ -17,7 +17,7 @@ Public Class ListsAndSessionTests
     Private Shared Function NewMainWindow() As MainForm
         SharedState.NameRecords.Clear() : SharedState.Profiles.Clear() : SharedState.DomPatternsAll.Clear()
         SharedState.UsedKeys.Clear() : SharedState.UsedTitles.Clear() : SharedState.EmailsAdicionados.Clear()
-        SharedState.bpk.Clear() : SharedState.EmailsSalvos.Clear()
+        SharedState.Attachments.Clear() : SharedState.EmailsSalvos.Clear()
         AppHost.Forms.MainForm = Nothing
         AppHost.Forms.MainForm.Show()
         Return AppHost.Forms.MainForm
