@@ -4,7 +4,7 @@
 Partial Friend NotInheritable Class MainForm
     ''' <summary>Opens the message editor on the message body.</summary>
     Private Sub BotMensagemEmailEditar_Click(sender As Object, e As EventArgs) Handles BotMensagemEmailEditar.Click
-        Dim editor As New q With {
+        Dim editor As New EditorForm With {
             ._initialText = BoxCorpoEmail.Text,
             ._documentTitle = ResourceStrings.Strings(235),
             ._windowTitleText = ResourceStrings.Strings(205)

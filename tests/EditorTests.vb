@@ -17,7 +17,7 @@ Public Class EditorTests
     ''' </summary>
     Public Sub Dispose() Implements IDisposable.Dispose
         For Each window As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            If TypeOf window Is q Then DirectCast(window, q).BGuardar.Enabled = False
+            If TypeOf window Is EditorForm Then DirectCast(window, EditorForm).BGuardar.Enabled = False
             window.Close()
             window.Dispose()
         Next
@@ -28,16 +28,16 @@ Public Class EditorTests
         GC.WaitForPendingFinalizers()
     End Sub
 
-    Private Shared Function OpenEditor(body As String) As q
+    Private Shared Function OpenEditor(body As String) As EditorForm
         Dim main As MainForm = AppHost.Forms.MainForm
         main.Show()
         main.BoxCorpoEmail.Text = body
         main.BotMensagemEmailEditar.PerformClick()
-        Return Application.OpenForms.OfType(Of q)().Last()
+        Return Application.OpenForms.OfType(Of EditorForm)().Last()
     End Function
 
     ''' <summary>Marks the text saved first, so that closing asks nothing.</summary>
-    Private Shared Sub CloseEditor(editor As q)
+    Private Shared Sub CloseEditor(editor As EditorForm)
         editor.BGuardar.Enabled = False
         editor.Close()
     End Sub
@@ -72,7 +72,7 @@ Public Class EditorTests
 
     <Fact>
     Public Sub EditorOpensWithTheBodyAndSavesPlainTextAndRtf()
-        Dim editor As q = OpenEditor("Dear friend")
+        Dim editor As EditorForm = OpenEditor("Dear friend")
         Dim box As EditorBox = editor.BoxEditorDeTexto
         Assert.Equal("Dear friend", box.Text)
         Assert.Equal("Message editor", editor.Text)
@@ -104,7 +104,7 @@ Public Class EditorTests
 
     <Fact>
     Public Sub EditorKeepsTextWhoseSaveIsCancelledAndSavesToTheFileItOpened()
-        Dim editor As q = OpenEditor("Dear friend")
+        Dim editor As EditorForm = OpenEditor("Dear friend")
         Dim box As EditorBox = editor.BoxEditorDeTexto
         box.AppendText("!")
         AnswerNextDialog(Nothing, DialogResult.Yes, DialogResult.Cancel)
@@ -148,7 +148,7 @@ Public Class EditorTests
 
     <Fact>
     Public Sub ExitFromTheTrayMenuEndsTheTrayWait()
-        Dim editor As q = OpenEditor("tray")
+        Dim editor As EditorForm = OpenEditor("tray")
         editor.BGuardar.Enabled = False
         Dim ticks As Integer, stuck As Boolean
         Dim timer As New Timer With {.Interval = 300}
@@ -158,7 +158,7 @@ Public Class EditorTests
                                    ' Still waiting a tick after Exit: the test ends the wait itself.
                                    stuck = True
                                    timer.Stop()
-                                   GetType(q).GetField("_inTray", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(editor, False)
+                                   GetType(EditorForm).GetField("_inTray", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(editor, False)
                                End Sub
         timer.Start()
         editor.BFBotSystemTray.PerformClick()
@@ -169,7 +169,7 @@ Public Class EditorTests
 
     <Fact>
     Public Sub EditCommandsActOnTheText()
-        Dim editor As q = OpenEditor("one two three")
+        Dim editor As EditorForm = OpenEditor("one two three")
         Dim box As EditorBox = editor.BoxEditorDeTexto
         box.Select(0, 4)
         editor.BApagar.PerformClick()
@@ -218,7 +218,7 @@ Public Class EditorTests
 
     <Fact>
     Public Sub FindSelectsTheNextMatchWrapsAndMisses()
-        Dim editor As q = OpenEditor("the cat saw The dog")
+        Dim editor As EditorForm = OpenEditor("the cat saw The dog")
         Dim box As EditorBox = editor.BoxEditorDeTexto
         box.Select(0, 3)
         editor.BLocalizar.PerformClick()
@@ -238,7 +238,7 @@ Public Class EditorTests
 
     <Fact>
     Public Sub PreviewShowsTheTextOverAsManyPagesAsItNeedsAndPrintingWritesAPdf()
-        Dim editor As q = OpenEditor(String.Join(" ", Enumerable.Repeat("word", 3000)))
+        Dim editor As EditorForm = OpenEditor(String.Join(" ", Enumerable.Repeat("word", 3000)))
         Dim preview As New PreviewPrintController
         editor.PrintDocument.PrintController = preview
         editor.PrintDocument.Print()

@@ -1,6 +1,6 @@
 Imports System.IO, System.Text, System.Threading, System.Drawing.Printing
 
-Friend NotInheritable Class q
+Friend NotInheritable Class EditorForm
 
     Private _hasInitialRtf As Boolean
     Private _initialRtfBox As RichTextBox
@@ -13,8 +13,8 @@ Friend NotInheritable Class q
     Private _inTray As Boolean
 
     ''' <summary>
-    ''' The editor's RTF is copied into a separate RichTextBox that q_Load reads and then disposes.
-    ''' Because q_Load sets Rtf after appending _initialText, this formatted copy replaces that text
+    ''' The editor's RTF is copied into a separate RichTextBox that EditorForm_Load reads and then disposes.
+    ''' Because EditorForm_Load sets Rtf after appending _initialText, this formatted copy replaces that text
     ''' when both are given.
     ''' </summary>
     Friend Sub OnFormClosingHandler(editor As RichTextBox)
@@ -25,12 +25,12 @@ Friend NotInheritable Class q
     ''' <summary>
     ''' ConfirmClose may save. The form stays open when the text was to be saved and was not.
     ''' </summary>
-    Private Sub q_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub EditorForm_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         On Error Resume Next
         e.Cancel = Not ConfirmClose()
     End Sub
 
-    Private Sub q_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub EditorForm_Load(sender As Object, e As EventArgs) Handles Me.Load
         On Error Resume Next
 
         CheckForIllegalCrossThreadCalls = False
@@ -96,7 +96,7 @@ Friend NotInheritable Class q
 
         ' Calling the resize handler directly applies the full layout, including the menu height,
         ' before any user resize.
-        q_Resize(sender, e)
+        EditorForm_Resize(sender, e)
 
         RefreshContextMenu()
 
@@ -107,7 +107,7 @@ Friend NotInheritable Class q
 
     ''' <summary>
     ''' This sets every visible caption from ResourceStrings. It runs at load and again whenever
-    ''' q_TextChanged detects the language trigger title.
+    ''' EditorForm_TextChanged detects the language trigger title.
     ''' </summary>
     Private Sub ApplyLanguage()
 
@@ -210,7 +210,7 @@ Friend NotInheritable Class q
 
     End Sub
 
-    Private Sub q_Resize(sender As Object, e As EventArgs) Handles Me.Resize
+    Private Sub EditorForm_Resize(sender As Object, e As EventArgs) Handles Me.Resize
         On Error Resume Next
         ' Suspending layout makes the four size changes apply in one layout pass.
         SuspendLayout()
@@ -1235,7 +1235,7 @@ Friend NotInheritable Class q
     ''' Setting the title to ResourceStrings.Strings(4) re-runs ApplyLanguage, which then overwrites the
     ''' title itself.
     ''' </summary>
-    Private Sub q_TextChanged(sender As Object, e As EventArgs) Handles Me.TextChanged
+    Private Sub EditorForm_TextChanged(sender As Object, e As EventArgs) Handles Me.TextChanged
         If Text = ResourceStrings.Strings(4) Then ApplyLanguage()
     End Sub
 

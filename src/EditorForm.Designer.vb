@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
-Partial Class q
+Partial Class EditorForm
     Inherits System.Windows.Forms.Form
 
     <System.Diagnostics.DebuggerNonUserCode()>
@@ -18,7 +18,7 @@ Partial Class q
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(q))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(EditorForm))
         Me.MenuEditor = New System.Windows.Forms.MenuStrip()
         Me.FicheiroToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.NovoToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -994,7 +994,7 @@ Partial Class q
         Me.MenuNotifySair.Size = New System.Drawing.Size(156, 26)
         Me.MenuNotifySair.Text = StringLookup.GetString(1323641906)
         '
-        'q
+        'EditorForm
         '
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.BackColor = System.Drawing.Color.White
