@@ -161,7 +161,7 @@ Partial Class EditorForm
         '
         'NovoToolStripMenuItem
         '
-        Me.NovoToolStripMenuItem.Image = CType(Resources2.GetBitmap34(), System.Drawing.Image)
+        Me.NovoToolStripMenuItem.Image = My.Resources.GetNewBitmap()
         Me.NovoToolStripMenuItem.Name = StringLookup.GetString(1323646326)
         Me.NovoToolStripMenuItem.ShortcutKeyDisplayString = StringLookup.GetString(1323646354)
         Me.NovoToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.N
@@ -170,7 +170,7 @@ Partial Class EditorForm
         '
         'AbrirToolStripMenuItem
         '
-        Me.AbrirToolStripMenuItem.Image = CType(Resources2.GetBitmap02(), System.Drawing.Image)
+        Me.AbrirToolStripMenuItem.Image = My.Resources.GetOpenBitmap()
         Me.AbrirToolStripMenuItem.Name = StringLookup.GetString(1323646395)
         Me.AbrirToolStripMenuItem.ShortcutKeyDisplayString = StringLookup.GetString(1323646404)
         Me.AbrirToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.A
@@ -179,7 +179,7 @@ Partial Class EditorForm
         '
         'GravarToolStripMenuItem
         '
-        Me.GravarToolStripMenuItem.Image = CType(Resources2.GetBitmap24(), System.Drawing.Image)
+        Me.GravarToolStripMenuItem.Image = My.Resources.GetSaveBitmap()
         Me.GravarToolStripMenuItem.Name = StringLookup.GetString(1323646434)
         Me.GravarToolStripMenuItem.ShortcutKeyDisplayString = StringLookup.GetString(1323646476)
         Me.GravarToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.G
@@ -188,7 +188,7 @@ Partial Class EditorForm
         '
         'GravarComoToolStripMenuItem
         '
-        Me.GravarComoToolStripMenuItem.Image = CType(Resources2.GetBitmap25(), System.Drawing.Image)
+        Me.GravarComoToolStripMenuItem.Image = My.Resources.GetSaveAsBitmap()
         Me.GravarComoToolStripMenuItem.Name = StringLookup.GetString(1323646504)
         Me.GravarComoToolStripMenuItem.ShortcutKeyDisplayString = StringLookup.GetString(1323646542)
         Me.GravarComoToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Shift Or System.Windows.Forms.Keys.G
@@ -202,7 +202,7 @@ Partial Class EditorForm
         '
         'PropriedadesImpressaoToolStripMenuItem
         '
-        Me.PropriedadesImpressaoToolStripMenuItem.Image = CType(Resources2.GetBitmap41(), System.Drawing.Image)
+        Me.PropriedadesImpressaoToolStripMenuItem.Image = My.Resources.GetPageSetupBitmap()
         Me.PropriedadesImpressaoToolStripMenuItem.Name = StringLookup.GetString(1323646607)
         Me.PropriedadesImpressaoToolStripMenuItem.ShortcutKeyDisplayString = StringLookup.GetString(1323646648)
         Me.PropriedadesImpressaoToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.R
@@ -211,7 +211,7 @@ Partial Class EditorForm
         '
         'PreverToolStripMenuItem
         '
-        Me.PreverToolStripMenuItem.Image = CType(Resources2.GetBitmap39(), System.Drawing.Image)
+        Me.PreverToolStripMenuItem.Image = My.Resources.GetPreviewBitmap()
         Me.PreverToolStripMenuItem.Name = StringLookup.GetString(1323646681)
         Me.PreverToolStripMenuItem.ShortcutKeyDisplayString = StringLookup.GetString(1323646715)
         Me.PreverToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.P
@@ -220,7 +220,7 @@ Partial Class EditorForm
         '
         'ImprimirToolStripMenuItem
         '
-        Me.ImprimirToolStripMenuItem.Image = CType(Resources2.GetBitmap28(), System.Drawing.Image)
+        Me.ImprimirToolStripMenuItem.Image = My.Resources.GetPrintBitmap()
         Me.ImprimirToolStripMenuItem.Name = StringLookup.GetString(1323646726)
         Me.ImprimirToolStripMenuItem.ShortcutKeyDisplayString = StringLookup.GetString(1323646758)
         Me.ImprimirToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.I
@@ -234,7 +234,7 @@ Partial Class EditorForm
         '
         'SystemTrayToolStripMenuItem
         '
-        Me.SystemTrayToolStripMenuItem.Image = CType(Resources2.GetBitmap49(), System.Drawing.Image)
+        Me.SystemTrayToolStripMenuItem.Image = My.Resources.GetTrayBitmap()
         Me.SystemTrayToolStripMenuItem.Name = StringLookup.GetString(1323646825)
         Me.SystemTrayToolStripMenuItem.ShortcutKeyDisplayString = StringLookup.GetString(1323646863)
         Me.SystemTrayToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.T
@@ -248,7 +248,7 @@ Partial Class EditorForm
         '
         'SairToolStripMenuItem
         '
-        Me.SairToolStripMenuItem.Image = CType(Resources2.GetBitmap46(), System.Drawing.Image)
+        Me.SairToolStripMenuItem.Image = My.Resources.GetExitBitmap()
         Me.SairToolStripMenuItem.Name = StringLookup.GetString(1323646939)
         Me.SairToolStripMenuItem.ShortcutKeyDisplayString = StringLookup.GetString(1323646951)
         Me.SairToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.S
@@ -267,7 +267,7 @@ Partial Class EditorForm
         '
         'AnularToolStripMenuItem
         '
-        Me.AnularToolStripMenuItem.Image = CType(Resources2.GetBitmap17(), System.Drawing.Image)
+        Me.AnularToolStripMenuItem.Image = My.Resources.GetUndoBitmap()
         Me.AnularToolStripMenuItem.Name = StringLookup.GetString(1323644980)
         Me.AnularToolStripMenuItem.ShortcutKeyDisplayString = StringLookup.GetString(1323645014)
         Me.AnularToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Z
@@ -276,7 +276,7 @@ Partial Class EditorForm
         '
         'RestaurarToolStripMenuItem
         '
-        Me.RestaurarToolStripMenuItem.Image = CType(Resources2.GetBitmap43(), System.Drawing.Image)
+        Me.RestaurarToolStripMenuItem.Image = My.Resources.GetRedoBitmap()
         Me.RestaurarToolStripMenuItem.Name = StringLookup.GetString(1323645053)
         Me.RestaurarToolStripMenuItem.ShortcutKeyDisplayString = StringLookup.GetString(1323645074)
         Me.RestaurarToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Y
@@ -290,7 +290,7 @@ Partial Class EditorForm
         '
         'CopiarToolStripMenuItem
         '
-        Me.CopiarToolStripMenuItem.Image = CType(Resources2.GetBitmap14(), System.Drawing.Image)
+        Me.CopiarToolStripMenuItem.Image = My.Resources.GetCopyBitmap()
         Me.CopiarToolStripMenuItem.Name = StringLookup.GetString(1323645147)
         Me.CopiarToolStripMenuItem.ShortcutKeyDisplayString = StringLookup.GetString(1323645157)
         Me.CopiarToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.C
@@ -299,7 +299,7 @@ Partial Class EditorForm
         '
         'CortarToolStripMenuItem
         '
-        Me.CortarToolStripMenuItem.Image = CType(Resources2.GetBitmap16(), System.Drawing.Image)
+        Me.CortarToolStripMenuItem.Image = My.Resources.GetCutBitmap()
         Me.CortarToolStripMenuItem.Name = StringLookup.GetString(1323645184)
         Me.CortarToolStripMenuItem.ShortcutKeyDisplayString = StringLookup.GetString(1323645218)
         Me.CortarToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.O
@@ -308,7 +308,7 @@ Partial Class EditorForm
         '
         'ColarToolStripMenuItem
         '
-        Me.ColarToolStripMenuItem.Image = CType(Resources2.GetBitmap13(), System.Drawing.Image)
+        Me.ColarToolStripMenuItem.Image = My.Resources.GetPasteBitmap()
         Me.ColarToolStripMenuItem.Name = StringLookup.GetString(1323645257)
         Me.ColarToolStripMenuItem.ShortcutKeyDisplayString = StringLookup.GetString(1323645290)
         Me.ColarToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.L
@@ -317,7 +317,7 @@ Partial Class EditorForm
         '
         'ApagarToolStripMenuItem
         '
-        Me.ApagarToolStripMenuItem.Image = CType(Resources2.GetBitmap08(), System.Drawing.Image)
+        Me.ApagarToolStripMenuItem.Image = My.Resources.GetDeleteBitmap()
         Me.ApagarToolStripMenuItem.Name = StringLookup.GetString(1323645296)
         Me.ApagarToolStripMenuItem.ShortcutKeyDisplayString = Nothing
         Me.ApagarToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Shift Or System.Windows.Forms.Keys.A
@@ -331,7 +331,7 @@ Partial Class EditorForm
         '
         'SeleccionarTudoToolStripMenuItem
         '
-        Me.SeleccionarTudoToolStripMenuItem.Image = CType(Resources2.GetBitmap47(), System.Drawing.Image)
+        Me.SeleccionarTudoToolStripMenuItem.Image = My.Resources.GetSelectAllBitmap()
         Me.SeleccionarTudoToolStripMenuItem.Name = StringLookup.GetString(1323645387)
         Me.SeleccionarTudoToolStripMenuItem.ShortcutKeyDisplayString = Nothing
         Me.SeleccionarTudoToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Shift Or System.Windows.Forms.Keys.T
@@ -345,7 +345,7 @@ Partial Class EditorForm
         '
         'LocalizarToolStripMenuItem
         '
-        Me.LocalizarToolStripMenuItem.Image = CType(Resources2.GetBitmap40(), System.Drawing.Image)
+        Me.LocalizarToolStripMenuItem.Image = My.Resources.GetFindBitmap()
         Me.LocalizarToolStripMenuItem.Name = StringLookup.GetString(1323645457)
         Me.LocalizarToolStripMenuItem.ShortcutKeyDisplayString = Nothing
         Me.LocalizarToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Shift Or System.Windows.Forms.Keys.L
@@ -364,7 +364,7 @@ Partial Class EditorForm
         '
         'AmpliarToolStripMenuItem
         '
-        Me.AmpliarToolStripMenuItem.Image = CType(Resources2.GetBitmap07(), System.Drawing.Image)
+        Me.AmpliarToolStripMenuItem.Image = My.Resources.GetZoomInBitmap()
         Me.AmpliarToolStripMenuItem.Name = StringLookup.GetString(1323645557)
         Me.AmpliarToolStripMenuItem.ShortcutKeyDisplayString = Nothing
         Me.AmpliarToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Add
@@ -373,7 +373,7 @@ Partial Class EditorForm
         '
         'ReduzirToolStripMenuItem
         '
-        Me.ReduzirToolStripMenuItem.Image = CType(Resources2.GetBitmap42(), System.Drawing.Image)
+        Me.ReduzirToolStripMenuItem.Image = My.Resources.GetZoomOutBitmap()
         Me.ReduzirToolStripMenuItem.Name = StringLookup.GetString(1323645607)
         Me.ReduzirToolStripMenuItem.ShortcutKeyDisplayString = Nothing
         Me.ReduzirToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Subtract
@@ -392,7 +392,7 @@ Partial Class EditorForm
         '
         'FonteToolStripMenuItem
         '
-        Me.FonteToolStripMenuItem.Image = CType(Resources2.GetBitmap21(), System.Drawing.Image)
+        Me.FonteToolStripMenuItem.Image = My.Resources.GetFontBitmap()
         Me.FonteToolStripMenuItem.Name = StringLookup.GetString(1323645725)
         Me.FonteToolStripMenuItem.ShortcutKeyDisplayString = StringLookup.GetString(1323645758)
         Me.FonteToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.F
@@ -401,7 +401,7 @@ Partial Class EditorForm
         '
         'CorToolStripMenuItem
         '
-        Me.CorToolStripMenuItem.Image = CType(Resources2.GetBitmap15(), System.Drawing.Image)
+        Me.CorToolStripMenuItem.Image = My.Resources.GetColorBitmap()
         Me.CorToolStripMenuItem.Name = StringLookup.GetString(1323645764)
         Me.CorToolStripMenuItem.ShortcutKeyDisplayString = Nothing
         Me.CorToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Shift Or System.Windows.Forms.Keys.C
@@ -416,7 +416,7 @@ Partial Class EditorForm
         'NegritoToolStripMenuItem
         '
         Me.NegritoToolStripMenuItem.CheckOnClick = True
-        Me.NegritoToolStripMenuItem.Image = CType(Resources2.GetBitmap33(), System.Drawing.Image)
+        Me.NegritoToolStripMenuItem.Image = My.Resources.GetBoldBitmap()
         Me.NegritoToolStripMenuItem.Name = StringLookup.GetString(1323645828)
         Me.NegritoToolStripMenuItem.ShortcutKeyDisplayString = Nothing
         Me.NegritoToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.B
@@ -426,7 +426,7 @@ Partial Class EditorForm
         'ItalicoToolStripMenuItem
         '
         Me.ItalicoToolStripMenuItem.CheckOnClick = True
-        Me.ItalicoToolStripMenuItem.Image = CType(Resources2.GetBitmap31(), System.Drawing.Image)
+        Me.ItalicoToolStripMenuItem.Image = My.Resources.GetItalicBitmap()
         Me.ItalicoToolStripMenuItem.Name = StringLookup.GetString(1323645878)
         Me.ItalicoToolStripMenuItem.ShortcutKeyDisplayString = Nothing
         Me.ItalicoToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Shift Or System.Windows.Forms.Keys.I
@@ -436,7 +436,7 @@ Partial Class EditorForm
         'SublinhadoToolStripMenuItem
         '
         Me.SublinhadoToolStripMenuItem.CheckOnClick = True
-        Me.SublinhadoToolStripMenuItem.Image = CType(Resources2.GetBitmap48(), System.Drawing.Image)
+        Me.SublinhadoToolStripMenuItem.Image = My.Resources.GetUnderlineBitmap()
         Me.SublinhadoToolStripMenuItem.Name = StringLookup.GetString(1323645920)
         Me.SublinhadoToolStripMenuItem.ShortcutKeyDisplayString = Nothing
         Me.SublinhadoToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.U
@@ -450,7 +450,7 @@ Partial Class EditorForm
         '
         'CentrarToolStripMenuItem
         '
-        Me.CentrarToolStripMenuItem.Image = CType(Resources2.GetBitmap04(), System.Drawing.Image)
+        Me.CentrarToolStripMenuItem.Image = My.Resources.GetCenterBitmap()
         Me.CentrarToolStripMenuItem.Name = StringLookup.GetString(1323639859)
         Me.CentrarToolStripMenuItem.ShortcutKeyDisplayString = Nothing
         Me.CentrarToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.M
@@ -459,7 +459,7 @@ Partial Class EditorForm
         '
         'AlinharAEsquerdaToolStripMenuItem
         '
-        Me.AlinharAEsquerdaToolStripMenuItem.Image = CType(Resources2.GetBitmap06(), System.Drawing.Image)
+        Me.AlinharAEsquerdaToolStripMenuItem.Image = My.Resources.GetAlignLeftBitmap()
         Me.AlinharAEsquerdaToolStripMenuItem.Name = StringLookup.GetString(1323639931)
         Me.AlinharAEsquerdaToolStripMenuItem.ShortcutKeyDisplayString = StringLookup.GetString(1323639955)
         Me.AlinharAEsquerdaToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.E
@@ -468,7 +468,7 @@ Partial Class EditorForm
         '
         'AlinharADireitaToolStripMenuItem
         '
-        Me.AlinharADireitaToolStripMenuItem.Image = CType(Resources2.GetBitmap05(), System.Drawing.Image)
+        Me.AlinharADireitaToolStripMenuItem.Image = My.Resources.GetAlignRightBitmap()
         Me.AlinharADireitaToolStripMenuItem.Name = StringLookup.GetString(1323640010)
         Me.AlinharADireitaToolStripMenuItem.ShortcutKeyDisplayString = StringLookup.GetString(1323640045)
         Me.AlinharADireitaToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.D
@@ -487,7 +487,7 @@ Partial Class EditorForm
         '
         'AjudaSubToolStripMenuItem
         '
-        Me.AjudaSubToolStripMenuItem.Image = CType(Resources2.GetBitmap03(), System.Drawing.Image)
+        Me.AjudaSubToolStripMenuItem.Image = My.Resources.GetHelpBitmap()
         Me.AjudaSubToolStripMenuItem.Name = StringLookup.GetString(1323640137)
         Me.AjudaSubToolStripMenuItem.ShortcutKeyDisplayString = Nothing
         Me.AjudaSubToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.F1
@@ -501,7 +501,7 @@ Partial Class EditorForm
         '
         'AcercaToolStripMenuItem
         '
-        Me.AcercaToolStripMenuItem.Image = CType(Resources2.GetBitmap29(), System.Drawing.Image)
+        Me.AcercaToolStripMenuItem.Image = My.Resources.GetAboutBitmap()
         Me.AcercaToolStripMenuItem.Name = StringLookup.GetString(1323640180)
         Me.AcercaToolStripMenuItem.ShortcutKeyDisplayString = Nothing
         Me.AcercaToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.F1
@@ -523,7 +523,7 @@ Partial Class EditorForm
         'BNovo
         '
         Me.BNovo.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.BNovo.Image = CType(Resources2.GetBitmap34(), System.Drawing.Image)
+        Me.BNovo.Image = My.Resources.GetNewBitmap()
         Me.BNovo.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.BNovo.Name = StringLookup.GetString(1323640265)
         Me.BNovo.Size = New System.Drawing.Size(29, 29)
@@ -531,7 +531,7 @@ Partial Class EditorForm
         'BAbrir
         '
         Me.BAbrir.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.BAbrir.Image = CType(Resources2.GetBitmap02(), System.Drawing.Image)
+        Me.BAbrir.Image = My.Resources.GetOpenBitmap()
         Me.BAbrir.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.BAbrir.Name = StringLookup.GetString(1323640261)
         Me.BAbrir.Size = New System.Drawing.Size(29, 29)
@@ -540,7 +540,7 @@ Partial Class EditorForm
         '
         Me.BGuardar.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
         Me.BGuardar.Enabled = False
-        Me.BGuardar.Image = CType(Resources2.GetBitmap24(), System.Drawing.Image)
+        Me.BGuardar.Image = My.Resources.GetSaveBitmap()
         Me.BGuardar.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.BGuardar.Name = StringLookup.GetString(1323640278)
         Me.BGuardar.Size = New System.Drawing.Size(29, 29)
@@ -548,7 +548,7 @@ Partial Class EditorForm
         'BGuardarComo
         '
         Me.BGuardarComo.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.BGuardarComo.Image = CType(Resources2.GetBitmap25(), System.Drawing.Image)
+        Me.BGuardarComo.Image = My.Resources.GetSaveAsBitmap()
         Me.BGuardarComo.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.BGuardarComo.Name = StringLookup.GetString(1323640289)
         Me.BGuardarComo.Size = New System.Drawing.Size(29, 29)
@@ -561,7 +561,7 @@ Partial Class EditorForm
         'BPropriedadesImpressao
         '
         Me.BPropriedadesImpressao.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.BPropriedadesImpressao.Image = CType(Resources2.GetBitmap41(), System.Drawing.Image)
+        Me.BPropriedadesImpressao.Image = My.Resources.GetPageSetupBitmap()
         Me.BPropriedadesImpressao.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.BPropriedadesImpressao.Name = StringLookup.GetString(1323640339)
         Me.BPropriedadesImpressao.Size = New System.Drawing.Size(29, 29)
@@ -569,7 +569,7 @@ Partial Class EditorForm
         'BPreVisualizar
         '
         Me.BPreVisualizar.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.BPreVisualizar.Image = CType(Resources2.GetBitmap39(), System.Drawing.Image)
+        Me.BPreVisualizar.Image = My.Resources.GetPreviewBitmap()
         Me.BPreVisualizar.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.BPreVisualizar.Name = StringLookup.GetString(1323640380)
         Me.BPreVisualizar.Size = New System.Drawing.Size(29, 29)
@@ -577,7 +577,7 @@ Partial Class EditorForm
         'BImprimir
         '
         Me.BImprimir.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.BImprimir.Image = CType(Resources2.GetBitmap28(), System.Drawing.Image)
+        Me.BImprimir.Image = My.Resources.GetPrintBitmap()
         Me.BImprimir.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.BImprimir.Name = StringLookup.GetString(1323640385)
         Me.BImprimir.Size = New System.Drawing.Size(29, 29)
@@ -590,7 +590,7 @@ Partial Class EditorForm
         'BSeleccionarTudo
         '
         Me.BSeleccionarTudo.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.BSeleccionarTudo.Image = CType(Resources2.GetBitmap47(), System.Drawing.Image)
+        Me.BSeleccionarTudo.Image = My.Resources.GetSelectAllBitmap()
         Me.BSeleccionarTudo.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.BSeleccionarTudo.Name = StringLookup.GetString(1323640444)
         Me.BSeleccionarTudo.Size = New System.Drawing.Size(29, 29)
@@ -598,7 +598,7 @@ Partial Class EditorForm
         'BCopiar
         '
         Me.BCopiar.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.BCopiar.Image = CType(Resources2.GetBitmap14(), System.Drawing.Image)
+        Me.BCopiar.Image = My.Resources.GetCopyBitmap()
         Me.BCopiar.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.BCopiar.Name = StringLookup.GetString(1323640455)
         Me.BCopiar.Size = New System.Drawing.Size(29, 29)
@@ -606,7 +606,7 @@ Partial Class EditorForm
         'BCortar
         '
         Me.BCortar.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.BCortar.Image = CType(Resources2.GetBitmap16(), System.Drawing.Image)
+        Me.BCortar.Image = My.Resources.GetCutBitmap()
         Me.BCortar.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.BCortar.Name = StringLookup.GetString(1323640465)
         Me.BCortar.Size = New System.Drawing.Size(29, 29)
@@ -614,7 +614,7 @@ Partial Class EditorForm
         'BColar
         '
         Me.BColar.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.BColar.Image = CType(Resources2.GetBitmap13(), System.Drawing.Image)
+        Me.BColar.Image = My.Resources.GetPasteBitmap()
         Me.BColar.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.BColar.Name = StringLookup.GetString(1323640483)
         Me.BColar.Size = New System.Drawing.Size(29, 29)
@@ -622,7 +622,7 @@ Partial Class EditorForm
         'BApagar
         '
         Me.BApagar.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.BApagar.Image = CType(Resources2.GetBitmap08(), System.Drawing.Image)
+        Me.BApagar.Image = My.Resources.GetDeleteBitmap()
         Me.BApagar.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.BApagar.Name = StringLookup.GetString(1323640508)
         Me.BApagar.Size = New System.Drawing.Size(29, 29)
@@ -635,7 +635,7 @@ Partial Class EditorForm
         'BLocalizar
         '
         Me.BLocalizar.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.BLocalizar.Image = CType(Resources2.GetBitmap40(), System.Drawing.Image)
+        Me.BLocalizar.Image = My.Resources.GetFindBitmap()
         Me.BLocalizar.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.BLocalizar.Name = StringLookup.GetString(1323640532)
         Me.BLocalizar.Size = New System.Drawing.Size(29, 29)
@@ -648,7 +648,7 @@ Partial Class EditorForm
         'BReduzir
         '
         Me.BReduzir.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.BReduzir.Image = CType(Resources2.GetBitmap42(), System.Drawing.Image)
+        Me.BReduzir.Image = My.Resources.GetZoomOutBitmap()
         Me.BReduzir.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.BReduzir.Name = StringLookup.GetString(1323640576)
         Me.BReduzir.Size = New System.Drawing.Size(29, 29)
@@ -656,7 +656,7 @@ Partial Class EditorForm
         'BAmpliar
         '
         Me.BAmpliar.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.BAmpliar.Image = CType(Resources2.GetBitmap07(), System.Drawing.Image)
+        Me.BAmpliar.Image = My.Resources.GetZoomInBitmap()
         Me.BAmpliar.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.BAmpliar.Name = StringLookup.GetString(1323640595)
         Me.BAmpliar.Size = New System.Drawing.Size(29, 29)
@@ -669,7 +669,7 @@ Partial Class EditorForm
         'BAnular
         '
         Me.BAnular.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.BAnular.Image = CType(Resources2.GetBitmap17(), System.Drawing.Image)
+        Me.BAnular.Image = My.Resources.GetUndoBitmap()
         Me.BAnular.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.BAnular.Name = StringLookup.GetString(1323640648)
         Me.BAnular.Size = New System.Drawing.Size(29, 29)
@@ -677,7 +677,7 @@ Partial Class EditorForm
         'BRestaurar
         '
         Me.BRestaurar.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.BRestaurar.Image = CType(Resources2.GetBitmap43(), System.Drawing.Image)
+        Me.BRestaurar.Image = My.Resources.GetRedoBitmap()
         Me.BRestaurar.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.BRestaurar.Name = StringLookup.GetString(1323640666)
         Me.BRestaurar.Size = New System.Drawing.Size(29, 29)
@@ -691,7 +691,7 @@ Partial Class EditorForm
         '
         Me.BNegrito.CheckOnClick = True
         Me.BNegrito.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.BNegrito.Image = CType(Resources2.GetBitmap33(), System.Drawing.Image)
+        Me.BNegrito.Image = My.Resources.GetBoldBitmap()
         Me.BNegrito.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.BNegrito.Name = StringLookup.GetString(1323640689)
         Me.BNegrito.Size = New System.Drawing.Size(29, 29)
@@ -700,7 +700,7 @@ Partial Class EditorForm
         '
         Me.BItalico.CheckOnClick = True
         Me.BItalico.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.BItalico.Image = CType(Resources2.GetBitmap31(), System.Drawing.Image)
+        Me.BItalico.Image = My.Resources.GetItalicBitmap()
         Me.BItalico.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.BItalico.Name = StringLookup.GetString(1323640704)
         Me.BItalico.Size = New System.Drawing.Size(29, 29)
@@ -709,7 +709,7 @@ Partial Class EditorForm
         '
         Me.BSublinhar.CheckOnClick = True
         Me.BSublinhar.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.BSublinhar.Image = CType(Resources2.GetBitmap48(), System.Drawing.Image)
+        Me.BSublinhar.Image = My.Resources.GetUnderlineBitmap()
         Me.BSublinhar.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.BSublinhar.Name = StringLookup.GetString(1323640723)
         Me.BSublinhar.Size = New System.Drawing.Size(29, 29)
@@ -722,7 +722,7 @@ Partial Class EditorForm
         'BFormatacao
         '
         Me.BFormatacao.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.BFormatacao.Image = CType(Resources2.GetBitmap21(), System.Drawing.Image)
+        Me.BFormatacao.Image = My.Resources.GetFontBitmap()
         Me.BFormatacao.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.BFormatacao.Name = StringLookup.GetString(1323640782)
         Me.BFormatacao.Size = New System.Drawing.Size(29, 29)
@@ -731,7 +731,7 @@ Partial Class EditorForm
         'BCorLetras
         '
         Me.BCorLetras.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.BCorLetras.Image = CType(Resources2.GetBitmap15(), System.Drawing.Image)
+        Me.BCorLetras.Image = My.Resources.GetColorBitmap()
         Me.BCorLetras.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.BCorLetras.Name = StringLookup.GetString(1323640801)
         Me.BCorLetras.Size = New System.Drawing.Size(29, 29)
@@ -745,7 +745,7 @@ Partial Class EditorForm
         'BAlinharEsquerda
         '
         Me.BAlinharEsquerda.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.BAlinharEsquerda.Image = CType(Resources2.GetBitmap06(), System.Drawing.Image)
+        Me.BAlinharEsquerda.Image = My.Resources.GetAlignLeftBitmap()
         Me.BAlinharEsquerda.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.BAlinharEsquerda.Name = StringLookup.GetString(1323638843)
         Me.BAlinharEsquerda.Size = New System.Drawing.Size(29, 29)
@@ -753,7 +753,7 @@ Partial Class EditorForm
         'BCentrar
         '
         Me.BCentrar.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.BCentrar.Image = CType(Resources2.GetBitmap04(), System.Drawing.Image)
+        Me.BCentrar.Image = My.Resources.GetCenterBitmap()
         Me.BCentrar.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.BCentrar.Name = StringLookup.GetString(1323638850)
         Me.BCentrar.Size = New System.Drawing.Size(29, 29)
@@ -761,7 +761,7 @@ Partial Class EditorForm
         'BAlinharDireita
         '
         Me.BAlinharDireita.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.BAlinharDireita.Image = CType(Resources2.GetBitmap05(), System.Drawing.Image)
+        Me.BAlinharDireita.Image = My.Resources.GetAlignRightBitmap()
         Me.BAlinharDireita.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.BAlinharDireita.Name = StringLookup.GetString(1323638877)
         Me.BAlinharDireita.Size = New System.Drawing.Size(29, 29)
@@ -774,7 +774,7 @@ Partial Class EditorForm
         'BAjuda
         '
         Me.BAjuda.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.BAjuda.Image = CType(Resources2.GetBitmap03(), System.Drawing.Image)
+        Me.BAjuda.Image = My.Resources.GetHelpBitmap()
         Me.BAjuda.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.BAjuda.Name = StringLookup.GetString(1323638925)
         Me.BAjuda.Size = New System.Drawing.Size(29, 29)
@@ -782,7 +782,7 @@ Partial Class EditorForm
         'BFBotSystemTray
         '
         Me.BFBotSystemTray.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.BFBotSystemTray.Image = CType(Resources2.GetBitmap49(), System.Drawing.Image)
+        Me.BFBotSystemTray.Image = My.Resources.GetTrayBitmap()
         Me.BFBotSystemTray.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.BFBotSystemTray.Name = StringLookup.GetString(1323638942)
         Me.BFBotSystemTray.Size = New System.Drawing.Size(29, 29)
@@ -790,7 +790,7 @@ Partial Class EditorForm
         'BSair
         '
         Me.BSair.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.BSair.Image = CType(Resources2.GetBitmap46(), System.Drawing.Image)
+        Me.BSair.Image = My.Resources.GetExitBitmap()
         Me.BSair.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.BSair.Name = StringLookup.GetString(1323638944)
         Me.BSair.Size = New System.Drawing.Size(29, 29)
@@ -809,28 +809,28 @@ Partial Class EditorForm
         '
         'MenuCopiar
         '
-        Me.MenuCopiar.Image = CType(Resources2.GetBitmap14(), System.Drawing.Image)
+        Me.MenuCopiar.Image = My.Resources.GetCopyBitmap()
         Me.MenuCopiar.Name = StringLookup.GetString(1323638979)
         Me.MenuCopiar.Size = New System.Drawing.Size(169, 26)
         Me.MenuCopiar.Text = StringLookup.GetString(1323638992)
         '
         'MenuCortar
         '
-        Me.MenuCortar.Image = CType(Resources2.GetBitmap16(), System.Drawing.Image)
+        Me.MenuCortar.Image = My.Resources.GetCutBitmap()
         Me.MenuCortar.Name = StringLookup.GetString(1323639021)
         Me.MenuCortar.Size = New System.Drawing.Size(169, 26)
         Me.MenuCortar.Text = StringLookup.GetString(1323639026)
         '
         'MenuColar
         '
-        Me.MenuColar.Image = CType(Resources2.GetBitmap13(), System.Drawing.Image)
+        Me.MenuColar.Image = My.Resources.GetPasteBitmap()
         Me.MenuColar.Name = StringLookup.GetString(1323639055)
         Me.MenuColar.Size = New System.Drawing.Size(169, 26)
         Me.MenuColar.Text = StringLookup.GetString(1323639071)
         '
         'MenuEliminar
         '
-        Me.MenuEliminar.Image = CType(Resources2.GetBitmap08(), System.Drawing.Image)
+        Me.MenuEliminar.Image = My.Resources.GetDeleteBitmap()
         Me.MenuEliminar.Name = StringLookup.GetString(1323639083)
         Me.MenuEliminar.Size = New System.Drawing.Size(169, 26)
         Me.MenuEliminar.Text = StringLookup.GetString(1323639102)
@@ -842,7 +842,7 @@ Partial Class EditorForm
         '
         'MenuSeleccionarTudo
         '
-        Me.MenuSeleccionarTudo.Image = CType(Resources2.GetBitmap47(), System.Drawing.Image)
+        Me.MenuSeleccionarTudo.Image = My.Resources.GetSelectAllBitmap()
         Me.MenuSeleccionarTudo.Name = StringLookup.GetString(1323639134)
         Me.MenuSeleccionarTudo.Size = New System.Drawing.Size(169, 26)
         Me.MenuSeleccionarTudo.Text = StringLookup.GetString(1323639140)
@@ -854,21 +854,21 @@ Partial Class EditorForm
         '
         'MenuNegrito
         '
-        Me.MenuNegrito.Image = CType(Resources2.GetBitmap33(), System.Drawing.Image)
+        Me.MenuNegrito.Image = My.Resources.GetBoldBitmap()
         Me.MenuNegrito.Name = StringLookup.GetString(1323639196)
         Me.MenuNegrito.Size = New System.Drawing.Size(169, 26)
         Me.MenuNegrito.Text = StringLookup.GetString(1323639202)
         '
         'MenuItalico
         '
-        Me.MenuItalico.Image = CType(Resources2.GetBitmap31(), System.Drawing.Image)
+        Me.MenuItalico.Image = My.Resources.GetItalicBitmap()
         Me.MenuItalico.Name = StringLookup.GetString(1323639228)
         Me.MenuItalico.Size = New System.Drawing.Size(169, 26)
         Me.MenuItalico.Text = StringLookup.GetString(1323639234)
         '
         'MenuSublinhado
         '
-        Me.MenuSublinhado.Image = CType(Resources2.GetBitmap48(), System.Drawing.Image)
+        Me.MenuSublinhado.Image = My.Resources.GetUnderlineBitmap()
         Me.MenuSublinhado.Name = StringLookup.GetString(1323639260)
         Me.MenuSublinhado.Size = New System.Drawing.Size(169, 26)
         Me.MenuSublinhado.Text = StringLookup.GetString(1323639265)
@@ -880,14 +880,14 @@ Partial Class EditorForm
         '
         'MenuFormatarTexto
         '
-        Me.MenuFormatarTexto.Image = CType(Resources2.GetBitmap21(), System.Drawing.Image)
+        Me.MenuFormatarTexto.Image = My.Resources.GetFontBitmap()
         Me.MenuFormatarTexto.Name = StringLookup.GetString(1323639303)
         Me.MenuFormatarTexto.Size = New System.Drawing.Size(169, 26)
         Me.MenuFormatarTexto.Text = StringLookup.GetString(1323640796)
         '
         'MenuAlterarCor
         '
-        Me.MenuAlterarCor.Image = CType(Resources2.GetBitmap15(), System.Drawing.Image)
+        Me.MenuAlterarCor.Image = My.Resources.GetColorBitmap()
         Me.MenuAlterarCor.Name = StringLookup.GetString(1323639343)
         Me.MenuAlterarCor.Size = New System.Drawing.Size(169, 26)
         Me.MenuAlterarCor.Text = StringLookup.GetString(1323639344)
@@ -899,14 +899,14 @@ Partial Class EditorForm
         '
         'MenuGravar
         '
-        Me.MenuGravar.Image = CType(Resources2.GetBitmap24(), System.Drawing.Image)
+        Me.MenuGravar.Image = My.Resources.GetSaveBitmap()
         Me.MenuGravar.Name = StringLookup.GetString(1323639405)
         Me.MenuGravar.Size = New System.Drawing.Size(169, 26)
         Me.MenuGravar.Text = StringLookup.GetString(1323639410)
         '
         'MenuImprimir
         '
-        Me.MenuImprimir.Image = CType(Resources2.GetBitmap28(), System.Drawing.Image)
+        Me.MenuImprimir.Image = My.Resources.GetPrintBitmap()
         Me.MenuImprimir.Name = StringLookup.GetString(1323639436)
         Me.MenuImprimir.Size = New System.Drawing.Size(169, 26)
         Me.MenuImprimir.Text = StringLookup.GetString(1323639443)
@@ -982,14 +982,14 @@ Partial Class EditorForm
         '
         'MenuNotifyRestaurar
         '
-        Me.MenuNotifyRestaurar.Image = CType(Resources2.GetBitmap32(), System.Drawing.Image)
+        Me.MenuNotifyRestaurar.Image = My.Resources.GetRestoreWindowBitmap()
         Me.MenuNotifyRestaurar.Name = StringLookup.GetString(1323639795)
         Me.MenuNotifyRestaurar.Size = New System.Drawing.Size(156, 26)
         Me.MenuNotifyRestaurar.Text = StringLookup.GetString(1323641881)
         '
         'MenuNotifySair
         '
-        Me.MenuNotifySair.Image = CType(Resources2.GetBitmap46(), System.Drawing.Image)
+        Me.MenuNotifySair.Image = My.Resources.GetExitBitmap()
         Me.MenuNotifySair.Name = StringLookup.GetString(1323641897)
         Me.MenuNotifySair.Size = New System.Drawing.Size(156, 26)
         Me.MenuNotifySair.Text = StringLookup.GetString(1323641906)
