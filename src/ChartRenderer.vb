@@ -105,9 +105,9 @@ Friend NotInheritable Class ChartRenderer
     Private pointerBrush As Brush = Brushes.Gray
     'Mode label
     Private modeLabel As String
-    Private modeLabel1 As String = StringLookup.GetString(1323641260)
-    Private modeLabel2 As String
-    Private modeLabel3 As String = StringLookup.GetString(1323641260)
+    Private maxModeLabel As String = StringLookup.GetString(1323641260)
+    Private minModeLabel As String
+    Private meanModeLabel As String = StringLookup.GetString(1323641260)
     Private defaultModeLabel As String = StringLookup.GetString(1323641260)
     Private labelFont As Font = New Font(StringLookup.GetString(1323641224), 9, FontStyle.Regular)
     Private labelTextBrush As Brush = New SolidBrush(Color.Black)
@@ -270,7 +270,7 @@ Friend NotInheritable Class ChartRenderer
         categories = DirectCast(value, String())
     End Sub
     ''' <summary>
-    ''' The label is picked here, so call SetModeLabel1/2/3 or SetDefaultModeLabel before this.
+    ''' The label is picked here, so call SetMaxModeLabel, SetMinModeLabel, SetMeanModeLabel or SetDefaultModeLabel before this.
     ''' ScaleValues treats 1 as maximum, 2 as minimum, 4 as the sample at each bucket boundary, and
     ''' any other value as the average.
     ''' </summary>
@@ -278,11 +278,11 @@ Friend NotInheritable Class ChartRenderer
         aggregationMode = value
         Select Case value
             Case 1
-                modeLabel = modeLabel1
+                modeLabel = maxModeLabel
             Case 2
-                modeLabel = modeLabel2
+                modeLabel = minModeLabel
             Case 3
-                modeLabel = modeLabel3
+                modeLabel = meanModeLabel
             Case Else
                 modeLabel = defaultModeLabel
         End Select
@@ -341,14 +341,14 @@ Friend NotInheritable Class ChartRenderer
     Public Sub SetPointerBrush(ByVal value As Brush)
         pointerBrush = value
     End Sub
-    Public Sub SetModeLabel1(ByVal value As String)
-        modeLabel1 = value
+    Public Sub SetMaxModeLabel(ByVal value As String)
+        maxModeLabel = value
     End Sub
-    Public Sub SetModeLabel2(ByVal value As String)
-        modeLabel2 = value
+    Public Sub SetMinModeLabel(ByVal value As String)
+        minModeLabel = value
     End Sub
-    Public Sub SetModeLabel3(ByVal value As String)
-        modeLabel3 = value
+    Public Sub SetMeanModeLabel(ByVal value As String)
+        meanModeLabel = value
     End Sub
     Public Sub SetDefaultModeLabel(ByVal value As String)
         defaultModeLabel = value
@@ -645,7 +645,7 @@ Friend NotInheritable Class ChartRenderer
             chartGraphics.DrawString(title, titleFont, titleBrush, titleX, titleY)
         End If
         ' VB string comparison treats Nothing as empty. The label is skipped until
-        ' SetAggregationMode has run, and mode 2 shows nothing unless SetModeLabel2 was called.
+        ' SetAggregationMode has run, and mode 2 shows nothing unless SetMinModeLabel was called.
         If modeLabel <> String.Empty Then
             textSize = chartGraphics.MeasureString(modeLabel, labelFont)
             labelX = CInt(plotLeft + (plotRight - plotLeft) * 0.5 - textSize.Width * 0.5)

@@ -379,9 +379,9 @@ Partial Friend NotInheritable Class MainForm
         myChart.SetPointerOffsetY(2)
         myChart.SetPointerOffsetX(2)
         myChart.SetPointerPen(New Pen(Color.Gray, 1.0F))
-        myChart.SetModeLabel2(ResourceStrings.Strings(6))
-        myChart.SetModeLabel1(ResourceStrings.Strings(7))
-        myChart.SetModeLabel3(ResourceStrings.Strings(8))
+        myChart.SetMinModeLabel(ResourceStrings.Strings(6))
+        myChart.SetMaxModeLabel(ResourceStrings.Strings(7))
+        myChart.SetMeanModeLabel(ResourceStrings.Strings(8))
         myChart.SetDefaultModeLabel(ResourceStrings.Strings(9))
         myChart.SetLabelFont(New Font(StringLookup.GetString(1323641224), 7.0F, FontStyle.Regular))
         ' The first checked button of the first three sets the mode. If none of them is checked,
