@@ -64,10 +64,10 @@ Friend Class EmailSettingsForm
                             ' Password, user and SSL are not part of the key. When editing,
                             ' changing only these still enables OK once any of them differs from
                             ' the stored profile.
-                            If Not (FromAddressBox.Text = .Source And ReplyAddressBox.Text = .Notes _
-                            And FromNameBox.Text = .Text And PasswordBox.Text = .Hint _
-                            And SmtpServerBox.Text = .Label And SmtpUserBox.Text = .Tag _
-                            And SslCheckBox.Checked = .IsEnabled) Then
+                            If Not (FromAddressBox.Text = .FromAddress And ReplyAddressBox.Text = .ReplyAddress _
+                            And FromNameBox.Text = .FromName And PasswordBox.Text = .Password _
+                            And SmtpServerBox.Text = .SmtpServer And SmtpUserBox.Text = .SmtpUser _
+                            And SslCheckBox.Checked = .UseSsl) Then
                                 OkButton.Enabled = True
                             Else
                                 OkButton.Enabled = False

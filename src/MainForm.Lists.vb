@@ -15,13 +15,13 @@ Partial Friend NotInheritable Class MainForm
                 oldKey = ListHelpers.BuildDelimitedList(row.SubItems(0).Text, row.SubItems(1).Text, row.SubItems(2).Text, row.SubItems(3).Text)
                 Dim profile As ProfileData = SharedState.Profiles(oldKey)
                 dialog.EntryIndex = row.Index + 1
-                dialog.SmtpServerBox.Text = profile.Label
-                dialog.FromNameBox.Text = profile.Text
-                dialog.SmtpUserBox.Text = profile.Tag
-                dialog.FromAddressBox.Text = profile.Source
-                dialog.PasswordBox.Text = profile.Hint
-                dialog.ReplyAddressBox.Text = profile.Notes
-                dialog.SslCheckBox.Checked = profile.IsEnabled
+                dialog.SmtpServerBox.Text = profile.SmtpServer
+                dialog.FromNameBox.Text = profile.FromName
+                dialog.SmtpUserBox.Text = profile.SmtpUser
+                dialog.FromAddressBox.Text = profile.FromAddress
+                dialog.PasswordBox.Text = profile.Password
+                dialog.ReplyAddressBox.Text = profile.ReplyAddress
+                dialog.SslCheckBox.Checked = profile.UseSsl
             End If
             If dialog.ShowDialog(Me) <> DialogResult.OK Then Return
             SharedState.Profiles.Remove(oldKey)

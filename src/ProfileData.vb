@@ -1,83 +1,83 @@
 ''' <summary>
-''' Mutable record of seven values. Each has a getter function and a same-named setter sub.
+''' A sender profile: seven values, each with a getter function and a same-named setter sub.
 ''' </summary>
 Friend NotInheritable Class ProfileData
-    Private _Label As String
-    Private _Text As String
-    Private _Tag As String
-    Private _Source As String
-    Private _Hint As String
-    Private _IsEnabled As Boolean
-    Private _Notes As String
+    Private _SmtpServer As String
+    Private _FromName As String
+    Private _SmtpUser As String
+    Private _FromAddress As String
+    Private _Password As String
+    Private _UseSsl As Boolean
+    Private _ReplyAddress As String
 
     ''' <summary>
-    ''' Argument order (source, body, label, tag, hint, enabled, notes) differs from field order, so
-    ''' positional calls must follow this list.
+    ''' Argument order (from address, from name, SMTP server, SMTP user, password, SSL, reply
+    ''' address) differs from field order, so positional calls must follow this list.
     ''' </summary>
-    Friend Sub New(ByVal sourceText As String, ByVal bodyText As String, ByVal labelText As String, ByVal tagText As String, ByVal hintText As String, ByVal enabled As Boolean, ByVal notesText As String)
-        _Source = sourceText
-        _Text = bodyText
-        _Label = labelText
-        _Tag = tagText
-        _Hint = hintText
-        _IsEnabled = enabled
-        _Notes = notesText
+    Friend Sub New(ByVal fromAddress As String, ByVal fromName As String, ByVal smtpServer As String, ByVal smtpUser As String, ByVal password As String, ByVal useSsl As Boolean, ByVal replyAddress As String)
+        _FromAddress = fromAddress
+        _FromName = fromName
+        _SmtpServer = smtpServer
+        _SmtpUser = smtpUser
+        _Password = password
+        _UseSsl = useSsl
+        _ReplyAddress = replyAddress
     End Sub
 
-    Friend Function Label() As String
-        Return _Label
+    Friend Function SmtpServer() As String
+        Return _SmtpServer
     End Function
 
-    Friend Sub Label(ByVal value As String)
-        _Label = value
+    Friend Sub SmtpServer(ByVal value As String)
+        _SmtpServer = value
     End Sub
 
-    Friend Function Text() As String
-        Return _Text
+    Friend Function FromName() As String
+        Return _FromName
     End Function
 
-    Friend Sub Text(ByVal value As String)
-        _Text = value
+    Friend Sub FromName(ByVal value As String)
+        _FromName = value
     End Sub
 
-    Friend Function Tag() As String
-        Return _Tag
+    Friend Function SmtpUser() As String
+        Return _SmtpUser
     End Function
 
-    Friend Sub Tag(ByVal value As String)
-        _Tag = value
+    Friend Sub SmtpUser(ByVal value As String)
+        _SmtpUser = value
     End Sub
 
-    Friend Function Source() As String
-        Return _Source
+    Friend Function FromAddress() As String
+        Return _FromAddress
     End Function
 
-    Friend Sub Source(ByVal value As String)
-        _Source = value
+    Friend Sub FromAddress(ByVal value As String)
+        _FromAddress = value
     End Sub
 
-    Friend Function Hint() As String
-        Return _Hint
+    Friend Function Password() As String
+        Return _Password
     End Function
 
-    Friend Sub Hint(ByVal value As String)
-        _Hint = value
+    Friend Sub Password(ByVal value As String)
+        _Password = value
     End Sub
 
-    Friend Function IsEnabled() As Boolean
-        Return _IsEnabled
+    Friend Function UseSsl() As Boolean
+        Return _UseSsl
     End Function
 
-    Friend Sub IsEnabled(ByVal value As Boolean)
-        _IsEnabled = value
+    Friend Sub UseSsl(ByVal value As Boolean)
+        _UseSsl = value
     End Sub
 
-    Friend Function Notes() As String
-        Return _Notes
+    Friend Function ReplyAddress() As String
+        Return _ReplyAddress
     End Function
 
-    Friend Sub Notes(ByVal value As String)
-        _Notes = value
+    Friend Sub ReplyAddress(ByVal value As String)
+        _ReplyAddress = value
     End Sub
 
 End Class

@@ -291,7 +291,7 @@ Module SettingsSerializer
 
             ' Same split as for conditions: non-empty message field text takes all of
             ' SharedState.Profiles, otherwise only matching list rows. Each entry adds seven items:
-            ' Source, Text, Label, Notes, Hint, IsEnabled and Tag.
+            ' FromAddress, FromName, SmtpServer, ReplyAddress, Password, UseSsl and SmtpUser.
             builder = New Text.StringBuilder
 
             '   Running from Message Field-->Message Field string
@@ -303,31 +303,31 @@ Module SettingsSerializer
                     builder.Append(",")
                 End If
 
-                builder.Append(messageField.Source())
+                builder.Append(messageField.FromAddress())
 
                 builder.Append(",")
 
-                builder.Append(messageField.Text())
+                builder.Append(messageField.FromName())
 
                 builder.Append(",")
 
-                builder.Append(messageField.Label())
+                builder.Append(messageField.SmtpServer())
 
                 builder.Append(",")
 
-                builder.Append(messageField.Notes())
+                builder.Append(messageField.ReplyAddress())
 
                 builder.Append(",")
 
-                builder.Append(messageField.Hint())
+                builder.Append(messageField.Password())
 
                 builder.Append(",")
 
-                builder.Append(messageField.IsEnabled.ToString)
+                builder.Append(messageField.UseSsl.ToString)
 
                 builder.Append(",")
 
-                builder.Append(messageField.Tag())
+                builder.Append(messageField.SmtpUser())
 
                 messageField = Nothing
 
@@ -351,31 +351,31 @@ Module SettingsSerializer
                         builder.Append(",")
                     End If
 
-                    builder.Append(listedMessageField.Source())
+                    builder.Append(listedMessageField.FromAddress())
 
                     builder.Append(",")
 
-                    builder.Append(listedMessageField.Text())
+                    builder.Append(listedMessageField.FromName())
 
                     builder.Append(",")
 
-                    builder.Append(listedMessageField.Label())
+                    builder.Append(listedMessageField.SmtpServer())
 
                     builder.Append(",")
 
-                    builder.Append(listedMessageField.Notes())
+                    builder.Append(listedMessageField.ReplyAddress())
 
                     builder.Append(",")
 
-                    builder.Append(listedMessageField.Hint())
+                    builder.Append(listedMessageField.Password())
 
                     builder.Append(",")
 
-                    builder.Append(listedMessageField.IsEnabled.ToString)
+                    builder.Append(listedMessageField.UseSsl.ToString)
 
                     builder.Append(",")
 
-                    builder.Append(listedMessageField.Tag())
+                    builder.Append(listedMessageField.SmtpUser())
 
                     listedMessageField = Nothing
 
@@ -913,31 +913,31 @@ Module SettingsSerializer
                     builder.Append(",")
                 End If
 
-                builder.Append(messageField.Source().Replace(StringLookup.GetString(1323643028), escapeToken))
+                builder.Append(messageField.FromAddress().Replace(StringLookup.GetString(1323643028), escapeToken))
 
                 builder.Append(",")
 
-                builder.Append(messageField.Text().Replace(StringLookup.GetString(1323643028), escapeToken))
+                builder.Append(messageField.FromName().Replace(StringLookup.GetString(1323643028), escapeToken))
 
                 builder.Append(",")
 
-                builder.Append(messageField.Label().Replace(StringLookup.GetString(1323643028), escapeToken))
+                builder.Append(messageField.SmtpServer().Replace(StringLookup.GetString(1323643028), escapeToken))
 
                 builder.Append(",")
 
-                builder.Append(messageField.Notes().Replace(StringLookup.GetString(1323643028), escapeToken))
+                builder.Append(messageField.ReplyAddress().Replace(StringLookup.GetString(1323643028), escapeToken))
 
                 builder.Append(",")
 
-                builder.Append(messageField.Hint().Replace(StringLookup.GetString(1323643028), escapeToken))
+                builder.Append(messageField.Password().Replace(StringLookup.GetString(1323643028), escapeToken))
 
                 builder.Append(",")
 
-                builder.Append(messageField.IsEnabled.ToString.Replace(StringLookup.GetString(1323643028), escapeToken))
+                builder.Append(messageField.UseSsl.ToString.Replace(StringLookup.GetString(1323643028), escapeToken))
 
                 builder.Append(",")
 
-                builder.Append(messageField.Tag().Replace(StringLookup.GetString(1323643028), escapeToken))
+                builder.Append(messageField.SmtpUser().Replace(StringLookup.GetString(1323643028), escapeToken))
 
                 messageField = Nothing
 
@@ -959,31 +959,31 @@ Module SettingsSerializer
                         builder.Append(",")
                     End If
 
-                    builder.Append(listedMessageField.Source().Replace(StringLookup.GetString(1323643028), escapeToken))
+                    builder.Append(listedMessageField.FromAddress().Replace(StringLookup.GetString(1323643028), escapeToken))
 
                     builder.Append(",")
 
-                    builder.Append(listedMessageField.Text().Replace(StringLookup.GetString(1323643028), escapeToken))
+                    builder.Append(listedMessageField.FromName().Replace(StringLookup.GetString(1323643028), escapeToken))
 
                     builder.Append(",")
 
-                    builder.Append(listedMessageField.Label().Replace(StringLookup.GetString(1323643028), escapeToken))
+                    builder.Append(listedMessageField.SmtpServer().Replace(StringLookup.GetString(1323643028), escapeToken))
 
                     builder.Append(",")
 
-                    builder.Append(listedMessageField.Notes().Replace(StringLookup.GetString(1323643028), escapeToken))
+                    builder.Append(listedMessageField.ReplyAddress().Replace(StringLookup.GetString(1323643028), escapeToken))
 
                     builder.Append(",")
 
-                    builder.Append(listedMessageField.Hint().Replace(StringLookup.GetString(1323643028), escapeToken))
+                    builder.Append(listedMessageField.Password().Replace(StringLookup.GetString(1323643028), escapeToken))
 
                     builder.Append(",")
 
-                    builder.Append(listedMessageField.IsEnabled.ToString.Replace(StringLookup.GetString(1323643028), escapeToken))
+                    builder.Append(listedMessageField.UseSsl.ToString.Replace(StringLookup.GetString(1323643028), escapeToken))
 
                     builder.Append(",")
 
-                    builder.Append(listedMessageField.Tag().Replace(StringLookup.GetString(1323643028), escapeToken))
+                    builder.Append(listedMessageField.SmtpUser().Replace(StringLookup.GetString(1323643028), escapeToken))
 
                     listedMessageField = Nothing
 

@@ -86,7 +86,7 @@ Public Class ListsAndSessionTests
         WithDialog(Of EmailSettingsForm)(main.BotModifRemetente, Sub(d) Fill(d, d.OkButton, d.AbortButton, d.FromNameBox, "Robert"))
         Assert.Equal("ann@a.org/Ann/smtp.a.org/;bob@b.org/Robert/smtp.b.org/", Rows(main.TabelaRemetentes))
         Dim profile As ProfileData = SharedState.Profiles(ListHelpers.BuildDelimitedList("bob@b.org", "Robert", "smtp.b.org", ""))
-        Assert.Equal("pw", profile.Hint)
+        Assert.Equal("pw", profile.Password)
         Assert.Equal(2, SharedState.Profiles.Count)
     End Sub
 
