@@ -76,9 +76,9 @@ Partial Friend NotInheritable Class MainForm
                 oldKey = ListHelpers.EnsureDelimiters(row.Text)
                 Dim record As NameRecord = SharedState.NameRecords(oldKey)
                 dialog.VariableNameBox.Text = record.Name
-                dialog.ValuesToReplaceBox.Text = record.Alias
-                dialog.WithRepetitionsRadio.Checked = record.Owner = NameRecord.Account.comRepeticoes
-                dialog.WithoutRepetitionsRadio.Checked = record.Owner = NameRecord.Account.semRepeticoes
+                dialog.ValuesToReplaceBox.Text = record.Values
+                dialog.WithRepetitionsRadio.Checked = record.Repetition = NameRecord.Account.comRepeticoes
+                dialog.WithoutRepetitionsRadio.Checked = record.Repetition = NameRecord.Account.semRepeticoes
             End If
             If dialog.ShowDialog(Me) <> DialogResult.OK Then Return
             SharedState.NameRecords.Remove(oldKey)
@@ -89,7 +89,7 @@ Partial Friend NotInheritable Class MainForm
             SharedState.NameRecords(ListHelpers.EnsureDelimiters(name)) = record2
             SharedState.DomPatternsAll.Add(ListHelpers.EnsureDelimiters(name))
             PutRow(TabelaVarSubst, row, name,
-                ResourceStrings.Strings(If(record2.Owner = NameRecord.Account.comRepeticoes, 168, 169)), record2.Alias)
+                ResourceStrings.Strings(If(record2.Repetition = NameRecord.Account.comRepeticoes, 168, 169)), record2.Values)
         End Using
     End Sub
 

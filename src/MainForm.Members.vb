@@ -123,7 +123,7 @@ Partial Friend NotInheritable Class MainForm
         For Each row As ListViewItem In TabelaVarSubst.Items
             key = ListHelpers.EnsureDelimiters(row.Text)
             If SharedState.NameRecords.ContainsKey(key) AndAlso row.SubItems.Count > 1 Then
-                row.SubItems(1).Text = If(SharedState.NameRecords(key).Owner = NameRecord.Account.comRepeticoes, ResourceStrings.Strings(168), ResourceStrings.Strings(169))
+                row.SubItems(1).Text = If(SharedState.NameRecords(key).Repetition = NameRecord.Account.comRepeticoes, ResourceStrings.Strings(168), ResourceStrings.Strings(169))
             End If
         Next
     End Sub

@@ -297,7 +297,7 @@ Partial Friend NotInheritable Class MainForm
                     myString = ListHelpers.EnsureDelimiters(.Text)
 
                     If SharedState.NameRecords.ContainsKey(myString) Then
-                        If SharedState.NameRecords.Item(myString).Owner = NameRecord.Account.comRepeticoes Then
+                        If SharedState.NameRecords.Item(myString).Repetition = NameRecord.Account.comRepeticoes Then
                             ' This needs a second subitem on the row. A row without one fails
                             ' here, and the error is skipped.
                             .SubItems(1).Text = ResourceStrings.Strings(168)

@@ -1,16 +1,16 @@
 Partial Friend NotInheritable Class NameRecord
     Private _Name As String
-    Private _Alias As String
-    Private _Owner As Account
+    Private _Values As String
+    Private _Repetition As Account
 
     ''' <summary>
-    ''' Holds a name, its alias and the owning account. Each value has a getter function and a
+    ''' Holds a substitution variable's name, its values and whether they may repeat. Each value has a getter function and a
     ''' setter sub of the same name, told apart only by the argument.
     ''' </summary>
-    Friend Sub New(ByVal nameText As String, ByVal aliasText As String, ByVal ownerAccount As Account)
+    Friend Sub New(ByVal nameText As String, ByVal valuesText As String, ByVal repetition As Account)
         _Name = nameText
-        _Alias = aliasText
-        _Owner = ownerAccount
+        _Values = valuesText
+        _Repetition = repetition
     End Sub
 
     Friend Function Name() As String
@@ -21,20 +21,20 @@ Partial Friend NotInheritable Class NameRecord
         _Name = value
     End Sub
 
-    Friend Function [Alias]() As String
-        Return _Alias
+    Friend Function Values() As String
+        Return _Values
     End Function
 
-    Friend Sub [Alias](ByVal value As String)
-        _Alias = value
+    Friend Sub Values(ByVal value As String)
+        _Values = value
     End Sub
 
-    Friend Function Owner() As Account
-        Return _Owner
+    Friend Function Repetition() As Account
+        Return _Repetition
     End Function
 
-    Friend Sub Owner(ByVal value As Account)
-        _Owner = value
+    Friend Sub Repetition(ByVal value As Account)
+        _Repetition = value
     End Sub
 
 End Class

@@ -172,7 +172,7 @@ Module SettingsSerializer
         For Each columnItem In AppHost.Forms.MainForm.TabelaVarSubst().Items
 
             ' Each matching column adds three items: the name, one of two fixed lookup strings
-            ' depending on whether Owner is Account.comRepeticoes, and the alias.
+            ' depending on whether Repetition is Account.comRepeticoes, and the values.
             key = ListHelpers.EnsureDelimiters(columnItem.SubItems(0).Text)
 
             If SharedState.NameRecords.ContainsKey(ListHelpers.EnsureDelimiters(key)) = True Then
@@ -187,7 +187,7 @@ Module SettingsSerializer
 
                 builder.Append(",")
 
-                If column.Owner = NameRecord.Account.comRepeticoes Then
+                If column.Repetition = NameRecord.Account.comRepeticoes Then
                     builder.Append(StringLookup.GetString(1323641374))
                 Else
                     builder.Append(StringLookup.GetString(1323641365))
@@ -195,7 +195,7 @@ Module SettingsSerializer
 
                 builder.Append(",")
 
-                builder.Append(column.Alias())
+                builder.Append(column.Values())
 
                 column = Nothing
 
@@ -806,7 +806,7 @@ Module SettingsSerializer
 
                 builder.Append(",")
 
-                If column.Owner = NameRecord.Account.comRepeticoes Then
+                If column.Repetition = NameRecord.Account.comRepeticoes Then
                     builder.Append(StringLookup.GetString(1323641374))
                 Else
                     builder.Append(StringLookup.GetString(1323641365))
@@ -814,7 +814,7 @@ Module SettingsSerializer
 
                 builder.Append(",")
 
-                builder.Append(column.Alias().Replace(StringLookup.GetString(1323643028), escapeToken))
+                builder.Append(column.Values().Replace(StringLookup.GetString(1323643028), escapeToken))
 
                 column = Nothing
 

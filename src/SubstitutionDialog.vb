@@ -118,14 +118,14 @@ Friend Class SubstitutionDialog
                 ' An existing name is accepted only if it is the one loaded; any other existing
                 ' name keeps OK disabled.
                 If VariableNameBox.Text.ToLower.Replace("@", String.Empty) = DomPatternOr Then
-                    ' If the name is in DomPatternsAll but is not a DomPatterns key, OK keeps its
+                    ' If the name is in DomPatternsAll but is not a NameRecords key, OK keeps its
                     ' previous state.
                     If SharedState.NameRecords.ContainsKey(ListHelpers.EnsureDelimiters(VariableNameBox.Text.ToLower.Replace("@", String.Empty))) Then
                         With SharedState.NameRecords(ListHelpers.EnsureDelimiters(VariableNameBox.Text.ToLower.Replace("@", String.Empty)))
-                            ' OK stays off only when the lowercased values equal .Alias, with
-                            ' repetitions is checked and Owner is comRepeticoes.
-                            If ValuesToReplaceBox.Text.ToLower = .[Alias] Then
-                                If WithRepetitionsRadio.Checked And .Owner = NameRecord.Account.comRepeticoes Then
+                            ' OK stays off only when the lowercased values equal .Values, with
+                            ' repetitions is checked and Repetition is comRepeticoes.
+                            If ValuesToReplaceBox.Text.ToLower = .Values Then
+                                If WithRepetitionsRadio.Checked And .Repetition = NameRecord.Account.comRepeticoes Then
                                     OkButton.Enabled = False
                                     Exit Sub
                                 Else

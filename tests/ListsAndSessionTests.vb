@@ -130,7 +130,7 @@ Public Class ListsAndSessionTests
         main.TabelaVarSubst.Items(0).Selected = True
         WithDialog(Of SubstitutionDialog)(main.BotModifVarSubst, Sub(d) okStates.Add(Fill(d, d.OkButton, d.CancelActionButton, d.WithoutRepetitionsRadio, True)))
         Assert.Equal("man/Without repetitions/guy|fellow", Rows(main.TabelaVarSubst).Split(";"c)(0))
-        Assert.Equal(NameRecord.Account.semRepeticoes, SharedState.NameRecords("|man|").Owner)
+        Assert.Equal(NameRecord.Account.semRepeticoes, SharedState.NameRecords("|man|").Repetition)
     End Sub
 
     <Fact>
