@@ -1,5 +1,5 @@
 ''' <summary>
-''' Gathers the schedule settings from the main window into one delimited text, builds log entries
+''' Gathers the session settings from the main window into one delimited text, builds log entries
 ''' and restores controls from saved text. All state lives in module fields, so overlapping calls
 ''' would overwrite each other's values.
 ''' </summary>
@@ -9,61 +9,61 @@ Module SettingsSerializer
     ''' These fields are filled by CaptureSettings or CaptureEscapedSettings and read by
     ''' BuildSettingsString. They keep their values between calls until overwritten.
     ''' </summary>
-    Dim sendToContacts As String
-    Dim contactText As String
-    Dim contactIndex1 As String
-    Dim contactIndex2 As String
-    Dim contactOption1 As String
-    Dim contactOption2 As String
-    Dim contactOption3 As String
-    Dim contactOption4 As String
-    Dim contactNote As String
-    Dim contactFields As String
-    Dim contactColumns As String
-    Dim conditionText As String
-    Dim conditions As String
-    Dim emailOption1 As String
-    Dim emailOption2 As String
-    Dim emailOption3 As String
-    Dim emailOption4 As String
-    Dim messageFieldText As String
-    Dim messageFields As String
-    Dim messageOption1 As String
-    Dim messageOption2 As String
-    Dim messageSortIndex As String
-    Dim messageOption3 As String
-    Dim logText1 As String
-    Dim logText2 As String
-    Dim logText3 As String
-    Dim logOption1 As String
-    Dim logOption2 As String
-    Dim logOption3 As String
-    Dim logText4 As String
-    Dim logOption4 As String
-    Dim logOption5 As String
-    Dim logOption6 As String
-    Dim logText5 As String
-    Dim logText6 As String
-    Dim logOption7 As String
-    Dim logOption8 As String
-    Dim logText7 As String
-    Dim scheduleText6 As String
-    Dim logText8 As String
-    Dim scheduleText1 As String
-    Dim scheduleText2 As String
-    Dim scheduleText3 As String
-    Dim scheduleText4 As String
-    Dim scheduleText5 As String
-    Dim scheduleOption1 As String
-    Dim scheduleOption2 As String
-    Dim scheduleOption3 As String
-    Dim scheduleOption4 As String
-    Dim scheduleOption5 As String
-    Dim scheduleOption6 As String
-    Dim scheduleOption7 As String
-    Dim scheduleNumbers As String
-    Dim scheduleNames As String
-    Dim scheduleValues As String
+    Dim subjects As String
+    Dim bodyText As String
+    Dim priorityIndex As String
+    Dim privacyIndex As String
+    Dim readReceipt As String
+    Dim deliveryReceipt As String
+    Dim htmlEmail As String
+    Dim plainTextVersion As String
+    Dim extraHeaders As String
+    Dim attachments As String
+    Dim substitutionVariables As String
+    Dim recipientSearch As String
+    Dim recipients As String
+    Dim namesWithoutDigits As String
+    Dim userNameIfNoName As String
+    Dim sendToAll As String
+    Dim sendToSelected As String
+    Dim senderSearch As String
+    Dim senders As String
+    Dim useSelectedSenders As String
+    Dim useAllSenders As String
+    Dim randomSenderUseIndex As String
+    Dim sendCc As String
+    Dim bccCountFrom As String
+    Dim bccCountTo As String
+    Dim bccCommonTo As String
+    Dim bccBulking As String
+    Dim showBccHeaders As String
+    Dim joinSameServer As String
+    Dim ccAddresses As String
+    Dim ccAsBcc As String
+    Dim previewBoldVariables As String
+    Dim previewShowOptions As String
+    Dim intervalFrom As String
+    Dim intervalTo As String
+    Dim saveReports As String
+    Dim soundAtEnd As String
+    Dim reportsFolder As String
+    Dim timeRemaining As String
+    Dim reportText As String
+    Dim addressesProcessed As String
+    Dim addressesToProcess As String
+    Dim emailsSent As String
+    Dim failedSends As String
+    Dim timeElapsed As String
+    Dim showMaximum As String
+    Dim showMinimum As String
+    Dim showMean As String
+    Dim showLast As String
+    Dim showLinePoints As String
+    Dim autoUpdateLineChart As String
+    Dim autoUpdatePieChart As String
+    Dim lineChartValues As String
+    Dim lineChartLabels As String
+    Dim pieChartValues As String
     ''' <summary>
     ''' Both start as Nothing. After that they hold the marks chosen by the most recent
     ''' GetSerializedSettings call.
@@ -80,7 +80,7 @@ Module SettingsSerializer
 
         '=============================================
         '
-        '   GET SEND TO CONTACTS
+        '   GET SUBJECTS
         '
         '=============================================
         Dim keyParts As List(Of String)
@@ -88,106 +88,106 @@ Module SettingsSerializer
         keyParts = New List(Of String)
         Dim builder As Text.StringBuilder
         builder = New Text.StringBuilder
-        Dim contactItem As ListViewItem
+        Dim subjectItem As ListViewItem
         ' Only the first column of each row is kept. With no rows the value is an empty string.
-        For Each contactItem In AppHost.Forms.MainForm.TabelaAssuntosEmail().Items
+        For Each subjectItem In AppHost.Forms.MainForm.TabelaAssuntosEmail().Items
 
             If builder.Length > 0 Then
                 builder.Append(",")
             End If
 
-            builder.Append(contactItem.SubItems(0).Text)
+            builder.Append(subjectItem.SubItems(0).Text)
 
         Next
-        sendToContacts = builder.ToString
+        subjects = builder.ToString
 
-        contactText = AppHost.Forms.MainForm.BoxCorpoEmail.Text
+        bodyText = AppHost.Forms.MainForm.BoxCorpoEmail.Text
         ' SelectedIndex is -1 when nothing is selected, so "-1" is stored in that case.
-        contactIndex1 = AppHost.Forms.MainForm.ComboPrioridade.SelectedIndex.ToString
-        contactIndex2 = AppHost.Forms.MainForm.ComboPrivacidade.SelectedIndex.ToString
+        priorityIndex = AppHost.Forms.MainForm.ComboPrioridade.SelectedIndex.ToString
+        privacyIndex = AppHost.Forms.MainForm.ComboPrivacidade.SelectedIndex.ToString
 
         ' Boolean.ToString writes "True" or "False".
-        contactOption1 = AppHost.Forms.MainForm.CheckPedirReciboLeitura.Checked.ToString
-        contactOption2 = AppHost.Forms.MainForm.CheckPedirReciboEntrega.Checked.ToString
-        contactOption3 = AppHost.Forms.MainForm.CheckHTMLEmail.Checked.ToString
-        contactOption4 = AppHost.Forms.MainForm.CheckPlainTextVersion.Checked.ToString
+        readReceipt = AppHost.Forms.MainForm.CheckPedirReciboLeitura.Checked.ToString
+        deliveryReceipt = AppHost.Forms.MainForm.CheckPedirReciboEntrega.Checked.ToString
+        htmlEmail = AppHost.Forms.MainForm.CheckHTMLEmail.Checked.ToString
+        plainTextVersion = AppHost.Forms.MainForm.CheckPlainTextVersion.Checked.ToString
 
 
-        contactNote = AppHost.Forms.MainForm.BoxCamposExtraHeader.Text
+        extraHeaders = AppHost.Forms.MainForm.BoxCamposExtraHeader.Text
 
         '=============================================
         '
-        '   GET CONTACT FIELDS
+        '   GET ATTACHMENTS
         '
         '=============================================
-        Dim fieldItem As ListViewItem
-        Dim contactField As KeyValueItem
-        Dim fieldKey As String
+        Dim attachmentItem As ListViewItem
+        Dim attachment As KeyValueItem
+        Dim attachmentKey As String
 
         builder = New Text.StringBuilder
 
-        For Each fieldItem In AppHost.Forms.MainForm.TabelaAnexos().Items
+        For Each attachmentItem In AppHost.Forms.MainForm.TabelaAnexos().Items
 
             keyParts = New List(Of String)
 
-            keyParts.Add(fieldItem.SubItems(0).Text)
-            keyParts.Add(fieldItem.SubItems(1).Text)
+            keyParts.Add(attachmentItem.SubItems(0).Text)
+            keyParts.Add(attachmentItem.SubItems(1).Text)
 
             ' Rows are matched by a hash of their first two columns, so a row is written only if
             ' SharedState.Attachments holds that exact pair. Each match adds key and value as two items.
-            fieldKey = ListHelpers.JoinAndHash(keyParts)
+            attachmentKey = ListHelpers.JoinAndHash(keyParts)
 
-            If SharedState.Attachments.ContainsKey(fieldKey) = True Then
+            If SharedState.Attachments.ContainsKey(attachmentKey) = True Then
 
-                contactField = SharedState.Attachments.Item(fieldKey)
+                attachment = SharedState.Attachments.Item(attachmentKey)
 
                 If builder.Length > 0 Then
                     builder.Append(",")
                 End If
 
-                builder.Append(contactField.Key())
+                builder.Append(attachment.Key())
 
                 builder.Append(",")
 
-                builder.Append(contactField.Value())
+                builder.Append(attachment.Value())
 
-                contactField = Nothing
+                attachment = Nothing
 
             End If
 
         Next
 
-        contactFields = builder.ToString
+        attachments = builder.ToString
 
         '=============================================
         '
-        '   GET CONTACT COLUMNS
+        '   GET SUBSTITUTION VARIABLES
         '
         '=============================================
-        Dim columnItem As ListViewItem
-        Dim column As NameRecord
+        Dim variableItem As ListViewItem
+        Dim variable As NameRecord
 
         builder = New Text.StringBuilder
 
-        For Each columnItem In AppHost.Forms.MainForm.TabelaVarSubst().Items
+        For Each variableItem In AppHost.Forms.MainForm.TabelaVarSubst().Items
 
-            ' Each matching column adds three items: the name, one of two fixed lookup strings
+            ' Each matching variable adds three items: the name, one of two fixed lookup strings
             ' depending on whether Repetition is Account.comRepeticoes, and the values.
-            key = ListHelpers.EnsureDelimiters(columnItem.SubItems(0).Text)
+            key = ListHelpers.EnsureDelimiters(variableItem.SubItems(0).Text)
 
             If SharedState.NameRecords.ContainsKey(ListHelpers.EnsureDelimiters(key)) = True Then
 
-                column = SharedState.NameRecords.Item(key)
+                variable = SharedState.NameRecords.Item(key)
 
                 If builder.Length > 0 Then
                     builder.Append(",")
                 End If
 
-                builder.Append(column.Name())
+                builder.Append(variable.Name())
 
                 builder.Append(",")
 
-                If column.Repetition = NameRecord.Account.comRepeticoes Then
+                If variable.Repetition = NameRecord.Account.comRepeticoes Then
                     builder.Append(StringLookup.GetString(1323641374))
                 Else
                     builder.Append(StringLookup.GetString(1323641365))
@@ -195,141 +195,141 @@ Module SettingsSerializer
 
                 builder.Append(",")
 
-                builder.Append(column.Values())
+                builder.Append(variable.Values())
 
-                column = Nothing
+                variable = Nothing
 
             End If
 
         Next
 
-        contactColumns = builder.ToString
+        substitutionVariables = builder.ToString
 
-        conditionText = AppHost.Forms.MainForm.BoxDestinProcurar.Text
+        recipientSearch = AppHost.Forms.MainForm.BoxDestinProcurar.Text
 
         '=============================================
         '
-        '   GET CONDITIONS
+        '   GET RECIPIENTS
         '
         '=============================================
         If AppHost.Forms.MainForm.BoxDestinProcurar.Text <> String.Empty Then
 
-            ' When condition text is present, every entry of SharedState.EmailsSalvos is written in
+            ' When recipient search text is present, every entry of SharedState.EmailsSalvos is written in
             ' dictionary enumeration order and the list view is ignored. Each entry adds two
             ' comma-separated items, key then value.
             builder = New Text.StringBuilder
 
-            '   Running from Condition-->Condition string
-            Dim condition As NamePair
+            '   Running over all saved recipients
+            Dim recipient As NamePair
             For Each key In SharedState.EmailsSalvos.Keys
-                condition = SharedState.EmailsSalvos.Item(key)
+                recipient = SharedState.EmailsSalvos.Item(key)
 
                 If builder.Length > 0 Then
                     builder.Append(",")
                 End If
 
-                builder.Append(condition.Key)
+                builder.Append(recipient.Key)
 
                 builder.Append(",")
 
-                builder.Append(condition.Value)
+                builder.Append(recipient.Value)
 
-                condition = Nothing
+                recipient = Nothing
             Next
 
         Else
 
-            ' When condition text is empty, only list rows whose first column is a key of
+            ' When recipient search text is empty, only list rows whose first column is a key of
             ' SharedState.EmailsSalvos are written, in list order. Rows without a match are skipped without
             ' notice.
             builder = New Text.StringBuilder
 
-            '   Running from Condition string-->Variable string
-            Dim listedCondition As NamePair
-            Dim conditionItem As ListViewItem
-            For Each conditionItem In AppHost.Forms.MainForm.TabelaEmailsPara.Items
-                If SharedState.EmailsSalvos.ContainsKey(conditionItem.SubItems(0).Text) = True Then
-                    listedCondition = SharedState.EmailsSalvos.Item(conditionItem.SubItems(0).Text)
+            '   Running over the listed recipients
+            Dim listedRecipient As NamePair
+            Dim recipientItem As ListViewItem
+            For Each recipientItem In AppHost.Forms.MainForm.TabelaEmailsPara.Items
+                If SharedState.EmailsSalvos.ContainsKey(recipientItem.SubItems(0).Text) = True Then
+                    listedRecipient = SharedState.EmailsSalvos.Item(recipientItem.SubItems(0).Text)
 
                     If builder.Length > 0 Then
                         builder.Append(",")
                     End If
 
-                    builder.Append(listedCondition.Key)
+                    builder.Append(listedRecipient.Key)
 
                     builder.Append(",")
 
-                    builder.Append(listedCondition.Value)
+                    builder.Append(listedRecipient.Value)
 
-                    listedCondition = Nothing
+                    listedRecipient = Nothing
 
                 End If
             Next
 
         End If
 
-        conditions = builder.ToString
+        recipients = builder.ToString
 
         '=============================================
         '
-        '   GET EMAIL TAB
+        '   GET RECIPIENT OPTIONS
         '
         '=============================================
-        emailOption1 = AppHost.Forms.MainForm.CheckParaCriarNomesSemNumeros.Checked.ToString
-        emailOption2 = AppHost.Forms.MainForm.CheckParaPorUserQdSemNome.Checked.ToString
-        emailOption3 = AppHost.Forms.MainForm.RadioParaEnviarATodos.Checked.ToString
-        emailOption4 = AppHost.Forms.MainForm.RadioParaEnviarASeleccionados.Checked.ToString
+        namesWithoutDigits = AppHost.Forms.MainForm.CheckParaCriarNomesSemNumeros.Checked.ToString
+        userNameIfNoName = AppHost.Forms.MainForm.CheckParaPorUserQdSemNome.Checked.ToString
+        sendToAll = AppHost.Forms.MainForm.RadioParaEnviarATodos.Checked.ToString
+        sendToSelected = AppHost.Forms.MainForm.RadioParaEnviarASeleccionados.Checked.ToString
 
-        messageFieldText = AppHost.Forms.MainForm.BoxRemetProcurar.Text
+        senderSearch = AppHost.Forms.MainForm.BoxRemetProcurar.Text
 
         '=============================================
         '
-        '   GET MESSAGE FIELDS
+        '   GET SENDERS
         '
         '=============================================
         If AppHost.Forms.MainForm.BoxRemetProcurar.Text <> String.Empty Then
 
-            ' Same split as for conditions: non-empty message field text takes all of
+            ' Same split as for recipients: non-empty sender search text takes all of
             ' SharedState.Profiles, otherwise only matching list rows. Each entry adds seven items:
             ' FromAddress, FromName, SmtpServer, ReplyAddress, Password, UseSsl and SmtpUser.
             builder = New Text.StringBuilder
 
-            '   Running from Message Field-->Message Field string
-            Dim messageField As ProfileData
+            '   Running over all senders
+            Dim sender As ProfileData
             For Each key In SharedState.Profiles.Keys
-                messageField = SharedState.Profiles.Item(key)
+                sender = SharedState.Profiles.Item(key)
 
                 If builder.Length > 0 Then
                     builder.Append(",")
                 End If
 
-                builder.Append(messageField.FromAddress())
+                builder.Append(sender.FromAddress())
 
                 builder.Append(",")
 
-                builder.Append(messageField.FromName())
+                builder.Append(sender.FromName())
 
                 builder.Append(",")
 
-                builder.Append(messageField.SmtpServer())
+                builder.Append(sender.SmtpServer())
 
                 builder.Append(",")
 
-                builder.Append(messageField.ReplyAddress())
+                builder.Append(sender.ReplyAddress())
 
                 builder.Append(",")
 
-                builder.Append(messageField.Password())
+                builder.Append(sender.Password())
 
                 builder.Append(",")
 
-                builder.Append(messageField.UseSsl.ToString)
+                builder.Append(sender.UseSsl.ToString)
 
                 builder.Append(",")
 
-                builder.Append(messageField.SmtpUser())
+                builder.Append(sender.SmtpUser())
 
-                messageField = Nothing
+                sender = Nothing
 
             Next
 
@@ -337,109 +337,109 @@ Module SettingsSerializer
 
             builder = New Text.StringBuilder
 
-            '   Running from Message Field string-->Message Field string
-            Dim listedMessageField As ProfileData
-            Dim messageFieldItem As ListViewItem
-            For Each messageFieldItem In AppHost.Forms.MainForm.TabelaRemetentes.Items
+            '   Running over the listed senders
+            Dim listedSender As ProfileData
+            Dim senderItem As ListViewItem
+            For Each senderItem In AppHost.Forms.MainForm.TabelaRemetentes.Items
                 ' The lookup key is built from the first four columns of the row. A row whose
                 ' columns do not form a key of SharedState.Profiles is left out.
-                key = ListHelpers.BuildDelimitedList(messageFieldItem.SubItems(0).Text, messageFieldItem.SubItems(1).Text, messageFieldItem.SubItems(2).Text, messageFieldItem.SubItems(3).Text)
+                key = ListHelpers.BuildDelimitedList(senderItem.SubItems(0).Text, senderItem.SubItems(1).Text, senderItem.SubItems(2).Text, senderItem.SubItems(3).Text)
                 If SharedState.Profiles.ContainsKey(key) = True Then
-                    listedMessageField = SharedState.Profiles.Item(key)
+                    listedSender = SharedState.Profiles.Item(key)
 
                     If builder.Length > 0 Then
                         builder.Append(",")
                     End If
 
-                    builder.Append(listedMessageField.FromAddress())
+                    builder.Append(listedSender.FromAddress())
 
                     builder.Append(",")
 
-                    builder.Append(listedMessageField.FromName())
+                    builder.Append(listedSender.FromName())
 
                     builder.Append(",")
 
-                    builder.Append(listedMessageField.SmtpServer())
+                    builder.Append(listedSender.SmtpServer())
 
                     builder.Append(",")
 
-                    builder.Append(listedMessageField.ReplyAddress())
+                    builder.Append(listedSender.ReplyAddress())
 
                     builder.Append(",")
 
-                    builder.Append(listedMessageField.Password())
+                    builder.Append(listedSender.Password())
 
                     builder.Append(",")
 
-                    builder.Append(listedMessageField.UseSsl.ToString)
+                    builder.Append(listedSender.UseSsl.ToString)
 
                     builder.Append(",")
 
-                    builder.Append(listedMessageField.SmtpUser())
+                    builder.Append(listedSender.SmtpUser())
 
-                    listedMessageField = Nothing
+                    listedSender = Nothing
 
                 End If
             Next
 
         End If
 
-        messageFields = builder.ToString
+        senders = builder.ToString
 
-        messageOption1 = AppHost.Forms.MainForm.RadioRemetUsarSelec.Checked.ToString
-        messageOption2 = AppHost.Forms.MainForm.RadioRemetUsarTodos.Checked.ToString
+        useSelectedSenders = AppHost.Forms.MainForm.RadioRemetUsarSelec.Checked.ToString
+        useAllSenders = AppHost.Forms.MainForm.RadioRemetUsarTodos.Checked.ToString
 
-        messageSortIndex = AppHost.Forms.MainForm.ComboRemetUsoAleatorio.SelectedIndex.ToString
+        randomSenderUseIndex = AppHost.Forms.MainForm.ComboRemetUsoAleatorio.SelectedIndex.ToString
 
-        messageOption3 = AppHost.Forms.MainForm.CheckPanelEnviarCC.Checked.ToString
+        sendCc = AppHost.Forms.MainForm.CheckPanelEnviarCC.Checked.ToString
 
         '=============================================
         '
-        '   GET LOG TAB
+        '   GET SENDING OPTIONS, STATISTICS AND CHARTS
         '
         '=============================================
 
-        logText1 = AppHost.Forms.MainForm.BoxBCCBulkNumEndEmailDe.Text
-        logText2 = AppHost.Forms.MainForm.BoxBCCBulkNumEndEmailAte.Text
-        logText3 = AppHost.Forms.MainForm.BoxBCCBulkParaComum.Text
+        bccCountFrom = AppHost.Forms.MainForm.BoxBCCBulkNumEndEmailDe.Text
+        bccCountTo = AppHost.Forms.MainForm.BoxBCCBulkNumEndEmailAte.Text
+        bccCommonTo = AppHost.Forms.MainForm.BoxBCCBulkParaComum.Text
 
-        logOption1 = AppHost.Forms.MainForm.CheckPanelBccBulking.Checked.ToString
-        logOption2 = AppHost.Forms.MainForm.CheckBCCBulkMostrarBCCHeaders.Checked.ToString
-        logOption3 = AppHost.Forms.MainForm.CheckBCCBulkJuntarMesmoServ.Checked.ToString
+        bccBulking = AppHost.Forms.MainForm.CheckPanelBccBulking.Checked.ToString
+        showBccHeaders = AppHost.Forms.MainForm.CheckBCCBulkMostrarBCCHeaders.Checked.ToString
+        joinSameServer = AppHost.Forms.MainForm.CheckBCCBulkJuntarMesmoServ.Checked.ToString
 
-        logText4 = AppHost.Forms.MainForm.BoxEnviarCCEmails.Text
+        ccAddresses = AppHost.Forms.MainForm.BoxEnviarCCEmails.Text
 
-        logOption4 = AppHost.Forms.MainForm.CheckEnviarCCEmailsBCC.Checked.ToString
-        logOption5 = AppHost.Forms.MainForm.CheckPreverEnvioComBoldVars.Checked.ToString
-        logOption6 = AppHost.Forms.MainForm.CheckPreverEnvioVerOpcoes.Checked.ToString
+        ccAsBcc = AppHost.Forms.MainForm.CheckEnviarCCEmailsBCC.Checked.ToString
+        previewBoldVariables = AppHost.Forms.MainForm.CheckPreverEnvioComBoldVars.Checked.ToString
+        previewShowOptions = AppHost.Forms.MainForm.CheckPreverEnvioVerOpcoes.Checked.ToString
 
-        logText5 = AppHost.Forms.MainForm.BoxOpEnvIntTempoDe.Text
-        logText6 = AppHost.Forms.MainForm.BoxOpEnvIntTempoAte.Text
+        intervalFrom = AppHost.Forms.MainForm.BoxOpEnvIntTempoDe.Text
+        intervalTo = AppHost.Forms.MainForm.BoxOpEnvIntTempoAte.Text
 
-        logOption7 = AppHost.Forms.MainForm.CheckGravarRelatorios.Checked.ToString
-        logOption8 = AppHost.Forms.MainForm.CheckSom.Checked.ToString
+        saveReports = AppHost.Forms.MainForm.CheckGravarRelatorios.Checked.ToString
+        soundAtEnd = AppHost.Forms.MainForm.CheckSom.Checked.ToString
 
-        logText7 = AppHost.Forms.MainForm.BoxGuardarRelatorios.Text
-        logText8 = AppHost.Forms.MainForm.BoxRelatorio.Text
+        reportsFolder = AppHost.Forms.MainForm.BoxGuardarRelatorios.Text
+        reportText = AppHost.Forms.MainForm.BoxRelatorio.Text
 
-        scheduleText1 = AppHost.Forms.MainForm.LabEstatEndProcessadosVal.Text
-        scheduleText2 = AppHost.Forms.MainForm.LabEstatEndAProcessarVal.Text
+        addressesProcessed = AppHost.Forms.MainForm.LabEstatEndProcessadosVal.Text
+        addressesToProcess = AppHost.Forms.MainForm.LabEstatEndAProcessarVal.Text
 
-        scheduleText3 = AppHost.Forms.MainForm.LabEstatEmailsEnviadosVal.Text
-        scheduleText4 = AppHost.Forms.MainForm.LabEstatEnvFalhaVal.Text
-        scheduleText5 = AppHost.Forms.MainForm.LabEstatTempoDecorVal.Text
+        emailsSent = AppHost.Forms.MainForm.LabEstatEmailsEnviadosVal.Text
+        failedSends = AppHost.Forms.MainForm.LabEstatEnvFalhaVal.Text
+        timeElapsed = AppHost.Forms.MainForm.LabEstatTempoDecorVal.Text
 
-        scheduleText6 = AppHost.Forms.MainForm.LabEstatTempoRestVal.Text
+        timeRemaining = AppHost.Forms.MainForm.LabEstatTempoRestVal.Text
 
-        scheduleOption1 = AppHost.Forms.MainForm.CheckTipoValMax.Checked.ToString
-        scheduleOption2 = AppHost.Forms.MainForm.CheckTipoValMin.Checked.ToString
-        scheduleOption3 = AppHost.Forms.MainForm.CheckTipoValMed.Checked.ToString
-        scheduleOption4 = AppHost.Forms.MainForm.CheckTipoValUlt.Checked.ToString
-        scheduleOption5 = AppHost.Forms.MainForm.CheckPontosGraficoLinhas.Checked.ToString
-        scheduleOption6 = AppHost.Forms.MainForm.CheckAutoActGraficoLinhas.Checked.ToString
-        scheduleOption7 = AppHost.Forms.MainForm.CheckAutoActGraficoQueijo.Checked.ToString
+        showMaximum = AppHost.Forms.MainForm.CheckTipoValMax.Checked.ToString
+        showMinimum = AppHost.Forms.MainForm.CheckTipoValMin.Checked.ToString
+        showMean = AppHost.Forms.MainForm.CheckTipoValMed.Checked.ToString
+        showLast = AppHost.Forms.MainForm.CheckTipoValUlt.Checked.ToString
+        showLinePoints = AppHost.Forms.MainForm.CheckPontosGraficoLinhas.Checked.ToString
+        autoUpdateLineChart = AppHost.Forms.MainForm.CheckAutoActGraficoLinhas.Checked.ToString
+        autoUpdatePieChart = AppHost.Forms.MainForm.CheckAutoActGraficoQueijo.Checked.ToString
 
-        ' Each of the three schedule lists becomes one comma-joined value, and an empty list gives
+        ' Each of the three chart lists becomes one comma-joined value, and an empty list gives
         ' an empty string.
         builder = New Text.StringBuilder
 
@@ -456,7 +456,7 @@ Module SettingsSerializer
 
         Next
 
-        scheduleNumbers = builder.ToString
+        lineChartValues = builder.ToString
 
         builder = New Text.StringBuilder
 
@@ -469,11 +469,11 @@ Module SettingsSerializer
                 builder.Append(",")
             End If
 
-            builder.Append(nameItem.ToString)
+            builder.Append(nameItem)
 
         Next
 
-        scheduleNames = builder.ToString
+        lineChartLabels = builder.ToString
 
         builder = New Text.StringBuilder
 
@@ -489,7 +489,7 @@ Module SettingsSerializer
 
         Next
 
-        scheduleValues = builder.ToString
+        pieChartValues = builder.ToString
 
     End Sub
 
@@ -517,175 +517,175 @@ Module SettingsSerializer
             ' The same lookup string also ends every entry built by FormatLogEntry.
             .Append(StringLookup.GetString(1323641411))
             .Append(StringLookup.GetString(1323641475))
-            .Append(sendToContacts)
+            .Append(subjects)
             .Append(delimiterToken)
             .Append(StringLookup.GetString(1323641518))
-            .Append(contactText)
+            .Append(bodyText)
             .Append(delimiterToken)
             .Append(StringLookup.GetString(1323641523))
-            .Append(contactIndex1)
+            .Append(priorityIndex)
             .Append(delimiterToken)
             .Append(StringLookup.GetString(1323641562))
-            .Append(contactIndex2)
+            .Append(privacyIndex)
             .Append(delimiterToken)
             .Append(StringLookup.GetString(1323641570))
-            .Append(contactOption1)
+            .Append(readReceipt)
             .Append(delimiterToken)
             .Append(StringLookup.GetString(1323641588))
-            .Append(contactOption2)
+            .Append(deliveryReceipt)
             .Append(delimiterToken)
             .Append(StringLookup.GetString(1323641617))
-            .Append(contactOption3)
+            .Append(htmlEmail)
             .Append(delimiterToken)
             .Append(StringLookup.GetString(1323641648))
-            .Append(contactOption4)
+            .Append(plainTextVersion)
             .Append(delimiterToken)
             .Append(StringLookup.GetString(1323641683))
-            .Append(contactNote)
+            .Append(extraHeaders)
             .Append(delimiterToken)
             .Append(StringLookup.GetString(1323641727))
-            .Append(contactFields)
+            .Append(attachments)
             .Append(delimiterToken)
             .Append(StringLookup.GetString(1323641731))
-            .Append(contactColumns)
+            .Append(substitutionVariables)
             .Append(delimiterToken)
             .Append(StringLookup.GetString(1323641749))
-            .Append(conditionText)
+            .Append(recipientSearch)
             .Append(delimiterToken)
             .Append(StringLookup.GetString(1323641778))
-            .Append(conditions)
+            .Append(recipients)
             .Append(delimiterToken)
             .Append(StringLookup.GetString(1323641818))
-            .Append(emailOption1)
+            .Append(namesWithoutDigits)
             .Append(delimiterToken)
             .Append(StringLookup.GetString(1323641851))
-            .Append(emailOption2)
+            .Append(userNameIfNoName)
             .Append(delimiterToken)
             .Append(StringLookup.GetString(1323635740))
-            .Append(emailOption3)
+            .Append(sendToAll)
             .Append(delimiterToken)
             .Append(StringLookup.GetString(1323635769))
-            .Append(emailOption4)
+            .Append(sendToSelected)
             .Append(delimiterToken)
             .Append(StringLookup.GetString(1323635794))
-            .Append(messageFieldText)
+            .Append(senderSearch)
             .Append(delimiterToken)
             .Append(StringLookup.GetString(1323635834))
-            .Append(messageFields)
+            .Append(senders)
             .Append(delimiterToken)
             .Append(StringLookup.GetString(1323635842))
-            .Append(messageOption1)
+            .Append(useSelectedSenders)
             .Append(delimiterToken)
             .Append(StringLookup.GetString(1323635881))
-            .Append(messageOption2)
+            .Append(useAllSenders)
             .Append(delimiterToken)
             .Append(StringLookup.GetString(1323635892))
-            .Append(messageSortIndex)
+            .Append(randomSenderUseIndex)
             .Append(delimiterToken)
             .Append(StringLookup.GetString(1323635926))
-            .Append(messageOption3)
+            .Append(sendCc)
             .Append(delimiterToken)
             .Append(StringLookup.GetString(1323635954))
-            .Append(logText1)
+            .Append(bccCountFrom)
             .Append(delimiterToken)
-            ' Written order does not follow capture order: logOption5 and logOption6 come right
-            ' after logText1, and logOption1 to logOption3 come after logText3. Adding a field
-            ' means adding its label, value and delimiter here as well as in both capture
-            ' procedures.
+            ' Written order does not follow capture order: previewBoldVariables and
+            ' previewShowOptions come right after bccCountFrom, and bccBulking to joinSameServer come
+            ' after bccCommonTo. Adding a field means adding its label, value and delimiter here as
+            ' well as in both capture procedures.
             .Append(StringLookup.GetString(1323635993))
-            .Append(logOption5)
+            .Append(previewBoldVariables)
             .Append(delimiterToken)
             .Append(StringLookup.GetString(1323636028))
-            .Append(logOption6)
+            .Append(previewShowOptions)
             .Append(delimiterToken)
             .Append(StringLookup.GetString(1323636061))
-            .Append(logText2)
+            .Append(bccCountTo)
             .Append(delimiterToken)
             .Append(StringLookup.GetString(1323636092))
-            .Append(logText3)
+            .Append(bccCommonTo)
             .Append(delimiterToken)
             .Append(StringLookup.GetString(1323636124))
-            .Append(logOption1)
+            .Append(bccBulking)
             .Append(delimiterToken)
             .Append(StringLookup.GetString(1323636145))
-            .Append(logOption2)
+            .Append(showBccHeaders)
             .Append(delimiterToken)
             .Append(StringLookup.GetString(1323636180))
-            .Append(logOption3)
+            .Append(joinSameServer)
             .Append(delimiterToken)
             .Append(StringLookup.GetString(1323636210))
-            .Append(logText4)
+            .Append(ccAddresses)
             .Append(delimiterToken)
             .Append(StringLookup.GetString(1323636251))
-            .Append(logOption4)
+            .Append(ccAsBcc)
             .Append(delimiterToken)
             .Append(StringLookup.GetString(1323636261))
-            .Append(logText5)
+            .Append(intervalFrom)
             .Append(delimiterToken)
             .Append(StringLookup.GetString(1323636291))
-            .Append(logText6)
+            .Append(intervalTo)
             .Append(delimiterToken)
             .Append(StringLookup.GetString(1323636334))
-            .Append(logOption7)
+            .Append(saveReports)
             .Append(delimiterToken)
             .Append(StringLookup.GetString(1323636350))
-            .Append(logOption8)
+            .Append(soundAtEnd)
             .Append(delimiterToken)
             .Append(StringLookup.GetString(1323636379))
-            .Append(logText7)
+            .Append(reportsFolder)
             .Append(delimiterToken)
             .Append(StringLookup.GetString(1323636391))
-            .Append(logText8)
+            .Append(reportText)
             .Append(delimiterToken)
             .Append(StringLookup.GetString(1323636420))
-            .Append(scheduleText1)
+            .Append(addressesProcessed)
             .Append(delimiterToken)
             .Append(StringLookup.GetString(1323636453))
-            .Append(scheduleText2)
+            .Append(addressesToProcess)
             .Append(delimiterToken)
             .Append(StringLookup.GetString(1323636485))
-            .Append(scheduleText3)
+            .Append(emailsSent)
             .Append(delimiterToken)
             .Append(StringLookup.GetString(1323636518))
-            .Append(scheduleText4)
+            .Append(failedSends)
             .Append(delimiterToken)
             .Append(StringLookup.GetString(1323636546))
-            .Append(scheduleText5)
+            .Append(timeElapsed)
             .Append(delimiterToken)
             .Append(StringLookup.GetString(1323636585))
-            .Append(scheduleText6)
+            .Append(timeRemaining)
             .Append(delimiterToken)
             .Append(StringLookup.GetString(1323636605))
-            .Append(scheduleOption1)
+            .Append(showMaximum)
             .Append(delimiterToken)
             .Append(StringLookup.GetString(1323636612))
-            .Append(scheduleOption2)
+            .Append(showMinimum)
             .Append(delimiterToken)
             .Append(StringLookup.GetString(1323636655))
-            .Append(scheduleOption3)
+            .Append(showMean)
             .Append(delimiterToken)
             .Append(StringLookup.GetString(1323636662))
-            .Append(scheduleOption4)
+            .Append(showLast)
             .Append(delimiterToken)
             .Append(StringLookup.GetString(1323636697))
-            .Append(scheduleOption5)
+            .Append(showLinePoints)
             .Append(delimiterToken)
             .Append(StringLookup.GetString(1323636734))
-            .Append(scheduleOption6)
+            .Append(autoUpdateLineChart)
             .Append(delimiterToken)
             .Append(StringLookup.GetString(1323634718))
-            .Append(scheduleOption7)
+            .Append(autoUpdatePieChart)
             .Append(delimiterToken)
             .Append(StringLookup.GetString(1323634751))
-            .Append(scheduleNumbers)
+            .Append(lineChartValues)
             .Append(delimiterToken)
             .Append(StringLookup.GetString(1323634755))
-            .Append(scheduleNames)
+            .Append(lineChartLabels)
             .Append(delimiterToken)
             .Append(StringLookup.GetString(1323634774))
-            ' No delimiter follows the last value, so the text ends with the schedule values
+            ' No delimiter follows the last value, so the text ends with the pie chart values
             ' themselves.
-            .Append(scheduleValues)
+            .Append(pieChartValues)
 
         End With
 
@@ -704,7 +704,7 @@ Module SettingsSerializer
 
         '=============================================
         '
-        '   GET SEND TO CONTACTS
+        '   GET SUBJECTS
         '
         '=============================================
         Dim keyParts As List(Of String)
@@ -712,8 +712,8 @@ Module SettingsSerializer
         keyParts = New List(Of String)
         Dim builder As Text.StringBuilder
         builder = New Text.StringBuilder
-        Dim contactItem As ListViewItem
-        For Each contactItem In AppHost.Forms.MainForm.TabelaAssuntosEmail().Items
+        Dim subjectItem As ListViewItem
+        For Each subjectItem In AppHost.Forms.MainForm.TabelaAssuntosEmail().Items
 
             If builder.Length > 0 Then
                 builder.Append(",")
@@ -721,92 +721,92 @@ Module SettingsSerializer
 
             ' Replacement is done per value before the joining commas are added, so those commas
             ' are never replaced.
-            builder.Append(contactItem.SubItems(0).Text.Replace(StringLookup.GetString(1323643028), escapeToken))
+            builder.Append(subjectItem.SubItems(0).Text.Replace(StringLookup.GetString(1323643028), escapeToken))
 
         Next
-        sendToContacts = builder.ToString
+        subjects = builder.ToString
 
-        contactText = AppHost.Forms.MainForm.BoxCorpoEmail.Text.Replace(StringLookup.GetString(1323643028), escapeToken)
-        contactIndex1 = AppHost.Forms.MainForm.ComboPrioridade.SelectedIndex.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
-        contactIndex2 = AppHost.Forms.MainForm.ComboPrivacidade.SelectedIndex.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
+        bodyText = AppHost.Forms.MainForm.BoxCorpoEmail.Text.Replace(StringLookup.GetString(1323643028), escapeToken)
+        priorityIndex = AppHost.Forms.MainForm.ComboPrioridade.SelectedIndex.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
+        privacyIndex = AppHost.Forms.MainForm.ComboPrivacidade.SelectedIndex.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
 
-        contactOption1 = AppHost.Forms.MainForm.CheckPedirReciboLeitura.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
-        contactOption2 = AppHost.Forms.MainForm.CheckPedirReciboEntrega.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
-        contactOption3 = AppHost.Forms.MainForm.CheckHTMLEmail.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
-        contactOption4 = AppHost.Forms.MainForm.CheckPlainTextVersion.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
+        readReceipt = AppHost.Forms.MainForm.CheckPedirReciboLeitura.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
+        deliveryReceipt = AppHost.Forms.MainForm.CheckPedirReciboEntrega.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
+        htmlEmail = AppHost.Forms.MainForm.CheckHTMLEmail.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
+        plainTextVersion = AppHost.Forms.MainForm.CheckPlainTextVersion.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
 
 
-        contactNote = AppHost.Forms.MainForm.BoxCamposExtraHeader.Text.Replace(StringLookup.GetString(1323643028), escapeToken)
+        extraHeaders = AppHost.Forms.MainForm.BoxCamposExtraHeader.Text.Replace(StringLookup.GetString(1323643028), escapeToken)
 
         '=============================================
         '
-        '   GET CONTACT FIELDS
+        '   GET ATTACHMENTS
         '
         '=============================================
-        Dim fieldItem As ListViewItem
-        Dim contactField As KeyValueItem
-        Dim fieldKey As String
+        Dim attachmentItem As ListViewItem
+        Dim attachment As KeyValueItem
+        Dim attachmentKey As String
 
         builder = New Text.StringBuilder
 
-        For Each fieldItem In AppHost.Forms.MainForm.TabelaAnexos().Items
+        For Each attachmentItem In AppHost.Forms.MainForm.TabelaAnexos().Items
 
             keyParts = New List(Of String)
 
-            keyParts.Add(fieldItem.SubItems(0).Text)
-            keyParts.Add(fieldItem.SubItems(1).Text)
+            keyParts.Add(attachmentItem.SubItems(0).Text)
+            keyParts.Add(attachmentItem.SubItems(1).Text)
 
-            fieldKey = ListHelpers.JoinAndHash(keyParts)
+            attachmentKey = ListHelpers.JoinAndHash(keyParts)
 
-            If SharedState.Attachments.ContainsKey(fieldKey) = True Then
+            If SharedState.Attachments.ContainsKey(attachmentKey) = True Then
 
-                contactField = SharedState.Attachments.Item(fieldKey)
+                attachment = SharedState.Attachments.Item(attachmentKey)
 
                 If builder.Length > 0 Then
                     builder.Append(",")
                 End If
 
-                builder.Append(contactField.Key().Replace(StringLookup.GetString(1323643028), escapeToken))
+                builder.Append(attachment.Key().Replace(StringLookup.GetString(1323643028), escapeToken))
 
                 builder.Append(",")
 
-                builder.Append(contactField.Value().Replace(StringLookup.GetString(1323643028), escapeToken))
+                builder.Append(attachment.Value().Replace(StringLookup.GetString(1323643028), escapeToken))
 
-                contactField = Nothing
+                attachment = Nothing
 
             End If
 
         Next
 
-        contactFields = builder.ToString
+        attachments = builder.ToString
 
         '=============================================
         '
-        '   GET CONTACT COLUMNS
+        '   GET SUBSTITUTION VARIABLES
         '
         '=============================================
-        Dim columnItem As ListViewItem
-        Dim column As NameRecord
+        Dim variableItem As ListViewItem
+        Dim variable As NameRecord
 
         builder = New Text.StringBuilder
 
-        For Each columnItem In AppHost.Forms.MainForm.TabelaVarSubst().Items
+        For Each variableItem In AppHost.Forms.MainForm.TabelaVarSubst().Items
 
-            key = ListHelpers.EnsureDelimiters(columnItem.SubItems(0).Text)
+            key = ListHelpers.EnsureDelimiters(variableItem.SubItems(0).Text)
 
             If SharedState.NameRecords.ContainsKey(ListHelpers.EnsureDelimiters(key)) = True Then
 
-                column = SharedState.NameRecords.Item(key)
+                variable = SharedState.NameRecords.Item(key)
 
                 If builder.Length > 0 Then
                     builder.Append(",")
                 End If
 
-                builder.Append(column.Name().Replace(StringLookup.GetString(1323643028), escapeToken))
+                builder.Append(variable.Name().Replace(StringLookup.GetString(1323643028), escapeToken))
 
                 builder.Append(",")
 
-                If column.Repetition = NameRecord.Account.comRepeticoes Then
+                If variable.Repetition = NameRecord.Account.comRepeticoes Then
                     builder.Append(StringLookup.GetString(1323641374))
                 Else
                     builder.Append(StringLookup.GetString(1323641365))
@@ -814,132 +814,132 @@ Module SettingsSerializer
 
                 builder.Append(",")
 
-                builder.Append(column.Values().Replace(StringLookup.GetString(1323643028), escapeToken))
+                builder.Append(variable.Values().Replace(StringLookup.GetString(1323643028), escapeToken))
 
-                column = Nothing
+                variable = Nothing
 
             End If
 
         Next
 
-        contactColumns = builder.ToString
+        substitutionVariables = builder.ToString
 
-        conditionText = AppHost.Forms.MainForm.BoxDestinProcurar.Text.Replace(StringLookup.GetString(1323643028), escapeToken)
+        recipientSearch = AppHost.Forms.MainForm.BoxDestinProcurar.Text.Replace(StringLookup.GetString(1323643028), escapeToken)
 
         '=============================================
         '
-        '   GET CONDITIONS
+        '   GET RECIPIENTS
         '
         '=============================================
         If AppHost.Forms.MainForm.BoxDestinProcurar.Text <> String.Empty Then
 
             builder = New Text.StringBuilder
 
-            '   Running from Condition-->Condition string
-            Dim condition As NamePair
+            '   Running over all saved recipients
+            Dim recipient As NamePair
             For Each key In SharedState.EmailsSalvos.Keys
-                condition = SharedState.EmailsSalvos.Item(key)
+                recipient = SharedState.EmailsSalvos.Item(key)
 
                 If builder.Length > 0 Then
                     builder.Append(",")
                 End If
 
-                builder.Append(condition.Key.Replace(StringLookup.GetString(1323643028), escapeToken))
+                builder.Append(recipient.Key.Replace(StringLookup.GetString(1323643028), escapeToken))
 
                 builder.Append(",")
 
-                builder.Append(condition.Value.Replace(StringLookup.GetString(1323643028), escapeToken))
+                builder.Append(recipient.Value.Replace(StringLookup.GetString(1323643028), escapeToken))
 
-                condition = Nothing
+                recipient = Nothing
             Next
 
         Else
 
             builder = New Text.StringBuilder
 
-            '   Running from Condition string-->Variable string
-            Dim listedCondition As NamePair
-            Dim conditionItem As ListViewItem
-            For Each conditionItem In AppHost.Forms.MainForm.TabelaEmailsPara.Items
-                If SharedState.EmailsSalvos.ContainsKey(conditionItem.SubItems(0).Text) = True Then
-                    listedCondition = SharedState.EmailsSalvos.Item(conditionItem.SubItems(0).Text)
+            '   Running over the listed recipients
+            Dim listedRecipient As NamePair
+            Dim recipientItem As ListViewItem
+            For Each recipientItem In AppHost.Forms.MainForm.TabelaEmailsPara.Items
+                If SharedState.EmailsSalvos.ContainsKey(recipientItem.SubItems(0).Text) = True Then
+                    listedRecipient = SharedState.EmailsSalvos.Item(recipientItem.SubItems(0).Text)
 
                     If builder.Length > 0 Then
                         builder.Append(",")
                     End If
 
-                    builder.Append(listedCondition.Key.Replace(StringLookup.GetString(1323643028), escapeToken))
+                    builder.Append(listedRecipient.Key.Replace(StringLookup.GetString(1323643028), escapeToken))
 
                     builder.Append(",")
 
-                    builder.Append(listedCondition.Value.Replace(StringLookup.GetString(1323643028), escapeToken))
+                    builder.Append(listedRecipient.Value.Replace(StringLookup.GetString(1323643028), escapeToken))
 
-                    listedCondition = Nothing
+                    listedRecipient = Nothing
 
                 End If
             Next
 
         End If
 
-        conditions = builder.ToString
+        recipients = builder.ToString
 
         '=============================================
         '
-        '   GET EMAIL TAB
+        '   GET RECIPIENT OPTIONS
         '
         '=============================================
-        emailOption1 = AppHost.Forms.MainForm.CheckParaCriarNomesSemNumeros.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
-        emailOption2 = AppHost.Forms.MainForm.CheckParaPorUserQdSemNome.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
-        emailOption3 = AppHost.Forms.MainForm.RadioParaEnviarATodos.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
-        emailOption4 = AppHost.Forms.MainForm.RadioParaEnviarASeleccionados.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
+        namesWithoutDigits = AppHost.Forms.MainForm.CheckParaCriarNomesSemNumeros.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
+        userNameIfNoName = AppHost.Forms.MainForm.CheckParaPorUserQdSemNome.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
+        sendToAll = AppHost.Forms.MainForm.RadioParaEnviarATodos.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
+        sendToSelected = AppHost.Forms.MainForm.RadioParaEnviarASeleccionados.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
 
-        messageFieldText = AppHost.Forms.MainForm.BoxRemetProcurar.Text.Replace(StringLookup.GetString(1323643028), escapeToken)
+        senderSearch = AppHost.Forms.MainForm.BoxRemetProcurar.Text.Replace(StringLookup.GetString(1323643028), escapeToken)
 
         '=============================================
         '
-        '   GET MESSAGE FIELDS
+        '   GET SENDERS
         '
         '=============================================
         If AppHost.Forms.MainForm.BoxRemetProcurar.Text <> String.Empty Then
 
             builder = New Text.StringBuilder
 
-            '   Running from Message Field-->Message Field string
-            Dim messageField As ProfileData
+            '   Running over all senders
+            Dim sender As ProfileData
             For Each key In SharedState.Profiles.Keys
-                messageField = SharedState.Profiles.Item(key)
+                sender = SharedState.Profiles.Item(key)
 
                 If builder.Length > 0 Then
                     builder.Append(",")
                 End If
 
-                builder.Append(messageField.FromAddress().Replace(StringLookup.GetString(1323643028), escapeToken))
+                builder.Append(sender.FromAddress().Replace(StringLookup.GetString(1323643028), escapeToken))
 
                 builder.Append(",")
 
-                builder.Append(messageField.FromName().Replace(StringLookup.GetString(1323643028), escapeToken))
+                builder.Append(sender.FromName().Replace(StringLookup.GetString(1323643028), escapeToken))
 
                 builder.Append(",")
 
-                builder.Append(messageField.SmtpServer().Replace(StringLookup.GetString(1323643028), escapeToken))
+                builder.Append(sender.SmtpServer().Replace(StringLookup.GetString(1323643028), escapeToken))
 
                 builder.Append(",")
 
-                builder.Append(messageField.ReplyAddress().Replace(StringLookup.GetString(1323643028), escapeToken))
+                builder.Append(sender.ReplyAddress().Replace(StringLookup.GetString(1323643028), escapeToken))
 
                 builder.Append(",")
 
-                builder.Append(messageField.Password().Replace(StringLookup.GetString(1323643028), escapeToken))
+                builder.Append(sender.Password().Replace(StringLookup.GetString(1323643028), escapeToken))
 
                 builder.Append(",")
 
-                builder.Append(messageField.UseSsl.ToString.Replace(StringLookup.GetString(1323643028), escapeToken))
+                builder.Append(sender.UseSsl.ToString.Replace(StringLookup.GetString(1323643028), escapeToken))
 
                 builder.Append(",")
 
-                builder.Append(messageField.SmtpUser().Replace(StringLookup.GetString(1323643028), escapeToken))
+                builder.Append(sender.SmtpUser().Replace(StringLookup.GetString(1323643028), escapeToken))
 
-                messageField = Nothing
+                sender = Nothing
 
             Next
 
@@ -947,105 +947,105 @@ Module SettingsSerializer
 
             builder = New Text.StringBuilder
 
-            '   Running from Message Field string-->Message Field string
-            Dim listedMessageField As ProfileData
-            Dim messageFieldItem As ListViewItem
-            For Each messageFieldItem In AppHost.Forms.MainForm.TabelaRemetentes.Items
-                key = ListHelpers.BuildDelimitedList(messageFieldItem.SubItems(0).Text, messageFieldItem.SubItems(1).Text, messageFieldItem.SubItems(2).Text, messageFieldItem.SubItems(3).Text)
+            '   Running over the listed senders
+            Dim listedSender As ProfileData
+            Dim senderItem As ListViewItem
+            For Each senderItem In AppHost.Forms.MainForm.TabelaRemetentes.Items
+                key = ListHelpers.BuildDelimitedList(senderItem.SubItems(0).Text, senderItem.SubItems(1).Text, senderItem.SubItems(2).Text, senderItem.SubItems(3).Text)
                 If SharedState.Profiles.ContainsKey(key) = True Then
-                    listedMessageField = SharedState.Profiles.Item(key)
+                    listedSender = SharedState.Profiles.Item(key)
 
                     If builder.Length > 0 Then
                         builder.Append(",")
                     End If
 
-                    builder.Append(listedMessageField.FromAddress().Replace(StringLookup.GetString(1323643028), escapeToken))
+                    builder.Append(listedSender.FromAddress().Replace(StringLookup.GetString(1323643028), escapeToken))
 
                     builder.Append(",")
 
-                    builder.Append(listedMessageField.FromName().Replace(StringLookup.GetString(1323643028), escapeToken))
+                    builder.Append(listedSender.FromName().Replace(StringLookup.GetString(1323643028), escapeToken))
 
                     builder.Append(",")
 
-                    builder.Append(listedMessageField.SmtpServer().Replace(StringLookup.GetString(1323643028), escapeToken))
+                    builder.Append(listedSender.SmtpServer().Replace(StringLookup.GetString(1323643028), escapeToken))
 
                     builder.Append(",")
 
-                    builder.Append(listedMessageField.ReplyAddress().Replace(StringLookup.GetString(1323643028), escapeToken))
+                    builder.Append(listedSender.ReplyAddress().Replace(StringLookup.GetString(1323643028), escapeToken))
 
                     builder.Append(",")
 
-                    builder.Append(listedMessageField.Password().Replace(StringLookup.GetString(1323643028), escapeToken))
+                    builder.Append(listedSender.Password().Replace(StringLookup.GetString(1323643028), escapeToken))
 
                     builder.Append(",")
 
-                    builder.Append(listedMessageField.UseSsl.ToString.Replace(StringLookup.GetString(1323643028), escapeToken))
+                    builder.Append(listedSender.UseSsl.ToString.Replace(StringLookup.GetString(1323643028), escapeToken))
 
                     builder.Append(",")
 
-                    builder.Append(listedMessageField.SmtpUser().Replace(StringLookup.GetString(1323643028), escapeToken))
+                    builder.Append(listedSender.SmtpUser().Replace(StringLookup.GetString(1323643028), escapeToken))
 
-                    listedMessageField = Nothing
+                    listedSender = Nothing
 
                 End If
             Next
 
         End If
 
-        messageFields = builder.ToString
+        senders = builder.ToString
 
-        messageOption1 = AppHost.Forms.MainForm.RadioRemetUsarSelec.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
-        messageOption2 = AppHost.Forms.MainForm.RadioRemetUsarTodos.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
+        useSelectedSenders = AppHost.Forms.MainForm.RadioRemetUsarSelec.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
+        useAllSenders = AppHost.Forms.MainForm.RadioRemetUsarTodos.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
 
-        messageSortIndex = AppHost.Forms.MainForm.ComboRemetUsoAleatorio.SelectedIndex.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
+        randomSenderUseIndex = AppHost.Forms.MainForm.ComboRemetUsoAleatorio.SelectedIndex.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
 
-        messageOption3 = AppHost.Forms.MainForm.CheckPanelEnviarCC.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
+        sendCc = AppHost.Forms.MainForm.CheckPanelEnviarCC.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
 
         '=============================================
         '
-        '   GET LOG TAB
+        '   GET SENDING OPTIONS, STATISTICS AND CHARTS
         '
         '=============================================
 
-        logText1 = AppHost.Forms.MainForm.BoxBCCBulkNumEndEmailDe.Text.Replace(StringLookup.GetString(1323643028), escapeToken)
-        logText2 = AppHost.Forms.MainForm.BoxBCCBulkNumEndEmailAte.Text.Replace(StringLookup.GetString(1323643028), escapeToken)
-        logText3 = AppHost.Forms.MainForm.BoxBCCBulkParaComum.Text.Replace(StringLookup.GetString(1323643028), escapeToken)
+        bccCountFrom = AppHost.Forms.MainForm.BoxBCCBulkNumEndEmailDe.Text.Replace(StringLookup.GetString(1323643028), escapeToken)
+        bccCountTo = AppHost.Forms.MainForm.BoxBCCBulkNumEndEmailAte.Text.Replace(StringLookup.GetString(1323643028), escapeToken)
+        bccCommonTo = AppHost.Forms.MainForm.BoxBCCBulkParaComum.Text.Replace(StringLookup.GetString(1323643028), escapeToken)
 
-        logOption1 = AppHost.Forms.MainForm.CheckPanelBccBulking.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
-        logOption2 = AppHost.Forms.MainForm.CheckBCCBulkMostrarBCCHeaders.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
-        logOption3 = AppHost.Forms.MainForm.CheckBCCBulkJuntarMesmoServ.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
+        bccBulking = AppHost.Forms.MainForm.CheckPanelBccBulking.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
+        showBccHeaders = AppHost.Forms.MainForm.CheckBCCBulkMostrarBCCHeaders.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
+        joinSameServer = AppHost.Forms.MainForm.CheckBCCBulkJuntarMesmoServ.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
 
-        logText4 = AppHost.Forms.MainForm.BoxEnviarCCEmails.Text.Replace(StringLookup.GetString(1323643028), escapeToken)
+        ccAddresses = AppHost.Forms.MainForm.BoxEnviarCCEmails.Text.Replace(StringLookup.GetString(1323643028), escapeToken)
 
-        logOption4 = AppHost.Forms.MainForm.CheckEnviarCCEmailsBCC.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
-        logOption5 = AppHost.Forms.MainForm.CheckPreverEnvioComBoldVars.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
-        logOption6 = AppHost.Forms.MainForm.CheckPreverEnvioVerOpcoes.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
+        ccAsBcc = AppHost.Forms.MainForm.CheckEnviarCCEmailsBCC.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
+        previewBoldVariables = AppHost.Forms.MainForm.CheckPreverEnvioComBoldVars.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
+        previewShowOptions = AppHost.Forms.MainForm.CheckPreverEnvioVerOpcoes.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
 
-        logText5 = AppHost.Forms.MainForm.BoxOpEnvIntTempoDe.Text.Replace(StringLookup.GetString(1323643028), escapeToken)
-        logText6 = AppHost.Forms.MainForm.BoxOpEnvIntTempoAte.Text.Replace(StringLookup.GetString(1323643028), escapeToken)
+        intervalFrom = AppHost.Forms.MainForm.BoxOpEnvIntTempoDe.Text.Replace(StringLookup.GetString(1323643028), escapeToken)
+        intervalTo = AppHost.Forms.MainForm.BoxOpEnvIntTempoAte.Text.Replace(StringLookup.GetString(1323643028), escapeToken)
 
-        logOption7 = AppHost.Forms.MainForm.CheckGravarRelatorios.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
-        logOption8 = AppHost.Forms.MainForm.CheckSom.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
+        saveReports = AppHost.Forms.MainForm.CheckGravarRelatorios.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
+        soundAtEnd = AppHost.Forms.MainForm.CheckSom.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
 
-        logText7 = AppHost.Forms.MainForm.BoxGuardarRelatorios.Text.Replace(StringLookup.GetString(1323643028), escapeToken)
-        logText8 = AppHost.Forms.MainForm.BoxRelatorio.Text.Replace(StringLookup.GetString(1323643028), escapeToken)
+        reportsFolder = AppHost.Forms.MainForm.BoxGuardarRelatorios.Text.Replace(StringLookup.GetString(1323643028), escapeToken)
+        reportText = AppHost.Forms.MainForm.BoxRelatorio.Text.Replace(StringLookup.GetString(1323643028), escapeToken)
 
-        scheduleText1 = AppHost.Forms.MainForm.LabEstatEndProcessadosVal.Text.Replace(StringLookup.GetString(1323643028), escapeToken)
-        scheduleText2 = AppHost.Forms.MainForm.LabEstatEndAProcessarVal.Text.Replace(StringLookup.GetString(1323643028), escapeToken)
+        addressesProcessed = AppHost.Forms.MainForm.LabEstatEndProcessadosVal.Text.Replace(StringLookup.GetString(1323643028), escapeToken)
+        addressesToProcess = AppHost.Forms.MainForm.LabEstatEndAProcessarVal.Text.Replace(StringLookup.GetString(1323643028), escapeToken)
 
-        scheduleText3 = AppHost.Forms.MainForm.LabEstatEmailsEnviadosVal.Text.Replace(StringLookup.GetString(1323643028), escapeToken)
-        scheduleText4 = AppHost.Forms.MainForm.LabEstatEnvFalhaVal.Text.Replace(StringLookup.GetString(1323643028), escapeToken)
-        scheduleText5 = AppHost.Forms.MainForm.LabEstatTempoDecorVal.Text.Replace(StringLookup.GetString(1323643028), escapeToken)
+        emailsSent = AppHost.Forms.MainForm.LabEstatEmailsEnviadosVal.Text.Replace(StringLookup.GetString(1323643028), escapeToken)
+        failedSends = AppHost.Forms.MainForm.LabEstatEnvFalhaVal.Text.Replace(StringLookup.GetString(1323643028), escapeToken)
+        timeElapsed = AppHost.Forms.MainForm.LabEstatTempoDecorVal.Text.Replace(StringLookup.GetString(1323643028), escapeToken)
 
-        scheduleText6 = AppHost.Forms.MainForm.LabEstatTempoRestVal.Text.Replace(StringLookup.GetString(1323643028), escapeToken)
+        timeRemaining = AppHost.Forms.MainForm.LabEstatTempoRestVal.Text.Replace(StringLookup.GetString(1323643028), escapeToken)
 
-        scheduleOption1 = AppHost.Forms.MainForm.CheckTipoValMax.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
-        scheduleOption2 = AppHost.Forms.MainForm.CheckTipoValMin.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
-        scheduleOption3 = AppHost.Forms.MainForm.CheckTipoValMed.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
-        scheduleOption4 = AppHost.Forms.MainForm.CheckTipoValUlt.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
-        scheduleOption5 = AppHost.Forms.MainForm.CheckPontosGraficoLinhas.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
-        scheduleOption6 = AppHost.Forms.MainForm.CheckAutoActGraficoLinhas.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
-        scheduleOption7 = AppHost.Forms.MainForm.CheckAutoActGraficoQueijo.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
+        showMaximum = AppHost.Forms.MainForm.CheckTipoValMax.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
+        showMinimum = AppHost.Forms.MainForm.CheckTipoValMin.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
+        showMean = AppHost.Forms.MainForm.CheckTipoValMed.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
+        showLast = AppHost.Forms.MainForm.CheckTipoValUlt.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
+        showLinePoints = AppHost.Forms.MainForm.CheckPontosGraficoLinhas.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
+        autoUpdateLineChart = AppHost.Forms.MainForm.CheckAutoActGraficoLinhas.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
+        autoUpdatePieChart = AppHost.Forms.MainForm.CheckAutoActGraficoQueijo.Checked.ToString.Replace(StringLookup.GetString(1323643028), escapeToken)
 
         builder = New Text.StringBuilder
 
@@ -1062,7 +1062,7 @@ Module SettingsSerializer
 
         Next
 
-        scheduleNumbers = builder.ToString
+        lineChartValues = builder.ToString
 
         builder = New Text.StringBuilder
 
@@ -1075,11 +1075,11 @@ Module SettingsSerializer
                 builder.Append(",")
             End If
 
-            builder.Append(nameItem.ToString.Replace(StringLookup.GetString(1323643028), escapeToken))
+            builder.Append(nameItem.Replace(StringLookup.GetString(1323643028), escapeToken))
 
         Next
 
-        scheduleNames = builder.ToString
+        lineChartLabels = builder.ToString
 
         builder = New Text.StringBuilder
 
@@ -1095,7 +1095,7 @@ Module SettingsSerializer
 
         Next
 
-        scheduleValues = builder.ToString
+        pieChartValues = builder.ToString
 
     End Sub
 
