@@ -18,12 +18,12 @@ Partial Friend NotInheritable Class MainForm
     End Function
 
     ''' <summary>
-    ''' The check-for-updates menu item and tool bar button run the check. Quiet mode is the one in
-    ''' which UpdateCheckForm tells the user every result, as a check the user asked for must.
+    ''' The check-for-updates menu item and tool bar button run the check, reporting every result,
+    ''' as a check the user asked for must.
     ''' </summary>
     Private Sub CheckForUpdates_Click(ByVal sender As Object, ByVal e As EventArgs) Handles CheckForUpdatesToolStripMenuItem.Click, BFBotCheckUpdates.Click
         Using check As New UpdateCheckForm
-            check.SetQuietMode(True)
+            check.SetReportEveryResult(True)
             check.ShowDialog(Me)
         End Using
     End Sub

@@ -14,13 +14,13 @@ Friend NotInheritable Class UpdateCheckForm
 
 #End Region
 
-  Private _silent As Boolean
+  Private _reportEveryResult As Boolean
   ''' <summary>
   ''' Holds the date stamp written to the info file; a parsed response replaces it with today's
   ''' date.
   ''' </summary>
-  Private _email As String
-  Private _email_serial As Integer
+  Private _dateStamp As String
+  Private _reportCode As Integer
   Private VersionDownloadLocation As String = StringLookup.GetString(1323644828) & ResourceStrings.Strings(255) & StringLookup.GetString(1323644890)
   Private infoLocation As String = StringLookup.GetString(1323644882)
   ''' <summary>
@@ -30,25 +30,25 @@ Friend NotInheritable Class UpdateCheckForm
 
 #Region "Vars"
 
-  Private th As Threading.Thread
+  Private _worker As Threading.Thread
   Private _working As Boolean
   Private _canceled As Boolean
-  Private _latestVersionInstalled As Boolean
+  Private _messageShown As Boolean
 
 #End Region
 
 #Region "Custom Properties"
 
-  Friend Sub SetQuietMode(ByVal value As Boolean)
-    _silent = value
+  Friend Sub SetReportEveryResult(ByVal value As Boolean)
+    _reportEveryResult = value
   End Sub
 
   Friend Sub SetDateStamp(ByVal value As String)
-    _email = value
+    _dateStamp = value
   End Sub
 
   Friend Sub SetReportCode(ByVal value As Integer)
-    _email_serial = value
+    _reportCode = value
   End Sub
 #End Region
 
@@ -77,8 +77,8 @@ Friend NotInheritable Class UpdateCheckForm
       Threading.Thread.Sleep(20)
       Windows.Forms.Application.DoEvents()
     End While
-    ' If Load never started the worker, th is Nothing and the error is skipped.
-    Me.th.Abort()
+    ' If Load never started the worker, _worker is Nothing and the error is skipped.
+    Me._worker.Abort()
   End Sub
 
   Private Sub Form_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -100,13 +100,12 @@ Friend NotInheritable Class UpdateCheckForm
     ' Set before the worker starts, so the wait loop below cannot end early.
     Me._working = True
 
-    Dim th1 As New System.Threading.ThreadStart(AddressOf cerca_actualizacoes)
-    th = New System.Threading.Thread(th1)
-    th.Priority = Threading.ThreadPriority.Normal
-    th.IsBackground = True
+    _worker = New System.Threading.Thread(New System.Threading.ThreadStart(AddressOf cerca_actualizacoes))
+    _worker.Priority = Threading.ThreadPriority.Normal
+    _worker.IsBackground = True
     ' STA because the worker shows message boxes; background so it cannot keep the process alive.
-    th.SetApartmentState(Threading.ApartmentState.STA)
-    th.Start()
+    _worker.SetApartmentState(Threading.ApartmentState.STA)
+    _worker.Start()
     ' Load blocks here until the worker clears _working; DoEvents keeps the form painting and
     ' Cancel clickable.
     While Me._working
@@ -114,9 +113,9 @@ Friend NotInheritable Class UpdateCheckForm
       Windows.Forms.Application.DoEvents()
     End While
 
-    ' _latestVersionInstalled is set only right after a message box, so the pause happens only
+    ' _messageShown is set only right after a message box, so the pause happens only
     ' when no message appeared.
-    If Not Me._canceled And Not Me._latestVersionInstalled Then
+    If Not Me._canceled And Not Me._messageShown Then
       Me.TopLevel = True
       Me.TopMost = True
       Windows.Forms.Application.DoEvents()
@@ -146,16 +145,13 @@ Friend NotInheritable Class UpdateCheckForm
     'define a string that will contain the version information
     Dim version_info As String
     'definr a set of variables that will be loaded with version numbers
-    Dim each_version_number As String
+    Dim installed_version_number As String
     'definr a set of variables that will be loaded with version numbers
     Dim last_version_number As String
 
-    Dim RspLock As New Object()
-    Dim e As New EventArgs
-
     'create the web request object
     version_request = System.Net.WebRequest.Create(Me.VersionDownloadLocation)
-    Dim reader As New TripleDesCipher
+    Dim cipher As New TripleDesCipher
 
     Try
       'get the web response from the server
@@ -171,9 +167,9 @@ Friend NotInheritable Class UpdateCheckForm
       If Not Me._canceled Then
         'if the file contents has length at least of 18 characters
         If filecontents.Length >= 18 And filecontents.Contains(StringLookup.GetString(1323643028)) Then
-          ' A<sep>B<sep>C gives s = A (compared with the installed version), last_version_number =
-          ' B, version_info = C; the +1 skips a one-character separator.
-          Dim s As String = filecontents.Substring(0, filecontents.IndexOf(StringLookup.GetString(1323643028)))
+          ' A<sep>B<sep>C gives hosted_version_number = A (compared with the installed version),
+          ' last_version_number = B, version_info = C; the +1 skips a one-character separator.
+          Dim hosted_version_number As String = filecontents.Substring(0, filecontents.IndexOf(StringLookup.GetString(1323643028)))
           version_info = filecontents.Substring(filecontents.IndexOf(StringLookup.GetString(1323643028)) + 1, filecontents.Length - filecontents.IndexOf(StringLookup.GetString(1323643028)) - 1)
 
           'define a variable that will be loaded with a string that describes the hosted version
@@ -189,46 +185,47 @@ Friend NotInheritable Class UpdateCheckForm
             version_info = String.Empty
           End If
 
-          'load the each_version_number with the current version number
-          each_version_number = My.Application.Info.Version.ToString
+          'load the installed_version_number with the current version number
+          installed_version_number = My.Application.Info.Version.ToString
           'call the class that will handle the version check
-          If VersionComparer(s, each_version_number) Then
+          If IsNewerVersion(hosted_version_number, installed_version_number) Then
             ' An empty info text falls back to a fixed lookup string.
             If version_info = String.Empty Then
               version_info = StringLookup.GetString(1323643052)
             End If
-            ' Template placeholders are filled with the installed version, s, the last version and
-            ' the info text.
-            System.Windows.Forms.MessageBox.Show(ResourceStrings.Strings(262).Replace(StringLookup.GetString(1323643066), StringLookup.GetString(1323643060)).Replace(StringLookup.GetString(1323643085), each_version_number).Replace(StringLookup.GetString(1323643092), s).Replace(StringLookup.GetString(1323643131), last_version_number).Replace(StringLookup.GetString(1323643144), version_info), ResourceStrings.Strings(263), MessageBoxButtons.OK, MessageBoxIcon.Information)
-            'set the variable indicating we won't do anything else on this thread
-            Me._latestVersionInstalled = True
+            ' Template placeholders are filled with the installed version, the hosted version, the last
+            ' version and the info text.
+            System.Windows.Forms.MessageBox.Show(ResourceStrings.Strings(262).Replace(StringLookup.GetString(1323643066), StringLookup.GetString(1323643060)).Replace(StringLookup.GetString(1323643085), installed_version_number).Replace(StringLookup.GetString(1323643092), hosted_version_number).Replace(StringLookup.GetString(1323643131), last_version_number).Replace(StringLookup.GetString(1323643144), version_info), ResourceStrings.Strings(263), MessageBoxButtons.OK, MessageBoxIcon.Information)
+            ' Marks that a message was shown, so Load skips its pause.
+            Me._messageShown = True
             sitio_web()
 
-            ' When not silent, the old stamp is stored before the date update below.
-            If Not Me._silent Then
-              reader = New TripleDesCipher
-              FileHelper.WriteBytes(Me.infoLocation, reader.EncryptString(SettingsSerializer.FormatLogEntry(Me._email_serial, Me._email, AppHost.Forms.MainForm.GetOptionsForm().GetUpdateCheckBox().Checked.ToString)))
+            ' When not reporting every result, the old stamp is stored before the date update
+            ' below.
+            If Not Me._reportEveryResult Then
+              cipher = New TripleDesCipher
+              FileHelper.WriteBytes(Me.infoLocation, cipher.EncryptString(SettingsSerializer.FormatLogEntry(Me._reportCode, Me._dateStamp, AppHost.Forms.MainForm.GetOptionsForm().GetUpdateCheckBox().Checked.ToString)))
             End If
-          ElseIf Me._silent Then
+          ElseIf Me._reportEveryResult Then
             'Alert only if there's no new update available
-            System.Windows.Forms.MessageBox.Show(ResourceStrings.Strings(260).Replace(StringLookup.GetString(1323643066), StringLookup.GetString(1323643060)).Replace(StringLookup.GetString(1323643085), each_version_number).Replace(StringLookup.GetString(1323643092), s).Replace(StringLookup.GetString(1323643131), last_version_number), ResourceStrings.Strings(261), MessageBoxButtons.OK, MessageBoxIcon.Information)
-            Me._latestVersionInstalled = True
+            System.Windows.Forms.MessageBox.Show(ResourceStrings.Strings(260).Replace(StringLookup.GetString(1323643066), StringLookup.GetString(1323643060)).Replace(StringLookup.GetString(1323643085), installed_version_number).Replace(StringLookup.GetString(1323643092), hosted_version_number).Replace(StringLookup.GetString(1323643131), last_version_number), ResourceStrings.Strings(261), MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Me._messageShown = True
           Else
-            reader = New TripleDesCipher
-            FileHelper.WriteBytes(Me.infoLocation, reader.EncryptString(SettingsSerializer.FormatLogEntry(Me._email_serial, Me._email, AppHost.Forms.MainForm.GetOptionsForm().GetUpdateCheckBox().Checked.ToString)))
+            cipher = New TripleDesCipher
+            FileHelper.WriteBytes(Me.infoLocation, cipher.EncryptString(SettingsSerializer.FormatLogEntry(Me._reportCode, Me._dateStamp, AppHost.Forms.MainForm.GetOptionsForm().GetUpdateCheckBox().Checked.ToString)))
           End If
           ' Year, then month and day padded to two digits (March gives 03), joined by a separator.
-          Me._email = (String.Concat(Date.Now.Year.ToString, StringLookup.GetString(1323643167), Date.Now.Month.ToString.PadLeft(2, "0"c), StringLookup.GetString(1323643167), Date.Now.Day.ToString.PadLeft(2, "0"c)))
-          'write the email status info to the file to avoid future warnings
-          reader = New TripleDesCipher
+          Me._dateStamp = (String.Concat(Date.Now.Year.ToString, StringLookup.GetString(1323643167), Date.Now.Month.ToString.PadLeft(2, "0"c), StringLookup.GetString(1323643167), Date.Now.Day.ToString.PadLeft(2, "0"c)))
+          'write the date stamp to the file to avoid future warnings
+          cipher = New TripleDesCipher
           ' Every parsed response ends with the file rewritten using today's stamp and the current
           ' checkbox state.
-          FileHelper.WriteBytes(Me.infoLocation, reader.EncryptString(SettingsSerializer.FormatLogEntry(Me._email_serial, Me._email, AppHost.Forms.MainForm.GetOptionsForm().GetUpdateCheckBox().Checked.ToString)))
+          FileHelper.WriteBytes(Me.infoLocation, cipher.EncryptString(SettingsSerializer.FormatLogEntry(Me._reportCode, Me._dateStamp, AppHost.Forms.MainForm.GetOptionsForm().GetUpdateCheckBox().Checked.ToString)))
         Else
-          ' A short or separator-free response is reported only in silent mode.
-          If Me._silent Then
+          ' A short or separator-free response is reported only when every result is.
+          If Me._reportEveryResult Then
             System.Windows.Forms.MessageBox.Show(ResourceStrings.Strings(258), ResourceStrings.Strings(259), MessageBoxButtons.OK, MessageBoxIcon.Warning)
-            Me._latestVersionInstalled = True
+            Me._messageShown = True
           End If
         End If
       End If
@@ -237,9 +234,9 @@ Friend NotInheritable Class UpdateCheckForm
       'this catch is to catch some kind of errors that might occur wile trying to read the remote version file.
     Catch
       ' Any exception from the request, parsing or file writes lands here.
-      If Me._silent Then
+      If Me._reportEveryResult Then
         System.Windows.Forms.MessageBox.Show(ResourceStrings.Strings(256), ResourceStrings.Strings(257), MessageBoxButtons.OK, MessageBoxIcon.Warning)
-        Me._latestVersionInstalled = True
+        Me._messageShown = True
       End If
       Me._working = False
     End Try

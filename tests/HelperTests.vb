@@ -1,9 +1,9 @@
 Public Class HelperTests
     <Fact>
-    Public Sub VersionComparerFindsOnlyANewerVersion()
-        Assert.True(VersionComparer("1.2.0.0", "1.1.9.9"))
-        Assert.False(VersionComparer("1.1.9.9", "1.1.9.9"))
-        Assert.False(VersionComparer("1.0", "1.1"))
+    Public Sub IsNewerVersionFindsOnlyANewerVersion()
+        Assert.True(IsNewerVersion("1.2.0.0", "1.1.9.9"))
+        Assert.False(IsNewerVersion("1.1.9.9", "1.1.9.9"))
+        Assert.False(IsNewerVersion("1.0", "1.1"))
     End Sub
 
     ' TextUtils with its e-mail matching (EmailValidator.GetMatches, TemplateEngine.ReplaceText).
