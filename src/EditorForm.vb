@@ -13,11 +13,11 @@ Friend NotInheritable Class EditorForm
     Private _inTray As Boolean
 
     ''' <summary>
-    ''' The editor's RTF is copied into a separate RichTextBox that EditorForm_Load reads and then disposes.
-    ''' Because EditorForm_Load sets Rtf after appending _initialText, this formatted copy replaces that text
-    ''' when both are given.
+    ''' The editor's RTF is copied into a separate RichTextBox that EditorForm_Load reads and then
+    ''' disposes. Because EditorForm_Load sets Rtf after appending _initialText, this formatted copy
+    ''' replaces that text when both are given.
     ''' </summary>
-    Friend Sub OnFormClosingHandler(editor As RichTextBox)
+    Friend Sub SetInitialRtf(editor As RichTextBox)
         _initialRtfBox = New RichTextBox With {.Rtf = editor.Rtf}
         _hasInitialRtf = True
     End Sub
@@ -212,7 +212,7 @@ Friend NotInheritable Class EditorForm
 
     Private Sub EditorForm_Resize(sender As Object, e As EventArgs) Handles Me.Resize
         On Error Resume Next
-        ' Suspending layout makes the four size changes apply in one layout pass.
+        ' Suspending layout makes the size changes apply in one layout pass.
         SuspendLayout()
         BarraDeFerramentas.Width = Width
         With BoxEditorDeTexto
@@ -1243,8 +1243,7 @@ Friend NotInheritable Class EditorForm
         On Error Resume Next
         ' This builds a left double-click with 2 clicks at 0,0 to reuse the double-click handler,
         ' which never reads its arguments.
-        Dim args As New MouseEventArgs(MouseButtons.Left, 2, 0, 0, 0)
-        NotifyIcon_MouseDoubleClick(sender, args)
+        NotifyIcon_MouseDoubleClick(sender, New MouseEventArgs(MouseButtons.Left, 2, 0, 0, 0))
     End Sub
 
     Private Sub NotifyExit_Click(sender As Object, e As EventArgs) Handles MenuNotifySair.Click

@@ -4,8 +4,8 @@ Friend NotInheritable Class HighlightedMenuItem
   Private Sub New()
   End Sub
 
-  Friend Sub New(ByVal e As String)
-    MyBase.New(e)
+  Friend Sub New(ByVal text As String)
+    MyBase.New(text)
     ' Styling errors are ignored, and the item still keeps its text.
     On Error Resume Next
     Me.BackColor = SystemColors.GradientInactiveCaption
@@ -14,11 +14,11 @@ Friend NotInheritable Class HighlightedMenuItem
   End Sub
 
   Protected Overrides Function CreateDefaultDropDown() As ToolStripDropDown
-    Dim _t As ToolStripDropDownMenu = New ToolStripDropDownMenu
+    Dim dropDown As ToolStripDropDownMenu = New ToolStripDropDownMenu
 
-    _t.OwnerItem = Me
+    dropDown.OwnerItem = Me
 
-    Return _t
+    Return dropDown
   End Function
 
   ''' <summary>

@@ -10,12 +10,12 @@ Friend NotInheritable Class SpanFinder
     Friend Shared Sub SelectBetween(ByRef input As RichTextBox, ByVal sStart As String, ByVal sEnd As String)
 
         ' The search starts at the caret. When nothing is found, the selection is left unchanged.
-        Dim tmp As New SpanFinder(input.Text, sStart, sEnd, input.SelectionStart)
+        Dim span As New SpanFinder(input.Text, sStart, sEnd, input.SelectionStart)
 
-        If tmp.Found Then
+        If span.Found Then
 
-            input.SelectionStart = tmp.Start
-            input.SelectionLength = tmp.[End]() - tmp.Start
+            input.SelectionStart = span.Start
+            input.SelectionLength = span.[End]() - span.Start
 
         End If
 
@@ -25,12 +25,12 @@ Friend NotInheritable Class SpanFinder
     Private _End As Int32
     Private _Success As Boolean
 
-    Friend Sub New(ByRef input As String, ByVal textoAprocurar As String, ByVal overlimits As String, ByVal posInic As Int32)
+    Friend Sub New(ByRef input As String, ByVal textoAprocurar As String, ByVal endMarker As String, ByVal posInic As Int32)
         On Error Resume Next
 
         ' Both markers must exist: the start marker before the caret and the end marker at or
         ' after it.
-        If input.Substring(0, posInic).Contains(textoAprocurar) = False Or input.Substring(posInic, input.Length - posInic).Contains(overlimits) = False Then
+        If input.Substring(0, posInic).Contains(textoAprocurar) = False Or input.Substring(posInic, input.Length - posInic).Contains(endMarker) = False Then
             _Start = posInic
             _End = posInic
             _Success = False
@@ -53,7 +53,7 @@ Friend NotInheritable Class SpanFinder
         Loop Until tmpPos = -1
 
         tmpPos = posInic - 1
-        If input.Substring(tmpPos + 1, input.Length - (tmpPos + 1)).Contains(overlimits) = False Then
+        If input.Substring(tmpPos + 1, input.Length - (tmpPos + 1)).Contains(endMarker) = False Then
             _Start = posInic
             _End = posInic
             _Success = False
@@ -61,7 +61,7 @@ Friend NotInheritable Class SpanFinder
         End If
 
         ' _End is the index of the end marker itself, so the marker stays outside the selection.
-        _End = input.IndexOf(overlimits, tmpPos + 1)
+        _End = input.IndexOf(endMarker, tmpPos + 1)
         _Success = True
 
     End Sub
