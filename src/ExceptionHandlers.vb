@@ -10,12 +10,10 @@ Friend NotInheritable Class ExceptionHandlers
     ' Methods
     '------------------------------------------------------------------------------
     Friend Shared Sub Register()
-        ' Add the event handler for handling UI thread exceptions to the event.
-        Dim currentDomein As AppDomain = AppDomain.CurrentDomain
-
+        ' Add the handlers for unhandled and UI thread exceptions.
         ' Both handlers are empty. UI thread exceptions are silently dropped and the form keeps
         ' running. An unhandled exception on another thread still ends the process.
-        AddHandler currentDomein.UnhandledException, New UnhandledExceptionEventHandler(AddressOf OnUnhandledException)
+        AddHandler AppDomain.CurrentDomain.UnhandledException, New UnhandledExceptionEventHandler(AddressOf OnUnhandledException)
         AddHandler Application.ThreadException, New ThreadExceptionEventHandler(AddressOf OnThreadException)
     End Sub
 

@@ -3,17 +3,17 @@ Partial NotInheritable Class MainForm
     Inherits System.Windows.Forms.Form
 
     'Required by the Windows Form Designer
-    Private _components As System.ComponentModel.IContainer
+    Private components As System.ComponentModel.IContainer
 
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
-    Protected Overrides Sub Dispose(ByVal e As Boolean)
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         Try
-            If e AndAlso _components IsNot Nothing Then
-                _components.Dispose()
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
             End If
         Finally
-            MyBase.Dispose(e)
+            MyBase.Dispose(disposing)
         End Try
     End Sub
 
@@ -21,8 +21,8 @@ Partial NotInheritable Class MainForm
     'NOTE: The following procedure is required by the Windows Form Designer
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Me._components = New System.ComponentModel.Container()
-        Me.NotifyIcon = New System.Windows.Forms.NotifyIcon(Me._components)
+        Me.components = New System.ComponentModel.Container()
+        Me.NotifyIcon = New System.Windows.Forms.NotifyIcon(Me.components)
         Me.MenuPrincipal = New System.Windows.Forms.MenuStrip()
         Me.BarraDeFerramentas = New System.Windows.Forms.ToolStrip()
         Me.Tabs = New System.Windows.Forms.TabControl()
@@ -33,7 +33,7 @@ Partial NotInheritable Class MainForm
         Me.EditarToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.AjudaToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.PanelTabEmailEOpcoes = New System.Windows.Forms.Panel()
-        Me.ToolTip = New System.Windows.Forms.ToolTip(Me._components)
+        Me.ToolTip = New System.Windows.Forms.ToolTip(Me.components)
         Me.BFBotNovo = New System.Windows.Forms.ToolStripButton()
         Me.BFBotAbrir = New System.Windows.Forms.ToolStripButton()
         Me.BFBotLinguas = New System.Windows.Forms.ToolStripDropDownButton()
@@ -1383,24 +1383,24 @@ Partial NotInheritable Class MainForm
     Private _windowSize As Size
     Private _isMaximized As Boolean
     Private _isLoadingFile As Boolean
-    Private _meanValue As Double
+    Private _recipientColumnRatio As Double
     Private _listColumnRatioPrimary As Double
     Private _listColumnRatioSecondary As Double
     Private _detailColumnRatio As Double
     Private _quadColumnRatioFirst As Double
-    Private _averageValue As Double
-    Private _elapsedSeconds As Double
+    Private _quadColumnRatioSecond As Double
+    Private _quadColumnRatioThird As Double
     Private _valueHistory As List(Of Double)
-    Private _emailQueue As List(Of String)
-    Private _queueIndex As Integer
-    Private _highlightIndex As Integer
+    Private _chartLabels As List(Of String)
+    Private _chartLabelCount As Integer
+    Private _chartMinSpacing As Integer
     Private _chartValues As Double()
-    Private _backupSettings As ChartPainter
+    Private _pieChart As ChartPainter
     Private _detailSorter As SortComparer
     Private _nameSorter As SortComparer
-    Private _barConfig As SortComparer
+    Private _recipientSorter As SortComparer
     Private _quadSorter As SortComparer
-    Private _exportConfig As SortComparer
+    Private _variableSorter As SortComparer
     Private _lineLabels As String()
     Private _lineOptions As SortComparer.ConfigOption()
     Private _pieLabels As String()

@@ -84,12 +84,12 @@ Partial Friend NotInheritable Class MainForm
             SharedState.NameRecords.Remove(oldKey)
             SharedState.DomPatternsAll.Remove(oldKey)
             Dim name As String = dialog.VariableNameBox.Text.ToLower.Replace("@", String.Empty)
-            Dim record2 As New NameRecord(name, dialog.ValuesToReplaceBox.Text.ToLower,
+            Dim newRecord As New NameRecord(name, dialog.ValuesToReplaceBox.Text.ToLower,
                 If(dialog.WithRepetitionsRadio.Checked, NameRecord.Account.comRepeticoes, NameRecord.Account.semRepeticoes))
-            SharedState.NameRecords(ListHelpers.EnsureDelimiters(name)) = record2
+            SharedState.NameRecords(ListHelpers.EnsureDelimiters(name)) = newRecord
             SharedState.DomPatternsAll.Add(ListHelpers.EnsureDelimiters(name))
             PutRow(TabelaVarSubst, row, name,
-                ResourceStrings.Strings(If(record2.Repetition = NameRecord.Account.comRepeticoes, 168, 169)), record2.Values)
+                ResourceStrings.Strings(If(newRecord.Repetition = NameRecord.Account.comRepeticoes, 168, 169)), newRecord.Values)
         End Using
     End Sub
 

@@ -11,23 +11,23 @@ Partial Friend NotInheritable Class MainForm
 
     Private Sub CreateMembers()
         _valueHistory = New List(Of Double)
-        _emailQueue = New List(Of String)
+        _chartLabels = New List(Of String)
         ' The pie's three slices (sent, failed, still to send), in percent.
         _chartValues = New Double(2) {}
         ' ChartRenderer's own default distance, in pixels, between two points of the line chart.
-        _highlightIndex = 4
+        _chartMinSpacing = 4
         _nameSorter = New SortComparer(SortOrder.None)
-        _barConfig = New SortComparer(SortOrder.None)
-        _exportConfig = New SortComparer(SortOrder.None)
+        _recipientSorter = New SortComparer(SortOrder.None)
+        _variableSorter = New SortComparer(SortOrder.None)
         _detailSorter = New SortComparer(SortOrder.None)
         _quadSorter = New SortComparer(SortOrder.None)
-        _meanValue = 0.6
+        _recipientColumnRatio = 0.6
         _listColumnRatioPrimary = 0.5
         _listColumnRatioSecondary = 0.3
         _detailColumnRatio = 0.75
         _quadColumnRatioFirst = 0.25
-        _averageValue = 0.25
-        _elapsedSeconds = 0.25
+        _quadColumnRatioSecond = 0.25
+        _quadColumnRatioThird = 0.25
     End Sub
 
     Private Sub MainForm_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load

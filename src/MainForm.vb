@@ -236,7 +236,7 @@ Partial Friend NotInheritable Class MainForm
         AppHost.Forms.WebsitesForm.OK_Button.Text = ResourceStrings.Strings(56)
         AppHost.Forms.WebsitesForm.Cancel_Button.Text = ResourceStrings.Strings(60)
 
-        Dim j As System.Windows.Forms.ListViewItem
+        Dim row As System.Windows.Forms.ListViewItem
         With TabelaAssuntosEmail
             ' Each header block checks the column count first. If this runs before
             ' ConfigureListViews has added the columns, the headers are skipped instead of raising
@@ -288,16 +288,16 @@ Partial Friend NotInheritable Class MainForm
             .BeginUpdate()
             .SuspendLayout()
 
-            Dim myString As String
-            For Each j In TabelaVarSubst.Items
-                With j
+            Dim key As String
+            For Each row In TabelaVarSubst.Items
+                With row
                     ' The item text is passed through EnsureDelimiters before it is used as the
                     ' key. Items with no entry in NameRecords keep whatever text their second
                     ' column already has.
-                    myString = ListHelpers.EnsureDelimiters(.Text)
+                    key = ListHelpers.EnsureDelimiters(.Text)
 
-                    If SharedState.NameRecords.ContainsKey(myString) Then
-                        If SharedState.NameRecords.Item(myString).Repetition = NameRecord.Account.comRepeticoes Then
+                    If SharedState.NameRecords.ContainsKey(key) Then
+                        If SharedState.NameRecords.Item(key).Repetition = NameRecord.Account.comRepeticoes Then
                             ' This needs a second subitem on the row. A row without one fails
                             ' here, and the error is skipped.
                             .SubItems(1).Text = ResourceStrings.Strings(168)
@@ -344,7 +344,7 @@ Partial Friend NotInheritable Class MainForm
     End Function
 
     Friend Function GetLabels() As List(Of String)
-        Return _emailQueue
+        Return _chartLabels
     End Function
 
     ''' <summary>
@@ -357,7 +357,7 @@ Partial Friend NotInheritable Class MainForm
         ' ToArray copies the values, so later changes to the lists show only after the next
         ' render.
         myChart.SetValues(_valueHistory.ToArray)
-        myChart.SetCategories(_emailQueue.ToArray)
+        myChart.SetCategories(_chartLabels.ToArray)
         myChart.SetLeftMargin(40)
         myChart.SetRightMargin(20)
         myChart.SetBottomMargin(40)
@@ -368,7 +368,7 @@ Partial Friend NotInheritable Class MainForm
         myChart.SetAxisFont(New Font(StringLookup.GetString(1323641224), 7.0F, FontStyle.Regular))
         myChart.SetDecimalPlaces(0)
         myChart.SetGridDivisions(7)
-        myChart.SetMinSpacing(_highlightIndex)
+        myChart.SetMinSpacing(_chartMinSpacing)
         myChart.SetTitle(ResourceStrings.Strings(5))
         myChart.SetTitleFont(New Font(StringLookup.GetString(1323641224), 10.0F, FontStyle.Bold))
         myChart.SetTitleBoxPaddingY(1)
@@ -402,12 +402,12 @@ Partial Friend NotInheritable Class MainForm
         myChart.SetShowLabelBox(False)
         myChart.ComputeLayout()
         ' Read after ComputeLayout, and this order is kept here.
-        _queueIndex = myChart.GetLabelCount()
+        _chartLabelCount = myChart.GetLabelCount()
         BoxGraficoLinhas.Image = myChart.GetBitmap()
-        ' Count - 1 >= _queueIndex is the same as Count > _queueIndex. With 10 labels, 10 values
+        ' Count - 1 >= _chartLabelCount is the same as Count > _chartLabelCount. With 10 labels, 10 values
         ' disable the mode buttons and 11 enable them. Each setter runs only when the state
         ' actually changes.
-        If _valueHistory.Count - 1 >= _queueIndex Then
+        If _valueHistory.Count - 1 >= _chartLabelCount Then
             If Not CheckTipoValMax.Enabled Then
                 CheckTipoValMax.Enabled = True
             End If
@@ -441,41 +441,41 @@ Partial Friend NotInheritable Class MainForm
     End Function
 
     ''' <summary>
-    ''' Builds the pie chart painter and keeps it in _backupSettings. RefreshChart relies on it, so
+    ''' Builds the pie chart painter and keeps it in _pieChart. RefreshChart relies on it, so
     ''' this must run first; otherwise RefreshChart's calls fail and are skipped under Resume Next.
     ''' </summary>
     Private Sub InitializeChart()
         On Error Resume Next
-        Dim Graphics As Drawing.Graphics
-        Graphics = BoxGraficoQueijo.CreateGraphics
-        _backupSettings = New ChartPainter(BoxGraficoQueijo.Width, BoxGraficoQueijo.Height)
+        Dim pieGraphics As Drawing.Graphics
+        pieGraphics = BoxGraficoQueijo.CreateGraphics
+        _pieChart = New ChartPainter(BoxGraficoQueijo.Width, BoxGraficoQueijo.Height)
 
         ' Margins and legend positions are fixed pixel values. They do not scale with the size of
-        ' ChartListBox.
-        _backupSettings.SetMarginLeft(214)
-        _backupSettings.SetMarginTop(137)
-        _backupSettings.SetMarginBottom(35)
-        _backupSettings.SetSpacing(22)
-        _backupSettings.SetFillBrush(Drawing.Brushes.LightCyan)
-        _backupSettings.SetLegendBounds(New Drawing.Rectangle(239, 70, 99, 97))
-        _backupSettings.SetLegendX(250)
-        _backupSettings.SetLegendY(81)
-        _backupSettings.SetTitleText(ResourceStrings.Strings(10))
+        ' BoxGraficoQueijo.
+        _pieChart.SetMarginLeft(214)
+        _pieChart.SetMarginTop(137)
+        _pieChart.SetMarginBottom(35)
+        _pieChart.SetSpacing(22)
+        _pieChart.SetFillBrush(Drawing.Brushes.LightCyan)
+        _pieChart.SetLegendBounds(New Drawing.Rectangle(239, 70, 99, 97))
+        _pieChart.SetLegendX(250)
+        _pieChart.SetLegendY(81)
+        _pieChart.SetTitleText(ResourceStrings.Strings(10))
         ' Labels, colors and brushes are three index-aligned arrays, one entry per slice of
         ' _chartValues. A change to one needs the same change, at the same position, in the
         ' others.
         Dim mylabels() As String = {ResourceStrings.Strings(11), ResourceStrings.Strings(12), ResourceStrings.Strings(13)}
-        _backupSettings.SetSliceLabels(mylabels)
+        _pieChart.SetSliceLabels(mylabels)
         Dim mycolors() As Color = {Color.White, Color.Yellow, Color.Black}
         ' The array itself is passed, so the painter and GetDataValues share the same slice
         ' values.
-        _backupSettings.SetSliceValues(_chartValues)
-        _backupSettings.SetSliceColors(mycolors)
+        _pieChart.SetSliceValues(_chartValues)
+        _pieChart.SetSliceColors(mycolors)
         Dim mybrushes() As Brush = {Brushes.White, Brushes.Yellow, Brushes.Black}
-        _backupSettings.SetPieBrushes(mybrushes)
-        _backupSettings.Render()
-        BoxGraficoQueijo.Image = _backupSettings.GetCanvas()
-        Graphics.Dispose()
+        _pieChart.SetPieBrushes(mybrushes)
+        _pieChart.Render()
+        BoxGraficoQueijo.Image = _pieChart.GetCanvas()
+        pieGraphics.Dispose()
 
     End Sub
 
@@ -486,9 +486,9 @@ Partial Friend NotInheritable Class MainForm
     Private Sub RefreshChart()
         On Error Resume Next
 
-        _backupSettings.SetSliceValues(GetDataValues())
-        _backupSettings.DrawPieSlices()
-        BoxGraficoQueijo.Image = _backupSettings.GetCanvas()
+        _pieChart.SetSliceValues(GetDataValues())
+        _pieChart.DrawPieSlices()
+        BoxGraficoQueijo.Image = _pieChart.GetCanvas()
     End Sub
 
     ''' <summary>
@@ -518,14 +518,14 @@ Partial Friend NotInheritable Class MainForm
         With TabelaEmailsPara
             .BeginUpdate()
             .AutoArrange = False
-            .ListViewItemSorter = _barConfig
+            .ListViewItemSorter = _recipientSorter
             .View = View.Details
             .LabelEdit = False
             .AllowColumnReorder = True
             .CheckBoxes = False
             .FullRowSelect = True
             .GridLines = False
-            _barConfig.Order = SortOrder.None
+            _recipientSorter.Order = SortOrder.None
             .Dock = DockStyle.None
             .Columns.Add(ResourceStrings.Strings(164))
             .Columns.Add(ResourceStrings.Strings(165))
@@ -533,7 +533,7 @@ Partial Friend NotInheritable Class MainForm
                 ' The Double product is rounded to a whole pixel width. The last column takes the
                 ' remainder, so the two always total Width - 4. Example: width 304 with ratio 0.6
                 ' gives 180 and 120.
-                .Columns(0).Width = (.Width - 4) * _meanValue
+                .Columns(0).Width = (.Width - 4) * _recipientColumnRatio
                 .Columns(1).Width = .Width - 4 - .Columns(0).Width
             End If
 
@@ -544,14 +544,14 @@ Partial Friend NotInheritable Class MainForm
         With TabelaVarSubst
             .BeginUpdate()
             .AutoArrange = False
-            .ListViewItemSorter = _exportConfig
+            .ListViewItemSorter = _variableSorter
             .View = View.Details
             .LabelEdit = False
             .AllowColumnReorder = True
             .CheckBoxes = False
             .FullRowSelect = True
             .GridLines = False
-            _exportConfig.Order = SortOrder.None
+            _variableSorter.Order = SortOrder.None
             .Dock = DockStyle.None
             .Columns.Add(ResourceStrings.Strings(152))
             .Columns.Add(ResourceStrings.Strings(153))
@@ -614,8 +614,8 @@ Partial Friend NotInheritable Class MainForm
                 ' In this list the fractions are taken of the full Width, with no 4 pixels held
                 ' back.
                 .Columns(0).Width = (.Width * _quadColumnRatioFirst)
-                .Columns(1).Width = (.Width * _averageValue)
-                .Columns(2).Width = (.Width * _elapsedSeconds)
+                .Columns(1).Width = (.Width * _quadColumnRatioSecond)
+                .Columns(2).Width = (.Width * _quadColumnRatioThird)
                 .Columns(3).Width = .Width - 4 - .Columns(0).Width - .Columns(1).Width - .Columns(2).Width
             End If
 
