@@ -53,14 +53,13 @@ Friend NotInheritable Class ChartRenderer
     Private showPoints As Boolean = False
     Private pointRadius As Integer = 2
     ''' <summary>
-    ''' Used both as tick length and as the x and y offset between the front axis plane and the back
-    ''' plot wall.
+    ''' The x and y offset between the front axis plane and the back plot wall.
     ''' </summary>
-    Private tickLength As Integer = 25
+    Private depth As Integer = 25
     Private gridPen As Pen = New Pen(Color.Gray, 1.0F)
     Private tickPen As Pen = New Pen(Color.Gray, 1.0F)
-    Private barBrush As Brush = Brushes.Yellow
-    Private barShadowBrush As Brush = Brushes.Yellow
+    Private sideWallBrush As Brush = Brushes.Yellow
+    Private floorBrush As Brush = Brushes.Yellow
     Private showGrid As Boolean = True
     Private showVerticalGrid As Boolean = True
     Private horizontalGridPen As Pen = New Pen(Color.LightGray, 1.0F)
@@ -97,12 +96,12 @@ Friend NotInheritable Class ChartRenderer
     Private titleBoxPaddingX As Integer = 50
     Private titleBoxPen As Pen = New Pen(Color.Black, 1.0F)
     Private titleBoxBrush As Brush = Brushes.White
-    Private pointerWidth As Integer = 3
-    Private showPointer As Boolean = True
-    Private pointerOffsetY As Integer = 3
-    Private pointerOffsetX As Integer = 3
-    Private pointerPen As Pen = New Pen(Color.Black, 1.0F)
-    Private pointerBrush As Brush = Brushes.Gray
+    Private titleSlant As Integer = 3
+    Private showTitleShadow As Boolean = True
+    Private titleShadowOffsetY As Integer = 3
+    Private titleShadowOffsetX As Integer = 3
+    Private titleShadowPen As Pen = New Pen(Color.Black, 1.0F)
+    Private titleShadowBrush As Brush = Brushes.Gray
     'Mode label
     Private modeLabel As String
     Private maxModeLabel As String = StringLookup.GetString(1323641260)
@@ -116,12 +115,12 @@ Friend NotInheritable Class ChartRenderer
     Private labelBoxPaddingX As Integer = 30
     Private labelBoxPen As Pen = New Pen(Color.Black, 1.0F)
     Private labelBoxBrush As Brush = Brushes.White
-    Private labelPointerWidth As Integer = 3
-    Private showLabelPointer As Boolean = False
-    Private labelPointerOffsetY As Integer = 3
-    Private labelPointerOffsetX As Integer = 3
-    Private labelPointerPen As Pen = New Pen(Color.Gray, 1.0F)
-    Private labelPointerBrush As Brush = Brushes.Gray
+    Private labelSlant As Integer = 3
+    Private showLabelShadow As Boolean = False
+    Private labelShadowOffsetY As Integer = 3
+    Private labelShadowOffsetX As Integer = 3
+    Private labelShadowPen As Pen = New Pen(Color.Gray, 1.0F)
+    Private labelShadowBrush As Brush = Brushes.Gray
     'Subtitle
     Private subtitle As String = String.Empty
     Private subtitleFont As Font = New Font(StringLookup.GetString(1323641224), 9, FontStyle.Regular)
@@ -193,8 +192,8 @@ Friend NotInheritable Class ChartRenderer
     Public Sub SetPointRadius(ByVal value As Integer)
         pointRadius = value
     End Sub
-    Public Sub SetTickLength(ByVal value As Integer)
-        tickLength = value
+    Public Sub SetDepth(ByVal value As Integer)
+        depth = value
     End Sub
     Public Sub SetGridPen(ByVal value As Pen)
         gridPen = value
@@ -202,11 +201,11 @@ Friend NotInheritable Class ChartRenderer
     Public Sub SetTickPen(ByVal value As Pen)
         tickPen = value
     End Sub
-    Public Sub SetBarBrush(ByVal value As Brush)
-        barBrush = value
+    Public Sub SetSideWallBrush(ByVal value As Brush)
+        sideWallBrush = value
     End Sub
-    Public Sub SetBarShadowBrush(ByVal value As Brush)
-        barShadowBrush = value
+    Public Sub SetFloorBrush(ByVal value As Brush)
+        floorBrush = value
     End Sub
     Public Sub SetShowGrid(ByVal value As Boolean)
         showGrid = value
@@ -323,23 +322,23 @@ Friend NotInheritable Class ChartRenderer
     Public Sub SetTitleBoxBrush(ByVal value As Brush)
         titleBoxBrush = value
     End Sub
-    Public Sub SetPointerWidth(ByVal value As Integer)
-        pointerWidth = value
+    Public Sub SetTitleSlant(ByVal value As Integer)
+        titleSlant = value
     End Sub
-    Public Sub SetShowPointer(ByVal value As Boolean)
-        showPointer = value
+    Public Sub SetShowTitleShadow(ByVal value As Boolean)
+        showTitleShadow = value
     End Sub
-    Public Sub SetPointerOffsetY(ByVal value As Integer)
-        pointerOffsetY = value
+    Public Sub SetTitleShadowOffsetY(ByVal value As Integer)
+        titleShadowOffsetY = value
     End Sub
-    Public Sub SetPointerOffsetX(ByVal value As Integer)
-        pointerOffsetX = value
+    Public Sub SetTitleShadowOffsetX(ByVal value As Integer)
+        titleShadowOffsetX = value
     End Sub
-    Public Sub SetPointerPen(ByVal value As Pen)
-        pointerPen = value
+    Public Sub SetTitleShadowPen(ByVal value As Pen)
+        titleShadowPen = value
     End Sub
-    Public Sub SetPointerBrush(ByVal value As Brush)
-        pointerBrush = value
+    Public Sub SetTitleShadowBrush(ByVal value As Brush)
+        titleShadowBrush = value
     End Sub
     Public Sub SetMaxModeLabel(ByVal value As String)
         maxModeLabel = value
@@ -374,23 +373,23 @@ Friend NotInheritable Class ChartRenderer
     Public Sub SetLabelBoxBrush(ByVal value As Brush)
         labelBoxBrush = value
     End Sub
-    Public Sub SetLabelPointerWidth(ByVal value As Integer)
-        labelPointerWidth = value
+    Public Sub SetLabelSlant(ByVal value As Integer)
+        labelSlant = value
     End Sub
-    Public Sub SetShowLabelPointer(ByVal value As Boolean)
-        showLabelPointer = value
+    Public Sub SetShowLabelShadow(ByVal value As Boolean)
+        showLabelShadow = value
     End Sub
-    Public Sub SetLabelPointerOffsetY(ByVal value As Integer)
-        labelPointerOffsetY = value
+    Public Sub SetLabelShadowOffsetY(ByVal value As Integer)
+        labelShadowOffsetY = value
     End Sub
-    Public Sub SetLabelPointerOffsetX(ByVal value As Integer)
-        labelPointerOffsetX = value
+    Public Sub SetLabelShadowOffsetX(ByVal value As Integer)
+        labelShadowOffsetX = value
     End Sub
-    Public Sub SetLabelPointerPen(ByVal value As Pen)
-        labelPointerPen = value
+    Public Sub SetLabelShadowPen(ByVal value As Pen)
+        labelShadowPen = value
     End Sub
-    Public Sub SetLabelPointerBrush(ByVal value As Brush)
-        labelPointerBrush = value
+    Public Sub SetLabelShadowBrush(ByVal value As Brush)
+        labelShadowBrush = value
     End Sub
     Public Sub SetSubtitle(ByVal value As String)
         subtitle = value
@@ -428,16 +427,16 @@ Friend NotInheritable Class ChartRenderer
     Friend Sub ComputeLayout()
         On Error Resume Next
         axisLeft = leftMargin
-        ' The front axis plane sits tickLength left of and below the back plot plane, which gives
+        ' The front axis plane sits depth left of and below the back plot plane, which gives
         ' the depth effect. With a 600×400 image and default margins, axisLeft is 70, plotLeft 95,
         ' plotRight 570, backRight 545, plotTop 30, axisTop 55, plotBottom 335 and axisBottom 360.
-        plotLeft = leftMargin + tickLength
+        plotLeft = leftMargin + depth
         plotRight = imageWidth - rightMargin
-        backRight = imageWidth - rightMargin - tickLength
+        backRight = imageWidth - rightMargin - depth
         plotTop = topMargin
         axisBottom = imageHeight - bottomMargin
-        plotBottom = axisBottom - tickLength
-        axisTop = plotTop + tickLength
+        plotBottom = axisBottom - depth
+        axisTop = plotTop + depth
         plotWidth = plotRight - plotLeft
         plotHeight = plotBottom - plotTop
         ' Must run before drawing, because the axes, zero line and curve read yLabels, gridStep,
@@ -603,11 +602,11 @@ Friend NotInheritable Class ChartRenderer
         ' The side wall joins the front axis edge to the back wall's left edge. It is drawn after
         ' the back wall so it overlaps it.
         leftFace = New Point() {New Point(axisLeft, axisBottom), New Point(axisLeft, axisTop), New Point(plotLeft, plotTop), New Point(plotLeft, plotBottom)}
-        chartGraphics.FillPolygon(barBrush, leftFace)
+        chartGraphics.FillPolygon(sideWallBrush, leftFace)
         chartGraphics.DrawPolygon(axisPen, leftFace)
         ' The floor joins the front bottom edge to the back wall's bottom edge.
         bottomFace = New Point() {New Point(axisLeft, axisBottom), New Point(plotLeft, plotBottom), New Point(plotRight, plotBottom), New Point(backRight, axisBottom)}
-        chartGraphics.FillPolygon(barShadowBrush, bottomFace)
+        chartGraphics.FillPolygon(floorBrush, bottomFace)
         chartGraphics.DrawPolygon(axisPen, bottomFace)
     End Function
 
@@ -631,14 +630,14 @@ Friend NotInheritable Class ChartRenderer
                 boxTop = titleY - titleBoxPaddingY
                 boxBottom = CInt(titleY + textSize.Height + titleBoxPaddingY)
                 ' The offset shadow is drawn first so the box covers all but its edge.
-                If showPointer Then
-                    titleShadow = New Point() {New Point(boxLeft + pointerOffsetX, boxTop + pointerOffsetY), New Point(boxRight + pointerOffsetX + pointerWidth, boxTop + pointerOffsetY), New Point(boxRight + pointerOffsetX, boxBottom + pointerOffsetY), New Point(boxLeft + pointerOffsetX - pointerWidth, boxBottom + pointerOffsetY)}
-                    chartGraphics.FillPolygon(pointerBrush, titleShadow)
-                    chartGraphics.DrawPolygon(pointerPen, titleShadow)
+                If showTitleShadow Then
+                    titleShadow = New Point() {New Point(boxLeft + titleShadowOffsetX, boxTop + titleShadowOffsetY), New Point(boxRight + titleShadowOffsetX + titleSlant, boxTop + titleShadowOffsetY), New Point(boxRight + titleShadowOffsetX, boxBottom + titleShadowOffsetY), New Point(boxLeft + titleShadowOffsetX - titleSlant, boxBottom + titleShadowOffsetY)}
+                    chartGraphics.FillPolygon(titleShadowBrush, titleShadow)
+                    chartGraphics.DrawPolygon(titleShadowPen, titleShadow)
                 End If
-                ' The top edge is shifted right and the bottom-left corner left by pointerWidth,
+                ' The top edge is shifted right and the bottom-left corner left by titleSlant,
                 ' giving a slanted box.
-                titleBox = New Point() {New Point(boxLeft, boxTop), New Point(boxRight + pointerWidth, boxTop), New Point(boxRight, boxBottom), New Point(boxLeft - pointerWidth, boxBottom)}
+                titleBox = New Point() {New Point(boxLeft, boxTop), New Point(boxRight + titleSlant, boxTop), New Point(boxRight, boxBottom), New Point(boxLeft - titleSlant, boxBottom)}
                 chartGraphics.FillPolygon(titleBoxBrush, titleBox)
                 chartGraphics.DrawPolygon(titleBoxPen, titleBox)
             End If
@@ -659,12 +658,12 @@ Friend NotInheritable Class ChartRenderer
                 labelRight = CInt(labelX + textSize.Width + labelBoxPaddingX)
                 labelTop = labelY - labelBoxPaddingY
                 labelBottom = CInt(labelY + textSize.Height + labelBoxPaddingY)
-                If showLabelPointer Then
-                    labelShadow = New Point() {New Point(labelLeft + labelPointerOffsetX, labelTop + labelPointerOffsetY), New Point(labelRight + labelPointerOffsetX + labelPointerWidth, labelTop + labelPointerOffsetY), New Point(labelRight + labelPointerOffsetX, labelBottom + labelPointerOffsetY), New Point(labelLeft + labelPointerOffsetX - labelPointerWidth, labelBottom + labelPointerOffsetY)}
-                    chartGraphics.FillPolygon(labelPointerBrush, labelShadow)
-                    chartGraphics.DrawPolygon(labelPointerPen, labelShadow)
+                If showLabelShadow Then
+                    labelShadow = New Point() {New Point(labelLeft + labelShadowOffsetX, labelTop + labelShadowOffsetY), New Point(labelRight + labelShadowOffsetX + labelSlant, labelTop + labelShadowOffsetY), New Point(labelRight + labelShadowOffsetX, labelBottom + labelShadowOffsetY), New Point(labelLeft + labelShadowOffsetX - labelSlant, labelBottom + labelShadowOffsetY)}
+                    chartGraphics.FillPolygon(labelShadowBrush, labelShadow)
+                    chartGraphics.DrawPolygon(labelShadowPen, labelShadow)
                 End If
-                labelBox = New Point() {New Point(labelLeft, labelTop), New Point(labelRight + labelPointerWidth, labelTop), New Point(labelRight, labelBottom), New Point(labelLeft - labelPointerWidth, labelBottom)}
+                labelBox = New Point() {New Point(labelLeft, labelTop), New Point(labelRight + labelSlant, labelTop), New Point(labelRight, labelBottom), New Point(labelLeft - labelSlant, labelBottom)}
                 chartGraphics.FillPolygon(labelBoxBrush, labelBox)
                 chartGraphics.DrawPolygon(labelBoxPen, labelBox)
             End If
@@ -678,9 +677,9 @@ Friend NotInheritable Class ChartRenderer
         chartGraphics.DrawString(subtitle, subtitleFont, subtitleBrush, subX, subY)
         footX = backRight + footnoteOffsetX
         textSize = chartGraphics.MeasureString(footnote, footnoteFont)
-        ' plotBottom + tickLength equals axisBottom, so the footnote is centred near the category
+        ' plotBottom + depth equals axisBottom, so the footnote is centred near the category
         ' label row, starting past the front floor's right corner.
-        footY = CInt(plotBottom + tickLength + axisLabelGap + labelTopGap + footnoteOffsetY - textSize.Height * 0.5)
+        footY = CInt(plotBottom + depth + axisLabelGap + labelTopGap + footnoteOffsetY - textSize.Height * 0.5)
         chartGraphics.DrawString(footnote, footnoteFont, footnoteBrush, footX, footY)
     End Function
 
@@ -707,15 +706,15 @@ Friend NotInheritable Class ChartRenderer
                 chartGraphics.DrawLine(axisPen, tickStart, tickEnd)
             End If
             If tickStart.Y - 1 > axisTop And tickStart.Y - 1 < axisBottom Then
-                ' A slanted depth line runs from the front tick up to the back wall, tickLength
+                ' A slanted depth line runs from the front tick up to the back wall, depth
                 ' higher.
-                chartGraphics.DrawLine(tickPen, New Point(tickEnd.X + 1, tickEnd.Y - 1), New Point(plotLeft - 1, tickStart.Y - tickLength + 1))
+                chartGraphics.DrawLine(tickPen, New Point(tickEnd.X + 1, tickEnd.Y - 1), New Point(plotLeft - 1, tickStart.Y - depth + 1))
             End If
             If showGrid Then
                 If tickStart.Y > axisTop And tickStart.Y < plotBottom Then
-                    ' The back wall is raised by tickLength, so its grid line sits that far above
+                    ' The back wall is raised by depth, so its grid line sits that far above
                     ' the front tick.
-                    chartGraphics.DrawLine(horizontalGridPen, plotLeft + 1, tickEnd.Y - tickLength, plotRight - 1, tickEnd.Y - tickLength)
+                    chartGraphics.DrawLine(horizontalGridPen, plotLeft + 1, tickEnd.Y - depth, plotRight - 1, tickEnd.Y - depth)
                 End If
             End If
             firstSize = chartGraphics.MeasureString(yLabels(0), axisFont)
@@ -755,11 +754,11 @@ Friend NotInheritable Class ChartRenderer
                 tickX = CInt(position)
                 chartGraphics.DrawLine(axisPen, tickX + 1, axisBottom, tickX + 1, axisBottom + axisLabelGap)
                 ' A depth line runs from the front tick to the back floor edge. The vertical grid
-                ' then sits tickLength to the right on the back wall.
-                chartGraphics.DrawLine(gridPen, tickX + 2, axisBottom - 1, tickX + tickLength, plotBottom + 1)
+                ' then sits depth to the right on the back wall.
+                chartGraphics.DrawLine(gridPen, tickX + 2, axisBottom - 1, tickX + depth, plotBottom + 1)
                 If showVerticalGrid Then
-                    tickX += tickLength
-                    chartGraphics.DrawLine(verticalGridPen, tickX + 1, axisBottom - tickLength - 1, tickX + 1, plotTop + 1)
+                    tickX += depth
+                    chartGraphics.DrawLine(verticalGridPen, tickX + 1, axisBottom - depth - 1, tickX + 1, plotTop + 1)
                 End If
             End If
         Next

@@ -72,7 +72,7 @@ Public Class MainFormTests
     <Fact>
     Public Sub ModeRadiosEnableOnlyWhenTheValuesOutnumberTheChartsSlots()
         Dim window As MainForm = LoadedWindow(0)
-        ' Margins 40 and 20, tick 7, one point each 4 pixels: the slots that RenderHistogram's
+        ' Margins 40 and 20, depth 7, one point each 4 pixels: the slots that RenderHistogram's
         ' chart holds.
         Dim slots As Integer = (window.BoxGraficoLinhas.Width - 40 - 20 - 7 - 1) \ 4
         Dim radios() As RadioButton = {window.CheckTipoValMax, window.CheckTipoValMin, window.CheckTipoValMed, window.CheckTipoValUlt}
@@ -99,7 +99,7 @@ Public Class MainFormTests
         chart.SetRightMargin(0)
         chart.SetTopMargin(0)
         chart.SetBottomMargin(0)
-        chart.SetTickLength(0)
+        chart.SetDepth(0)
         chart.SetMinSpacing(10)
         Return chart
     End Function
