@@ -41,7 +41,7 @@ Partial Friend NotInheritable Class ChartPainter
     ''' Draws the legend: its box, then a square in each slice's brush beside the slice's label,
     ''' from (legendX, legendY) down.
     ''' </summary>
-    Private Function DrawGrid() As Boolean
+    Private Function DrawLegend() As Boolean
         On Error Resume Next
         canvasGraphics.FillRectangle(legendBrush, legendBounds)
         canvasGraphics.DrawRectangle(legendPen, legendBounds)

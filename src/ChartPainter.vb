@@ -1,11 +1,11 @@
+''' <summary>
+''' Every setter stores the reference it is given, so pens, brushes, fonts and arrays changed by
+''' the caller afterwards show up on the next Render.
+''' </summary>
 Partial Friend NotInheritable Class ChartPainter
 
 #Region "Fields"
 
-    ''' <summary>
-    ''' Every setter stores the reference it is given, so pens, brushes, fonts and arrays changed by
-    ''' the caller afterwards show up on the next Render.
-    ''' </summary>
     Private canvas As Bitmap
     Private canvasGraphics As Graphics
     Private pieBounds As Rectangle
@@ -49,7 +49,7 @@ Partial Friend NotInheritable Class ChartPainter
     Private titleBoxPaddingX As Integer
     Private titleBoxPen As Pen
     Private titleBoxBrush As Brush
-    Private titleCornerRadius As Integer
+    Private titleSlant As Integer
     Private showTitleShadow As Boolean
     Private shadowOffsetY As Integer
     Private shadowOffsetX As Integer
@@ -64,7 +64,7 @@ Partial Friend NotInheritable Class ChartPainter
     Private subtitleBoxPaddingX As Integer
     Private subtitleBoxPen As Pen
     Private subtitleBoxBrush As Brush
-    Private subtitleCornerRadius As Integer
+    Private subtitleSlant As Integer
     Private showSubtitleShadow As Boolean
     Private subtitleShadowOffsetY As Integer
     Private subtitleShadowOffsetX As Integer
@@ -90,6 +90,49 @@ Partial Friend NotInheritable Class ChartPainter
 
 #End Region
 
+#Region "Background and Layout"
+
+#Region "Properties"
+
+    '------------------------------------------------------------------------------
+    ' Background and Layout
+    '------------------------------------------------------------------------------
+    Friend Sub SetBackgroundBrush(ByVal value As Brush)
+        backgroundBrush = value
+    End Sub
+
+    Friend Sub SetBorderPen(ByVal value As Pen)
+        borderPen = value
+    End Sub
+
+    Friend Sub SetMarginLeft(ByVal value As Integer)
+        marginLeft = value
+    End Sub
+
+    Friend Sub SetMarginTop(ByVal value As Integer)
+        marginTop = value
+    End Sub
+
+    Friend Sub SetMarginRight(ByVal value As Integer)
+        marginRight = value
+    End Sub
+
+    Friend Sub SetMarginBottom(ByVal value As Integer)
+        marginBottom = value
+    End Sub
+
+    Friend Sub SetPadding(ByVal value As Integer)
+        chartPadding = value
+    End Sub
+
+    Friend Sub SetSpacing(ByVal value As Integer)
+        chartSpacing = value
+    End Sub
+
+#End Region
+
+#End Region
+
 #Region "Plot Area"
 
 #Region "Properties"
@@ -97,63 +140,20 @@ Partial Friend NotInheritable Class ChartPainter
     '------------------------------------------------------------------------------
     ' Plot Area
     '------------------------------------------------------------------------------
-    Friend Sub SetBackgroundBrush(ByVal e As Brush)
-        backgroundBrush = e
+    Friend Sub SetShowBorder(ByVal value As Boolean)
+        showBorder = value
     End Sub
 
-    Friend Sub SetBorderPen(ByVal e As Pen)
-        borderPen = e
+    Friend Sub SetOutlinePen(ByVal value As Pen)
+        outlinePen = value
     End Sub
 
-    Friend Sub SetMarginLeft(ByVal e As Integer)
-        marginLeft = e
+    Friend Sub SetFillBrush(ByVal value As Brush)
+        fillBrush = value
     End Sub
 
-    Friend Sub SetMarginTop(ByVal e As Integer)
-        marginTop = e
-    End Sub
-
-    Friend Sub SetMarginRight(ByVal e As Integer)
-        marginRight = e
-    End Sub
-
-    Friend Sub SetMarginBottom(ByVal e As Integer)
-        marginBottom = e
-    End Sub
-
-    Friend Sub SetPadding(ByVal e As Integer)
-        chartPadding = e
-    End Sub
-
-    Friend Sub SetSpacing(ByVal e As Integer)
-        chartSpacing = e
-    End Sub
-
-#End Region
-
-#End Region
-
-#Region "ScatterGram"
-
-#Region "Properties"
-
-    '------------------------------------------------------------------------------
-    ' ScatterGram
-    '------------------------------------------------------------------------------
-    Friend Sub SetShowBorder(ByVal e As Boolean)
-        showBorder = e
-    End Sub
-
-    Friend Sub SetOutlinePen(ByVal e As Pen)
-        outlinePen = e
-    End Sub
-
-    Friend Sub SetFillBrush(ByVal e As Brush)
-        fillBrush = e
-    End Sub
-
-    Friend Sub SetShadowBrush(ByVal e As Brush)
-        shadowBrush = e
+    Friend Sub SetShadowBrush(ByVal value As Brush)
+        shadowBrush = value
     End Sub
 
 #End Region
@@ -167,73 +167,26 @@ Partial Friend NotInheritable Class ChartPainter
     '------------------------------------------------------------------------------
     ' PieChart
     '------------------------------------------------------------------------------
-    Friend Sub SetSliceValues(ByVal e As Double())
+    Friend Sub SetSliceValues(ByVal value As Double())
         ' Each value is read as a percentage: one unit is 3.6 degrees of sweep, so 25 becomes a 90
         ' degree slice.
-        sliceValues = e
+        sliceValues = value
     End Sub
 
     ''' <summary>
     ''' Needs at least as many entries as sliceValues, because DrawPieSlices indexes both arrays
     ''' with the same counter.
     ''' </summary>
-    Friend Sub SetSliceColors(ByVal e As Color())
-        sliceColors = e
+    Friend Sub SetSliceColors(ByVal value As Color())
+        sliceColors = value
     End Sub
 
-    Friend Sub SetLegendBrush(ByVal e As Brush)
-        legendBrush = e
+    Friend Sub SetLegendBrush(ByVal value As Brush)
+        legendBrush = value
     End Sub
 
-    Friend Sub SetLegendPen(ByVal e As Pen)
-        legendPen = e
-    End Sub
-
-#End Region
-
-#End Region
-
-#Region "Grid"
-
-#Region "Properties"
-
-    '------------------------------------------------------------------------------
-    ' Grid
-    '------------------------------------------------------------------------------
-    Friend Sub SetLegendBounds(ByVal e As Rectangle)
-        legendBounds = e
-    End Sub
-
-    Friend Sub SetLegendX(ByVal e As Integer)
-        legendX = e
-    End Sub
-
-    Friend Sub SetLegendY(ByVal e As Integer)
-        legendY = e
-    End Sub
-
-    Friend Sub SetLegendGap(ByVal e As Integer)
-        legendGap = e
-    End Sub
-
-    Friend Sub SetLegendSpacing(ByVal e As Integer)
-        legendSpacing = e
-    End Sub
-
-    Friend Sub SetLegendColumns(ByVal e As Integer)
-        legendColumns = e
-    End Sub
-
-    Friend Sub SetPiePens(ByVal e As Pen())
-        piePens = e
-    End Sub
-
-    Friend Sub SetPieBrushes(ByVal e As Brush())
-        pieBrushes = e
-    End Sub
-
-    Friend Sub SetSliceCount(ByVal e As Integer)
-        sliceCount = e
+    Friend Sub SetLegendPen(ByVal value As Pen)
+        legendPen = value
     End Sub
 
 #End Region
@@ -247,184 +200,231 @@ Partial Friend NotInheritable Class ChartPainter
     '------------------------------------------------------------------------------
     ' Legend
     '------------------------------------------------------------------------------
-    Friend Sub SetLabelFont(ByVal e As Font)
-        labelFont = e
+    Friend Sub SetLegendBounds(ByVal value As Rectangle)
+        legendBounds = value
     End Sub
 
-    Friend Sub SetCaptionBrush(ByVal e As Brush)
-        captionBrush = e
+    Friend Sub SetLegendX(ByVal value As Integer)
+        legendX = value
     End Sub
 
-    Friend Sub SetSliceLabels(ByVal e As String())
-        sliceLabels = e
+    Friend Sub SetLegendY(ByVal value As Integer)
+        legendY = value
     End Sub
 
-    Public Sub SetTitleText(ByVal e As String)
-        titleText = e
+    Friend Sub SetLegendGap(ByVal value As Integer)
+        legendGap = value
     End Sub
 
-    Public Sub SetTitleFont(ByVal e As Font)
-        titleFont = e
+    Friend Sub SetLegendSpacing(ByVal value As Integer)
+        legendSpacing = value
     End Sub
 
-    Public Sub SetTitleTextBrush(ByVal e As Brush)
-        titleTextBrush = e
+    Friend Sub SetLegendColumns(ByVal value As Integer)
+        legendColumns = value
     End Sub
 
-    Public Sub SetTitleY(ByVal e As Integer)
-        titleY = e
+    Friend Sub SetPiePens(ByVal value As Pen())
+        piePens = value
     End Sub
 
-    Public Sub SetTitleOffset(ByVal e As Integer)
-        titleOffset = e
+    Friend Sub SetPieBrushes(ByVal value As Brush())
+        pieBrushes = value
     End Sub
 
-    Public Sub SetShowTitleBox(ByVal e As Boolean)
-        showTitleBox = e
-    End Sub
-
-    Public Sub SetTitleBoxPaddingY(ByVal e As Integer)
-        titleBoxPaddingY = e
-    End Sub
-
-    Public Sub SetTitleBoxPaddingX(ByVal e As Integer)
-        titleBoxPaddingX = e
-    End Sub
-
-    Public Sub SetTitleBoxPen(ByVal e As Pen)
-        titleBoxPen = e
-    End Sub
-
-    Public Sub SetTitleBoxBrush(ByVal e As Brush)
-        titleBoxBrush = e
-    End Sub
-
-    Public Sub SetTitleCornerRadius(ByVal e As Integer)
-        titleCornerRadius = e
+    Friend Sub SetSliceCount(ByVal value As Integer)
+        sliceCount = value
     End Sub
 
 #End Region
 
 #End Region
 
-#Region "ValueBubble"
+#Region "Labels and Title"
 
 #Region "Properties"
 
     '------------------------------------------------------------------------------
-    ' ValueBubble
+    ' Labels and Title
     '------------------------------------------------------------------------------
-    Public Sub SetShowTitleShadow(ByVal e As Boolean)
-        showTitleShadow = e
+    Friend Sub SetLabelFont(ByVal value As Font)
+        labelFont = value
     End Sub
 
-    Public Sub SetShadowOffsetY(ByVal e As Integer)
-        shadowOffsetY = e
+    Friend Sub SetCaptionBrush(ByVal value As Brush)
+        captionBrush = value
     End Sub
 
-    Public Sub SetShadowOffsetX(ByVal e As Integer)
-        shadowOffsetX = e
+    Friend Sub SetSliceLabels(ByVal value As String())
+        sliceLabels = value
     End Sub
 
-    Public Sub SetShadowPen(ByVal e As Pen)
-        shadowPen = e
+    Public Sub SetTitleText(ByVal value As String)
+        titleText = value
     End Sub
 
-    Public Sub SetShadowFillBrush(ByVal e As Brush)
-        shadowFillBrush = e
+    Public Sub SetTitleFont(ByVal value As Font)
+        titleFont = value
+    End Sub
+
+    Public Sub SetTitleTextBrush(ByVal value As Brush)
+        titleTextBrush = value
+    End Sub
+
+    Public Sub SetTitleY(ByVal value As Integer)
+        titleY = value
+    End Sub
+
+    Public Sub SetTitleOffset(ByVal value As Integer)
+        titleOffset = value
+    End Sub
+
+    Public Sub SetShowTitleBox(ByVal value As Boolean)
+        showTitleBox = value
+    End Sub
+
+    Public Sub SetTitleBoxPaddingY(ByVal value As Integer)
+        titleBoxPaddingY = value
+    End Sub
+
+    Public Sub SetTitleBoxPaddingX(ByVal value As Integer)
+        titleBoxPaddingX = value
+    End Sub
+
+    Public Sub SetTitleBoxPen(ByVal value As Pen)
+        titleBoxPen = value
+    End Sub
+
+    Public Sub SetTitleBoxBrush(ByVal value As Brush)
+        titleBoxBrush = value
+    End Sub
+
+    Public Sub SetTitleSlant(ByVal value As Integer)
+        titleSlant = value
     End Sub
 
 #End Region
 
 #End Region
 
-#Region "Title"
+#Region "Title Shadow"
 
 #Region "Properties"
 
     '------------------------------------------------------------------------------
-    ' Title
+    ' Title Shadow
     '------------------------------------------------------------------------------
-    Public Sub SetSubtitleText(ByVal e As String)
-        subtitleText = e
+    Public Sub SetShowTitleShadow(ByVal value As Boolean)
+        showTitleShadow = value
     End Sub
 
-    Public Sub SetSubtitleFont(ByVal e As Font)
-        subtitleFont = e
+    Public Sub SetShadowOffsetY(ByVal value As Integer)
+        shadowOffsetY = value
     End Sub
 
-    Public Sub SetSubtitleBrush(ByVal e As Brush)
-        subtitleBrush = e
+    Public Sub SetShadowOffsetX(ByVal value As Integer)
+        shadowOffsetX = value
     End Sub
 
-    Public Sub SetSubtitleY(ByVal e As Integer)
-        subtitleY = e
+    Public Sub SetShadowPen(ByVal value As Pen)
+        shadowPen = value
+    End Sub
+
+    Public Sub SetShadowFillBrush(ByVal value As Brush)
+        shadowFillBrush = value
     End Sub
 
 #End Region
 
 #End Region
 
-#Region "Shadow"
+#Region "Subtitle"
 
 #Region "Properties"
 
     '------------------------------------------------------------------------------
-    ' Shadow
+    ' Subtitle
     '------------------------------------------------------------------------------
-    Public Sub SetShowSubtitleBox(ByVal e As Boolean)
-        showSubtitleBox = e
+    Public Sub SetSubtitleText(ByVal value As String)
+        subtitleText = value
     End Sub
 
-    Public Sub SetSubtitleBoxPaddingY(ByVal e As Integer)
-        subtitleBoxPaddingY = e
+    Public Sub SetSubtitleFont(ByVal value As Font)
+        subtitleFont = value
     End Sub
 
-    Public Sub SetSubtitleBoxPaddingX(ByVal e As Integer)
-        subtitleBoxPaddingX = e
+    Public Sub SetSubtitleBrush(ByVal value As Brush)
+        subtitleBrush = value
     End Sub
 
-    Public Sub SetSubtitleBoxPen(ByVal e As Pen)
-        subtitleBoxPen = e
-    End Sub
-
-    Public Sub SetSubtitleBoxBrush(ByVal e As Brush)
-        subtitleBoxBrush = e
+    Public Sub SetSubtitleY(ByVal value As Integer)
+        subtitleY = value
     End Sub
 
 #End Region
 
 #End Region
 
-#Region "Shadow (2)"
+#Region "Subtitle Box"
 
 #Region "Properties"
 
     '------------------------------------------------------------------------------
-    ' Shadow (2)
+    ' Subtitle Box
     '------------------------------------------------------------------------------
-    Public Sub SetSubtitleCornerRadius(ByVal e As Integer)
-        subtitleCornerRadius = e
+    Public Sub SetShowSubtitleBox(ByVal value As Boolean)
+        showSubtitleBox = value
     End Sub
 
-    Public Sub SetShowSubtitleShadow(ByVal e As Boolean)
-        showSubtitleShadow = e
+    Public Sub SetSubtitleBoxPaddingY(ByVal value As Integer)
+        subtitleBoxPaddingY = value
     End Sub
 
-    Public Sub SetSubtitleShadowOffsetY(ByVal e As Integer)
-        subtitleShadowOffsetY = e
+    Public Sub SetSubtitleBoxPaddingX(ByVal value As Integer)
+        subtitleBoxPaddingX = value
     End Sub
 
-    Public Sub SetSubtitleShadowOffsetX(ByVal e As Integer)
-        subtitleShadowOffsetX = e
+    Public Sub SetSubtitleBoxPen(ByVal value As Pen)
+        subtitleBoxPen = value
     End Sub
 
-    Public Sub SetSubtitleShadowPen(ByVal e As Pen)
-        subtitleShadowPen = e
+    Public Sub SetSubtitleBoxBrush(ByVal value As Brush)
+        subtitleBoxBrush = value
     End Sub
 
-    Public Sub SetSubtitleShadowBrush(ByVal e As Brush)
-        subtitleShadowBrush = e
+#End Region
+
+#End Region
+
+#Region "Subtitle Shadow"
+
+#Region "Properties"
+
+    '------------------------------------------------------------------------------
+    ' Subtitle Shadow
+    '------------------------------------------------------------------------------
+    Public Sub SetSubtitleSlant(ByVal value As Integer)
+        subtitleSlant = value
+    End Sub
+
+    Public Sub SetShowSubtitleShadow(ByVal value As Boolean)
+        showSubtitleShadow = value
+    End Sub
+
+    Public Sub SetSubtitleShadowOffsetY(ByVal value As Integer)
+        subtitleShadowOffsetY = value
+    End Sub
+
+    Public Sub SetSubtitleShadowOffsetX(ByVal value As Integer)
+        subtitleShadowOffsetX = value
+    End Sub
+
+    Public Sub SetSubtitleShadowPen(ByVal value As Pen)
+        subtitleShadowPen = value
+    End Sub
+
+    Public Sub SetSubtitleShadowBrush(ByVal value As Brush)
+        subtitleShadowBrush = value
     End Sub
 
 #End Region
@@ -447,7 +447,7 @@ Partial Friend NotInheritable Class ChartPainter
         DrawBackground()
         ' The background is painted first so every later layer lands on top of it.
         DrawPlotArea()
-        DrawGrid()
+        DrawLegend()
         DrawTitles()
         ' Slices are drawn after the titles, so a slice overlapping a caption covers it.
         DrawPieSlices()
@@ -473,60 +473,58 @@ Partial Friend NotInheritable Class ChartPainter
         On Error Resume Next
 
         '------------------------------------------------------------------------------
-        ' Legenda tekenen
+        ' Titel tekenen
         '------------------------------------------------------------------------------
         If titleText <> String.Empty Then
             ' A Nothing string compares equal to String.Empty in Visual Basic, so an unset title
             ' is skipped too. Centring uses chartWidth, not the canvas width.
             Dim centerStart As Double = chartWidth / 2
             Dim groesteMaat As SizeF
-            Dim startLegendaX As Integer
-            Dim startLegendaY As Integer
+            Dim titleLeft As Integer
+            Dim titleTop As Integer
 
             groesteMaat = canvasGraphics.MeasureString(titleText, titleFont)
             ' The Double result is rounded when stored into an Integer. With chartWidth 400, a
             ' text 121 wide and offset 10: 200 - 60.5 - 10 = 129.5, stored as 130. A positive
             ' titleOffset moves the title left.
-            startLegendaX = centerStart - groesteMaat.Width / 2 - titleOffset
-            startLegendaY = titleY
+            titleLeft = centerStart - groesteMaat.Width / 2 - titleOffset
+            titleTop = titleY
 
             If showTitleBox = True Then
-                Dim textWidth As Integer
-                Dim textHeight As Integer
-                Dim startTextX As Integer
-                Dim startTextY As Integer
+                Dim boxRight As Integer
+                Dim boxBottom As Integer
+                Dim boxLeft As Integer
+                Dim boxTop As Integer
 
-                ' textWidth and textHeight hold the right and bottom coordinates of the box, not
-                ' its size. With start 130, text width 121 and padding 8, the box runs from 122 to
-                ' 259.
-                startTextX = startLegendaX - titleBoxPaddingX
+                ' With start 130, text width 121 and padding 8, the box runs from 122 to 259.
+                boxLeft = titleLeft - titleBoxPaddingX
                 groesteMaat = canvasGraphics.MeasureString(titleText, titleFont)
-                textWidth = CInt(startLegendaX + groesteMaat.Width + titleBoxPaddingX)
-                startTextY = startLegendaY - titleBoxPaddingY
+                boxRight = CInt(titleLeft + groesteMaat.Width + titleBoxPaddingX)
+                boxTop = titleTop - titleBoxPaddingY
                 groesteMaat = canvasGraphics.MeasureString(titleText, titleFont)
-                textHeight = CInt(startLegendaY + groesteMaat.Height + titleBoxPaddingY)
+                boxBottom = CInt(titleTop + groesteMaat.Height + titleBoxPaddingY)
 
                 If showTitleShadow = True Then
                     ' The shadow is the box outline shifted by the shadow offsets. It is filled
                     ' before the box so the box covers all but the offset strip.
                     Dim shadowVertices As Point() = New Point(3) {}
-                    shadowVertices(0) = New Point(startTextX + shadowOffsetX, startTextY + shadowOffsetY)
-                    shadowVertices(1) = New Point(textWidth + shadowOffsetX + titleCornerRadius, startTextY + shadowOffsetY)
-                    shadowVertices(2) = New Point(textWidth + shadowOffsetX, textHeight + shadowOffsetY)
-                    shadowVertices(3) = New Point(startTextX + shadowOffsetX - titleCornerRadius, textHeight + shadowOffsetY)
+                    shadowVertices(0) = New Point(boxLeft + shadowOffsetX, boxTop + shadowOffsetY)
+                    shadowVertices(1) = New Point(boxRight + shadowOffsetX + titleSlant, boxTop + shadowOffsetY)
+                    shadowVertices(2) = New Point(boxRight + shadowOffsetX, boxBottom + shadowOffsetY)
+                    shadowVertices(3) = New Point(boxLeft + shadowOffsetX - titleSlant, boxBottom + shadowOffsetY)
 
                     ' The title shadow is only filled. The subtitle shadow is also outlined.
                     canvasGraphics.FillPolygon(shadowFillBrush, shadowVertices)
                 End If
 
-                ' The four points form a parallelogram. The top edge reaches titleCornerRadius
-                ' past the right side and the bottom edge reaches the same amount past the left
-                ' side. A radius of 0 gives a plain rectangle.
+                ' The four points form a parallelogram. The top edge reaches titleSlant past the
+                ' right side and the bottom edge reaches the same amount past the left side. A
+                ' slant of 0 gives a plain rectangle.
                 Dim vertices As Point() = New Point(3) {}
-                vertices(0) = New Point(startTextX, startTextY)
-                vertices(1) = New Point(textWidth + titleCornerRadius, startTextY)
-                vertices(2) = New Point(textWidth, textHeight)
-                vertices(3) = New Point(startTextX - titleCornerRadius, textHeight)
+                vertices(0) = New Point(boxLeft, boxTop)
+                vertices(1) = New Point(boxRight + titleSlant, boxTop)
+                vertices(2) = New Point(boxRight, boxBottom)
+                vertices(3) = New Point(boxLeft - titleSlant, boxBottom)
 
                 canvasGraphics.FillPolygon(titleBoxBrush, vertices)
                 canvasGraphics.DrawPolygon(titleBoxPen, vertices)
@@ -534,63 +532,62 @@ Partial Friend NotInheritable Class ChartPainter
 
             ' The text is drawn last so it sits above the box and the shadow. It uses the same
             ' position the box was padded around.
-            canvasGraphics.DrawString(titleText, titleFont, titleTextBrush, startLegendaX, startLegendaY)
+            canvasGraphics.DrawString(titleText, titleFont, titleTextBrush, titleLeft, titleTop)
         End If
 
         '------------------------------------------------------------------------------
-        ' Titel tekenen
+        ' Ondertitel tekenen
         '------------------------------------------------------------------------------
         If subtitleText <> String.Empty Then
             ' Same layout as the title, but with no horizontal offset, so the subtitle is always
             ' centred on chartWidth.
             Dim centerStart As Double = chartWidth / 2
             Dim groesteMaat As SizeF
-            Dim startTittleX As Integer
-            Dim startTittleY As Integer
+            Dim subtitleLeft As Integer
+            Dim subtitleTop As Integer
 
             groesteMaat = canvasGraphics.MeasureString(subtitleText, subtitleFont)
-            startTittleX = centerStart - groesteMaat.Width / 2
-            startTittleY = subtitleY
+            subtitleLeft = centerStart - groesteMaat.Width / 2
+            subtitleTop = subtitleY
 
             If showSubtitleBox = True Then
-                Dim textWidth As Integer
-                Dim textHeight As Integer
-                Dim startTextX As Integer
-                Dim startTextY As Integer
+                Dim boxRight As Integer
+                Dim boxBottom As Integer
+                Dim boxLeft As Integer
+                Dim boxTop As Integer
 
                 ' Same rule as the title: left and top are start minus padding, and right and
                 ' bottom are start plus text size plus padding.
-                startTextX = startTittleX - subtitleBoxPaddingX
+                boxLeft = subtitleLeft - subtitleBoxPaddingX
                 groesteMaat = canvasGraphics.MeasureString(subtitleText, subtitleFont)
-                textWidth = CInt(startTittleX + groesteMaat.Width + subtitleBoxPaddingX)
-                startTextY = startTittleY - subtitleBoxPaddingY
+                boxRight = CInt(subtitleLeft + groesteMaat.Width + subtitleBoxPaddingX)
+                boxTop = subtitleTop - subtitleBoxPaddingY
                 groesteMaat = canvasGraphics.MeasureString(subtitleText, subtitleFont)
-                textHeight = CInt(startTittleY + groesteMaat.Height + subtitleBoxPaddingY)
+                boxBottom = CInt(subtitleTop + groesteMaat.Height + subtitleBoxPaddingY)
 
                 If showSubtitleShadow = True Then
                     Dim shadowVertices As Point() = New Point(3) {}
-                    shadowVertices(0) = New Point(startTextX + subtitleShadowOffsetX, startTextY + subtitleShadowOffsetY)
-                    shadowVertices(1) = New Point(textWidth + subtitleShadowOffsetX + subtitleCornerRadius, startTextY + subtitleShadowOffsetY)
-                    shadowVertices(2) = New Point(textWidth + subtitleShadowOffsetX, textHeight + subtitleShadowOffsetY)
-                    shadowVertices(3) = New Point(startTextX + subtitleShadowOffsetX - subtitleCornerRadius, textHeight + subtitleShadowOffsetY)
+                    shadowVertices(0) = New Point(boxLeft + subtitleShadowOffsetX, boxTop + subtitleShadowOffsetY)
+                    shadowVertices(1) = New Point(boxRight + subtitleShadowOffsetX + subtitleSlant, boxTop + subtitleShadowOffsetY)
+                    shadowVertices(2) = New Point(boxRight + subtitleShadowOffsetX, boxBottom + subtitleShadowOffsetY)
+                    shadowVertices(3) = New Point(boxLeft + subtitleShadowOffsetX - subtitleSlant, boxBottom + subtitleShadowOffsetY)
 
                     canvasGraphics.FillPolygon(subtitleShadowBrush, shadowVertices)
                     canvasGraphics.DrawPolygon(subtitleShadowPen, shadowVertices)
                 End If
 
-                ' The slant comes from subtitleCornerRadius, with the same point order as the
-                ' title box.
+                ' The slant comes from subtitleSlant, with the same point order as the title box.
                 Dim vertices As Point() = New Point(3) {}
-                vertices(0) = New Point(startTextX, startTextY)
-                vertices(1) = New Point(textWidth + subtitleCornerRadius, startTextY)
-                vertices(2) = New Point(textWidth, textHeight)
-                vertices(3) = New Point(startTextX - subtitleCornerRadius, textHeight)
+                vertices(0) = New Point(boxLeft, boxTop)
+                vertices(1) = New Point(boxRight + subtitleSlant, boxTop)
+                vertices(2) = New Point(boxRight, boxBottom)
+                vertices(3) = New Point(boxLeft - subtitleSlant, boxBottom)
 
                 canvasGraphics.FillPolygon(subtitleBoxBrush, vertices)
                 canvasGraphics.DrawPolygon(subtitleBoxPen, vertices)
             End If
 
-            canvasGraphics.DrawString(subtitleText, subtitleFont, subtitleBrush, startTittleX, startTittleY)
+            canvasGraphics.DrawString(subtitleText, subtitleFont, subtitleBrush, subtitleLeft, subtitleTop)
         End If
     End Function
 
