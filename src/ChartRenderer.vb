@@ -545,12 +545,12 @@ Friend NotInheritable Class ChartRenderer
                 ' Whole numbers are used only when the data range spans at least integerThreshold.
                 ' A range of 100 shows "14", while a range of 2 keeps decimalPlaces digits.
                 If maxValue - minValue >= integerThreshold Then
-                    yLabels(j) = FormatNumber(labelValue, 0, TriState.True).ToString()
+                    yLabels(j) = FormatNumber(labelValue, 0, TriState.True)
                 Else
-                    yLabels(j) = FormatNumber(labelValue, decimalPlaces, TriState.True).ToString()
+                    yLabels(j) = FormatNumber(labelValue, decimalPlaces, TriState.True)
                 End If
             Else
-                yLabels(j) = FormatNumber(labelValue, decimalPlaces, TriState.True).ToString()
+                yLabels(j) = FormatNumber(labelValue, decimalPlaces, TriState.True)
             End If
         Next
         ' Shifts the data so the smallest value becomes padding, as the lowest label is min -
@@ -735,12 +735,11 @@ Friend NotInheritable Class ChartRenderer
         Dim labelX As Integer
         Dim tickX As Integer = 0
         Dim nextFreeX As Double = 0
-        Dim start As Double = axisLeft
         Dim labelWidth, position As Double
         Dim i As Integer
         Dim textSize As SizeF = chartGraphics.MeasureString(categories(0), axisFont)
         ' Starts far enough left that the first label always fits.
-        nextFreeX = start - textSize.Width * 0.5 - 5
+        nextFreeX = axisLeft - textSize.Width * 0.5 - 5
         For i = 0 To values.Count() - 1
             position = axisLeft + i * xStep
             textSize = chartGraphics.MeasureString(categories(i), axisFont)
