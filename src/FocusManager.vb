@@ -2,8 +2,8 @@ Option Strict Off
 Option Explicit On
 
 ''' <summary>
-''' Keeps the main window's edit, attachment and navigation commands in step with the kind of
-''' control that has focus.
+''' Keeps the main window's edit, save and text-size commands in step with the kind of control
+''' that has focus.
 ''' </summary>
 Friend NotInheritable Class FocusManager
 
@@ -81,7 +81,7 @@ Friend NotInheritable Class FocusManager
             mainWindow.CopiarToolStripMenuItem.Enabled = True
             mainWindow.BFBotCopiar.Enabled = True
 
-            ' Delete is enabled only for lvwMain, and the match is by control Name.
+            ' Paste is enabled only for TabelaEmailsPara, and the match is by control Name.
             If focusedControl.Name = mainWindow.TabelaEmailsPara.Name Then
                 mainWindow.BFBotCheckUpdates.Enabled = True
                 mainWindow.ColarToolStripMenuItem.Enabled = True
@@ -159,7 +159,7 @@ Friend NotInheritable Class FocusManager
             mainWindow.EditarDadosToolStripMenuItem.Enabled = True
 
             focusedText = focusedControl
-            ' An empty text box leaves ToolButton3 disabled.
+            ' An empty text box leaves BFBotEditar disabled.
             If focusedText.TextLength > 0 Then
                 mainWindow.BFBotEditar.Enabled = True
             Else
@@ -194,8 +194,8 @@ Friend NotInheritable Class FocusManager
             mainWindow.BFBotGuardarDocumento.Text = ResourceStrings.Strings(28).Replace(StringLookup.GetString(1323643918), ResourceStrings.Strings(284))
 
             ' UpperLimit is tested first, so it wins when both limits are met. With LowerLimit 0
-            ' and UpperLimit 5, Position 5 disables back, 0 disables forward, and 2 enables both.
-            ' Separator13 follows back and btnNextPage follows forward.
+            ' and UpperLimit 5, Position 5 disables larger text, 0 disables smaller text, and 2
+            ' enables both.
             If PositionState.Position >= PositionState.UpperLimit Then
                 mainWindow.BFBotAmpliar.Enabled = False
                 mainWindow.BFBotReduzir.Enabled = True

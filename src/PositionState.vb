@@ -1,5 +1,5 @@
 ''' <summary>
-''' The browser's place in its history, which FocusManager reads to enable back and forward.
+''' The browser's text-size step, which FocusManager reads to enable larger and smaller text.
 ''' </summary>
 Friend NotInheritable Class PositionState
     Friend Shared Position As Integer
