@@ -1,19 +1,19 @@
 Friend NotInheritable Class ControlStateHelper
 
-    Friend Shared Function SetControlsEnabled(e As Control, Enable As Boolean, l As List(Of String), iLevel As Integer, Recursive As Boolean) As List(Of String)
+    Friend Shared Function SetControlsEnabled(parent As Control, Enable As Boolean, names As List(Of String), mode As Integer, Recursive As Boolean) As List(Of String)
         On Error Resume Next
         Dim Result = New List(Of String)
-        If TypeOf e Is MenuStrip Then
-            Dim mnu = CType(e, MenuStrip)
+        If TypeOf parent Is MenuStrip Then
+            Dim mnu = CType(parent, MenuStrip)
             For Each i In mnu.Items.OfType(Of ToolStripMenuItem)
-                Result.AddRange(SetMenuItemsEnabled(i, Enable, l, iLevel, Recursive))
+                Result.AddRange(SetMenuItemsEnabled(i, Enable, names, mode, Recursive))
                 Application.DoEvents()
             Next
-        ElseIf TypeOf e Is ToolStrip Then
-            Dim tsg = CType(e, ToolStrip)
+        ElseIf TypeOf parent Is ToolStrip Then
+            Dim tsg = CType(parent, ToolStrip)
             For Each button As ToolStripButton In tsg.Items.OfType(Of ToolStripButton)
-                If iLevel = 0 AndAlso Not l.Contains(button.Name.ToLower) Then
-                ElseIf iLevel = 1 AndAlso l.Contains(button.Name.ToLower) Then
+                If mode = 0 AndAlso Not names.Contains(button.Name.ToLower) Then
+                ElseIf mode = 1 AndAlso names.Contains(button.Name.ToLower) Then
                 Else
                     Continue For
                 End If
@@ -24,21 +24,20 @@ Friend NotInheritable Class ControlStateHelper
                 Application.DoEvents()
             Next
             For Each ddb As ToolStripDropDownButton In tsg.Items.OfType(Of ToolStripDropDownButton)
-                Dim currentTsb As ToolStripDropDownButton = ddb
-                For Each miItem In currentTsb.DropDownItems.OfType(Of ToolStripMenuItem)
-                    Result.AddRange(SetMenuItemsEnabled(miItem, Enable, l, iLevel, Recursive))
+                For Each miItem In ddb.DropDownItems.OfType(Of ToolStripMenuItem)
+                    Result.AddRange(SetMenuItemsEnabled(miItem, Enable, names, mode, Recursive))
                     Application.DoEvents()
                 Next
                 Application.DoEvents()
             Next
         Else
-            For Each ctrl As Control In e.Controls
+            For Each ctrl As Control In parent.Controls
                 If Recursive Then
                     If ctrl.HasChildren Then
-                        Result.AddRange(SetControlsEnabled(ctrl, Enable, l, iLevel, Recursive))
+                        Result.AddRange(SetControlsEnabled(ctrl, Enable, names, mode, Recursive))
                     End If
                 End If
-                If (iLevel = 0 AndAlso Not l.Contains(ctrl.Name.ToLower)) OrElse (iLevel = 1 AndAlso l.Contains(ctrl.Name.ToLower)) Then
+                If (mode = 0 AndAlso Not names.Contains(ctrl.Name.ToLower)) OrElse (mode = 1 AndAlso names.Contains(ctrl.Name.ToLower)) Then
                     If ctrl.Enabled <> Enable Then
                         ctrl.Enabled = Enable
                         Result.Add(ctrl.Name.ToLower)
@@ -46,29 +45,29 @@ Friend NotInheritable Class ControlStateHelper
                 End If
                 Application.DoEvents()
             Next
-            If iLevel = 0 AndAlso Not l.Contains(e.Name.ToLower) Then
-            ElseIf iLevel = 1 AndAlso l.Contains(e.Name.ToLower) Then
+            If mode = 0 AndAlso Not names.Contains(parent.Name.ToLower) Then
+            ElseIf mode = 1 AndAlso names.Contains(parent.Name.ToLower) Then
             Else
                 Return Result
             End If
-            If e.Enabled <> Enable Then
-                e.Enabled = Enable
-                Result.Add(e.Name.ToLower)
+            If parent.Enabled <> Enable Then
+                parent.Enabled = Enable
+                Result.Add(parent.Name.ToLower)
             End If
         End If
         Return Result
     End Function
 
-    Friend Shared Function SetMenuItemsEnabled(e As ToolStripMenuItem, Enable As Boolean, l As List(Of String), iLevel As Integer, Recursive As Boolean) As List(Of String)
+    Friend Shared Function SetMenuItemsEnabled(item As ToolStripMenuItem, Enable As Boolean, names As List(Of String), mode As Integer, Recursive As Boolean) As List(Of String)
         On Error Resume Next
         Dim Result = New List(Of String)
-        If e.HasDropDownItems Then
-            For Each m2 As ToolStripMenuItem In e.DropDownItems.OfType(Of ToolStripMenuItem)
+        If item.HasDropDownItems Then
+            For Each m2 As ToolStripMenuItem In item.DropDownItems.OfType(Of ToolStripMenuItem)
                 If m2.HasDropDownItems Then
-                    Result.AddRange(SetMenuItemsEnabled(m2, Enable, l, iLevel, Recursive))
+                    Result.AddRange(SetMenuItemsEnabled(m2, Enable, names, mode, Recursive))
                 End If
 
-                If (iLevel = 0 AndAlso Not l.Contains(m2.Name.ToLower)) OrElse (iLevel = 1 AndAlso l.Contains(m2.Name.ToLower)) Then
+                If (mode = 0 AndAlso Not names.Contains(m2.Name.ToLower)) OrElse (mode = 1 AndAlso names.Contains(m2.Name.ToLower)) Then
                     If m2.Enabled <> Enable Then
                         m2.Enabled = Enable
                         Result.Add(m2.Name.ToLower)
@@ -80,14 +79,14 @@ Friend NotInheritable Class ControlStateHelper
             Next
 
         End If
-        If iLevel = 0 AndAlso Not l.Contains(e.Name.ToLower) Then
-        ElseIf iLevel = 1 AndAlso l.Contains(e.Name.ToLower) Then
+        If mode = 0 AndAlso Not names.Contains(item.Name.ToLower) Then
+        ElseIf mode = 1 AndAlso names.Contains(item.Name.ToLower) Then
         Else
             Return Result
         End If
-        If e.Enabled <> Enable Then
-            e.Enabled = Enable
-            Result.Add(e.Name.ToLower)
+        If item.Enabled <> Enable Then
+            item.Enabled = Enable
+            Result.Add(item.Name.ToLower)
         End If
         Return Result
 

@@ -51,7 +51,7 @@ Friend Class EmailSettingsForm
             If ReplyAddressBox.Text = String.Empty OrElse EmailValidator.IsMatch(ReplyAddressBox.Text, _
                                                                          EmailValidator.EmailPattern, _
                                                                          RegexOptions.IgnoreCase) Then
-                Codigo = ListHelpers.BuildDelimitedList(FromAddressBox.Text, FromNameBox.Text, SmtpServerBox.Text, ReplyAddressBox.Text)
+                Codigo = ListHelpers.BuildProfileKey(FromAddressBox.Text, FromNameBox.Text, SmtpServerBox.Text, ReplyAddressBox.Text)
                 ' OK is enabled for a key found in neither UsedKeys nor Profiles. The key is built
                 ' only from the sender address, sender name, server and reply address.
                 If Not SharedState.UsedKeys.Contains(Codigo) And Not SharedState.Profiles.ContainsKey(Codigo) Then

@@ -95,22 +95,20 @@ Module ListHelpers
     Return pTratamento
   End Function
 
-  Friend Function BuildDelimitedList(
+  Friend Function BuildProfileKey(
     ByVal pTratamento As String, ByVal pTratamento1 As String, ByVal pTratamento2 As String, ByVal pTratamento3 As String) _
     As String
 
-    Dim Lista As String
     Dim tEmbaralhar As New List(Of String)
     tEmbaralhar.Add(pTratamento)
     tEmbaralhar.Add(pTratamento1)
     tEmbaralhar.Add(pTratamento2)
     tEmbaralhar.Add(pTratamento3)
     ' The four values are hashed in argument order, so swapping them changes the result.
-    Lista = JoinAndHash(tEmbaralhar)
-    Return Lista
+    Return JoinAndHash(tEmbaralhar)
   End Function
 
   Friend Sub OpenLink()
-    Process.Start(String.Empty & ResourceStrings.Strings(207) & ResourceStrings.Strings(242))
+    Process.Start(ResourceStrings.Strings(207) & ResourceStrings.Strings(242))
   End Sub
 End Module

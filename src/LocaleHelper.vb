@@ -5,8 +5,6 @@ Friend NotInheritable Class LocaleHelper
         Dim db As Double = 1.5
         ' Under the current culture 1.5 formats as "1", separator, "5", so the middle character is
         ' taken.
-        Dim symbol As String = db.ToString().Substring(1, 1)
-
-        Return symbol
+        Return db.ToString().Substring(1, 1)
     End Function
 End Class

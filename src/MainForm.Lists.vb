@@ -12,7 +12,7 @@ Partial Friend NotInheritable Class MainForm
         Using dialog As New EmailSettingsForm
             Dim oldKey As String = String.Empty
             If row IsNot Nothing Then
-                oldKey = ListHelpers.BuildDelimitedList(row.SubItems(0).Text, row.SubItems(1).Text, row.SubItems(2).Text, row.SubItems(3).Text)
+                oldKey = ListHelpers.BuildProfileKey(row.SubItems(0).Text, row.SubItems(1).Text, row.SubItems(2).Text, row.SubItems(3).Text)
                 Dim profile As ProfileData = SharedState.Profiles(oldKey)
                 dialog.EntryIndex = row.Index + 1
                 dialog.SmtpServerBox.Text = profile.SmtpServer
@@ -26,7 +26,7 @@ Partial Friend NotInheritable Class MainForm
             If dialog.ShowDialog(Me) <> DialogResult.OK Then Return
             SharedState.Profiles.Remove(oldKey)
             With dialog
-                SharedState.Profiles(ListHelpers.BuildDelimitedList(.FromAddressBox.Text, .FromNameBox.Text, .SmtpServerBox.Text, .ReplyAddressBox.Text)) =
+                SharedState.Profiles(ListHelpers.BuildProfileKey(.FromAddressBox.Text, .FromNameBox.Text, .SmtpServerBox.Text, .ReplyAddressBox.Text)) =
                     New ProfileData(.FromAddressBox.Text, .FromNameBox.Text, .SmtpServerBox.Text, .SmtpUserBox.Text, .PasswordBox.Text, .SslCheckBox.Checked, .ReplyAddressBox.Text)
                 PutRow(TabelaRemetentes, row, .FromAddressBox.Text, .FromNameBox.Text, .SmtpServerBox.Text, .ReplyAddressBox.Text)
             End With

@@ -343,7 +343,7 @@ Module SettingsSerializer
             For Each senderItem In AppHost.Forms.MainForm.TabelaRemetentes.Items
                 ' The lookup key is built from the first four columns of the row. A row whose
                 ' columns do not form a key of SharedState.Profiles is left out.
-                key = ListHelpers.BuildDelimitedList(senderItem.SubItems(0).Text, senderItem.SubItems(1).Text, senderItem.SubItems(2).Text, senderItem.SubItems(3).Text)
+                key = ListHelpers.BuildProfileKey(senderItem.SubItems(0).Text, senderItem.SubItems(1).Text, senderItem.SubItems(2).Text, senderItem.SubItems(3).Text)
                 If SharedState.Profiles.ContainsKey(key) = True Then
                     listedSender = SharedState.Profiles.Item(key)
 
@@ -951,7 +951,7 @@ Module SettingsSerializer
             Dim listedSender As ProfileData
             Dim senderItem As ListViewItem
             For Each senderItem In AppHost.Forms.MainForm.TabelaRemetentes.Items
-                key = ListHelpers.BuildDelimitedList(senderItem.SubItems(0).Text, senderItem.SubItems(1).Text, senderItem.SubItems(2).Text, senderItem.SubItems(3).Text)
+                key = ListHelpers.BuildProfileKey(senderItem.SubItems(0).Text, senderItem.SubItems(1).Text, senderItem.SubItems(2).Text, senderItem.SubItems(3).Text)
                 If SharedState.Profiles.ContainsKey(key) = True Then
                     listedSender = SharedState.Profiles.Item(key)
 

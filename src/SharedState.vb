@@ -4,7 +4,7 @@
 Friend NotInheritable Class SharedState
     ''' <summary>Substitution variables under their |name| key.</summary>
     Friend Shared NameRecords As New Dictionary(Of String, NameRecord)
-    ''' <summary>Sender profiles under ListHelpers.BuildDelimitedList of address, name, server and reply address.</summary>
+    ''' <summary>Sender profiles under ListHelpers.BuildProfileKey of address, name, server and reply address.</summary>
     Friend Shared Profiles As New Dictionary(Of String, ProfileData)
     ''' <summary>Variable names that are taken, each under its |name| key.</summary>
     Friend Shared DomPatternsAll As New List(Of String)

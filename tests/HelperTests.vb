@@ -124,7 +124,7 @@ Public Class HelperTests
         Assert.Equal(String.Empty, ListHelpers.JoinAndHash(New List(Of String)))
         Assert.NotEqual(HashUtil.ComputeHash("ab|cd"), HashUtil.ComputeHash("cd|ab"))
         Assert.Equal(HashUtil.ComputeHash("x"), HashUtil.ComputeHash("x"))
-        Assert.NotEqual(ListHelpers.BuildDelimitedList("a@b.co", "Ann", "smtp", ""), ListHelpers.BuildDelimitedList("Ann", "a@b.co", "smtp", ""))
+        Assert.NotEqual(ListHelpers.BuildProfileKey("a@b.co", "Ann", "smtp", ""), ListHelpers.BuildProfileKey("Ann", "a@b.co", "smtp", ""))
     End Sub
 
     <Fact>

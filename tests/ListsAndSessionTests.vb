@@ -85,7 +85,7 @@ Public Class ListsAndSessionTests
         main.TabelaRemetentes.Items(1).Selected = True
         WithDialog(Of EmailSettingsForm)(main.BotModifRemetente, Sub(d) Fill(d, d.OkButton, d.AbortButton, d.FromNameBox, "Robert"))
         Assert.Equal("ann@a.org/Ann/smtp.a.org/;bob@b.org/Robert/smtp.b.org/", Rows(main.TabelaRemetentes))
-        Dim profile As ProfileData = SharedState.Profiles(ListHelpers.BuildDelimitedList("bob@b.org", "Robert", "smtp.b.org", ""))
+        Dim profile As ProfileData = SharedState.Profiles(ListHelpers.BuildProfileKey("bob@b.org", "Robert", "smtp.b.org", ""))
         Assert.Equal("pw", profile.Password)
         Assert.Equal(2, SharedState.Profiles.Count)
     End Sub
@@ -177,7 +177,7 @@ Public Class ListsAndSessionTests
         Using d As New EmailSettingsForm
             d.SmtpServerBox.Text = "smtp.a.org" : d.FromAddressBox.Text = "ann@a.org" : d.ReplyAddressBox.Text = "reply"
             Assert.False(d.OkButton.Enabled)
-            SharedState.Profiles(ListHelpers.BuildDelimitedList("ann@a.org", "", "smtp.a.org", "")) = New ProfileData("ann@a.org", "", "smtp.a.org", "", "", False, "")
+            SharedState.Profiles(ListHelpers.BuildProfileKey("ann@a.org", "", "smtp.a.org", "")) = New ProfileData("ann@a.org", "", "smtp.a.org", "", "", False, "")
             d.ReplyAddressBox.Text = ""
             Assert.False(d.OkButton.Enabled)
             d.EntryIndex = 1
