@@ -34,19 +34,19 @@ Friend NotInheritable Class DateHelper
 
         ' Non-numeric parts become 0, which CreateDateClamped raises to its minimum, so year "abc"
         ' becomes year 1. CInt rounds, so "6.7" gives 7.
-        year = toIntegerTDFS(yearInput)
-        mon = toIntegerTDFS(monInput)
-        day = toIntegerTDFS(dayInput)
-        hour = toIntegerTDFS(hourInput)
-        min = toIntegerTDFS(minInput)
-        sec = toIntegerTDFS(secInput)
+        year = ToIntegerOrZero(yearInput)
+        mon = ToIntegerOrZero(monInput)
+        day = ToIntegerOrZero(dayInput)
+        hour = ToIntegerOrZero(hourInput)
+        min = ToIntegerOrZero(minInput)
+        sec = ToIntegerOrZero(secInput)
 
         Return CreateDateClamped(year, mon, day, hour, min, sec)
 
     End Function
 
     ''' <summary>
-    ''' Returns a datetime value. Checks for year/mon/day being below defaults.
+    ''' Returns a datetime value. Clamps every part into its valid range.
     ''' </summary>
     Friend Shared Function CreateDateClamped(ByVal year As Integer, ByVal mon As Integer, ByVal day As Integer, ByVal hour As Int32, ByVal min As Int32, ByVal sec As Int32) As System.DateTime
         On Error Resume Next
@@ -67,8 +67,7 @@ Friend NotInheritable Class DateHelper
         If sec < 0 Then sec = 0
         If sec > 59 Then sec = 59
 
-        Dim tempDate As New DateTime(year, mon, day, hour, min, sec)
-        Return tempDate
+        Return New DateTime(year, mon, day, hour, min, sec)
 
     End Function
 
@@ -106,10 +105,9 @@ Friend NotInheritable Class DateHelper
     ''' <summary>
     ''' Any conversion failure gives 0.
     ''' </summary>
-    Private Shared Function toIntegerTDFS(ByRef dateString As String) As Integer
+    Private Shared Function ToIntegerOrZero(ByRef dateString As String) As Integer
         Try
-            Dim inputInt As Integer = CInt(dateString)
-            Return inputInt
+            Return CInt(dateString)
 
         Catch
             Return 0

@@ -4,7 +4,7 @@ Friend NotInheritable Class EncodingInfo
     ''' Web name of the system's default ANSI code page.
     ''' </summary>
     Friend Shared Function DefaultEncodingName() As String
-        Return System.Text.Encoding.Default.WebName.ToString()
+        Return System.Text.Encoding.Default.WebName
     End Function
 
     Friend Shared Function DefaultEncoding() As System.Text.Encoding

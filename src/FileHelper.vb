@@ -34,12 +34,11 @@ Friend NotInheritable Class FileHelper
         Return False
     End Function
 
-    Friend Shared Function GetExtension(ByVal path As String, ByVal hasName As Boolean) As String
+    Friend Shared Function GetExtension(ByVal path As String, ByVal lowerCase As Boolean) As String
         On Error Resume Next
-        If hasName = True Then
+        If lowerCase = True Then
             ' The extension starts after the first match of the looked-up separator, not the last.
-            ' If there is no match, IndexOf gives -1 and the whole path is returned. hasName only
-            ' controls lowercasing.
+            ' If there is no match, IndexOf gives -1 and the whole path is returned.
             Return path.Substring(path.IndexOf(StringLookup.GetString(1323634903)) + 1, path.Length - (path.IndexOf(StringLookup.GetString(1323634903)) + 1)).ToLower()
         Else
             Return path.Substring(path.IndexOf(StringLookup.GetString(1323634903)) + 1, path.Length - (path.IndexOf(StringLookup.GetString(1323634903)) + 1))
@@ -50,11 +49,9 @@ Friend NotInheritable Class FileHelper
         On Error Resume Next
         If path.Trim() = String.Empty Then Return String.Empty
 
-        Dim fileData As String = path
-
         ' Splits on backslashes only. "C:\a\b.txt" gives "b.txt", and a path ending in a backslash
         ' gives an empty name.
-        Dim dataSplit As String() = fileData.Split(New [Char]() {"\"c})
+        Dim dataSplit As String() = path.Split(New [Char]() {"\"c})
 
         Return dataSplit(dataSplit.Count() - 1)
     End Function
@@ -85,32 +82,32 @@ Friend NotInheritable Class FileHelper
 
     Friend Shared Function WriteText(ByVal path As String, ByRef storage As String) As Boolean
         On Error Resume Next
-        ' Open a file to write line-by-line to it.
-        Dim td As Integer = FreeFile()
+        ' Open the file for output.
+        Dim fileNumber As Integer = FreeFile()
         ' Output mode truncates an existing file. PrintLine adds a line break after storage.
-        FileOpen(td, path, OpenMode.Output)
+        FileOpen(fileNumber, path, OpenMode.Output)
 
         Application.DoEvents()
 
         ' Now write a line to the open file.
-        PrintLine(td, storage)
-        FileClose(td)
+        PrintLine(fileNumber, storage)
+        FileClose(fileNumber)
         ' A failed step leaves its error in Err, so True means the text was written.
         Return Err.Number = 0
     End Function
 
-#Region "Read per line"
+#Region "Read whole file"
 
     Friend Shared Function ReadText(ByVal path As String) As String
-        Dim fileReader As String
+        Dim contents As String
         Dim returnDataStore As String = String.Empty
 
         Try
-            Dim sw As New StreamReader(path)
-            fileReader = sw.ReadToEnd()
-            sw.Close()
+            Dim reader As New StreamReader(path)
+            contents = reader.ReadToEnd()
+            reader.Close()
 
-            returnDataStore = fileReader
+            returnDataStore = contents
         Catch ex As Exception
 
         End Try
@@ -120,13 +117,13 @@ Friend NotInheritable Class FileHelper
 
 #End Region
 
-#Region "Old - Read per sturcture"
+#Region "Read per line"
 
     ''' <summary>
-    ''' Lines are joined with addEOF in place of the file's own line breaks. A path that is not a
+    ''' Lines are joined with separator in place of the file's own line breaks. A path that is not a
     ''' file returns Nothing.
     ''' </summary>
-    Friend Shared Function ReadLinesJoined(ByRef path As String, ByVal addEOF As String) As String
+    Friend Shared Function ReadLinesJoined(ByRef path As String, ByVal separator As String) As String
         On Error Resume Next
 
         If IsFile(path) = True Then
@@ -135,20 +132,20 @@ Friend NotInheritable Class FileHelper
             ' Only used as the starting capacity. Files over 2,147,483,647 bytes overflow CInt
             ' here.
             Dim lngth As Integer = CInt(fileStructure.Length)
-            Dim binReader As Integer = FreeFile()
+            Dim fileNumber As Integer = FreeFile()
             Dim storage As New StringBuilder(lngth)
 
-            FileOpen(binReader, path, OpenMode.Input)
-            storage.Append(LineInput(binReader))
+            FileOpen(fileNumber, path, OpenMode.Input)
+            storage.Append(LineInput(fileNumber))
 
-            Do While Not EOF(binReader)
-                storage.Append(addEOF)
+            Do While Not EOF(fileNumber)
+                storage.Append(separator)
 
-                storage.Append(LineInput(binReader))
+                storage.Append(LineInput(fileNumber))
                 Application.DoEvents()
             Loop
 
-            FileClose(binReader)
+            FileClose(fileNumber)
 
             Return storage.ToString()
         Else
@@ -160,45 +157,44 @@ Friend NotInheritable Class FileHelper
 
     Friend Shared Function CountLines(ByVal path As String) As Integer
         On Error Resume Next
-        On Error Resume Next
 
-        Dim fileReader As Integer
+        Dim lineCount As Integer
 
-        Dim SR As New FileStream(path, FileMode.Open, FileAccess.Read, FileShare.Read)
-        Dim MyReader As New StreamReader(SR)
+        Dim stream As New FileStream(path, FileMode.Open, FileAccess.Read, FileShare.Read)
+        Dim MyReader As New StreamReader(stream)
 
         ' A last line without a line break still counts, and an empty file gives 0, as does a file
         ' that cannot be opened.
         Do While MyReader IsNot Nothing AndAlso Not MyReader.ReadLine() Is Nothing
-            fileReader += 1
+            lineCount += 1
         Loop
 
-        SR.Close()
-        Return fileReader
+        stream.Close()
+        Return lineCount
     End Function
 
     Friend Shared Function GetFileSize(ByVal path As String) As Integer
         On Error Resume Next
 
-        Dim fileReader As Integer
+        Dim size As Integer
 
         Dim fileStructure As FileInfo = My.Computer.FileSystem.GetFileInfo(path)
         ' Above 2,147,483,647 bytes CInt overflows. The error is skipped and 0 is returned.
-        fileReader = CInt(fileStructure.Length)
+        size = CInt(fileStructure.Length)
 
-        Return fileReader
+        Return size
     End Function
 
     Friend Shared Function GetLastWriteTime(ByVal path As String) As Date
         On Error Resume Next
 
-        Dim fileReader As Date
+        Dim lastWrite As Date
 
         Dim fileStructure As FileInfo = My.Computer.FileSystem.GetFileInfo(path)
         ' If the lookup fails, Date's default value is returned.
-        fileReader = fileStructure.LastWriteTime
+        lastWrite = fileStructure.LastWriteTime
 
-        Return fileReader
+        Return lastWrite
     End Function
 
 #End Region

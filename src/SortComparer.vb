@@ -38,14 +38,14 @@ Friend NotInheritable Class SortComparer
         End If
     End Sub
 
-    '// (1): Compare the key.
+    '// Compare the key.
     Friend Function Compare(ByVal x As Object, ByVal y As Object) As Integer Implements IComparer.Compare
 
         ' Text that is not a number counts as zero in the number and size columns.
         On Error Resume Next
 
         Dim result As Integer
-        Dim m_ObjectCompare As Integer
+        Dim compareResult As Integer
 
         ' Both keys are lowercased, so text order ignores case.
         Dim xText As String = LCase(x.ToString())
@@ -61,26 +61,26 @@ Friend NotInheritable Class SortComparer
                     yText = "0"
                 End If
                 ' // Number is a whole number
-                m_ObjectCompare = m_Comparer.Compare(Int(xText), Int(yText))
+                compareResult = m_Comparer.Compare(Int(xText), Int(yText))
             Case "Size"
                 ' Size is represented by numbers + a string. We want to sort by the numbers
                 xText = xText.Replace(" kb", String.Empty)
                 yText = yText.Replace(" kb", String.Empty)
-                m_ObjectCompare = m_Comparer.Compare(Int(If(IsNumeric(xText), xText, "0")), Int(If(IsNumeric(yText), yText, "0")))
+                compareResult = m_Comparer.Compare(Int(If(IsNumeric(xText), xText, "0")), Int(If(IsNumeric(yText), yText, "0")))
             Case Else
                 ' // Text is fine
-                m_ObjectCompare = m_Comparer.Compare(xText, yText)
+                compareResult = m_Comparer.Compare(xText, yText)
         End Select
 
         ' // If we're ascending, return the item
         If m_Order = SortOrder.Ascending Then
-            result = m_ObjectCompare
+            result = compareResult
 
             ' // If we're descending, return the item reversed
         ElseIf m_Order = SortOrder.Descending Then
             ' Descending negates the result: comparing 3 with 7 gives a positive value, so 7 sorts
             ' first.
-            result = -m_ObjectCompare
+            result = -compareResult
 
         Else
             'Return zero if the sort order is none

@@ -4,7 +4,7 @@ Friend NotInheritable Class TextSearcher
     Private _Start As Int32
     Private _End As Boolean
     Private _Text As String
-    Private _startString As String
+    Private _pattern As String
     Private _Offset As Int32
     Private _caseInsensitive As Boolean
 
@@ -16,7 +16,7 @@ Friend NotInheritable Class TextSearcher
         On Error Resume Next
 
         _Text = input
-        _startString = pattern
+        _pattern = pattern
         _Offset = offset
         _caseInsensitive = caseInsensitive
 
@@ -55,23 +55,23 @@ Friend NotInheritable Class TextSearcher
         _Match = False
 
         ' A call that finds nothing ends with IsFound False and Exhausted True.
-        If _Offset + _startString.Length > _Text.Length Then
+        If _Offset + _pattern.Length > _Text.Length Then
             _End = True
             Exit Sub
         End If
 
-        Dim x As String
-        Dim Wordcount As Int32
+        Dim candidate As String
+        Dim index As Int32
 
-        For Wordcount = _Offset To _Text.Length - 1
-            If _Text.Length >= Wordcount + _startString.Length Then
-                x = _Text.Substring(Wordcount, _startString.Length)
+        For index = _Offset To _Text.Length - 1
+            If _Text.Length >= index + _pattern.Length Then
+                candidate = _Text.Substring(index, _pattern.Length)
                 ' Case-insensitive mode compares LCase of both sides. An exact match is accepted
                 ' in either mode.
-                If x = _startString Or (LCase(x) = LCase(_startString) And _caseInsensitive = True) Then
+                If candidate = _pattern Or (LCase(candidate) = LCase(_pattern) And _caseInsensitive = True) Then
                     _Match = True
-                    _Start = Wordcount
-                    _Offset = Wordcount + _startString.Length
+                    _Start = index
+                    _Offset = index + _pattern.Length
                     Exit Sub
                 End If
             Else
