@@ -59,8 +59,8 @@ Friend Class EmailSettingsForm
                     Return
                 Else
                     If Not EntryIndex = 0 Then
-                        Dim OBJ As ProfileData = SharedState.Profiles.Item(Codigo)
-                        With OBJ
+                        Dim profile As ProfileData = SharedState.Profiles.Item(Codigo)
+                        With profile
                             ' Password, user and SSL are not part of the key. When editing,
                             ' changing only these still enables OK once any of them differs from
                             ' the stored profile.
@@ -87,9 +87,7 @@ Friend Class EmailSettingsForm
     'ShowPasswordCheck
     Private Sub CheckPass_Fired(sender As Object, e As System.EventArgs) Handles ShowPasswordCheck.CheckedChanged
         On Error Resume Next
-        Dim CheckP As CheckBox
-        CheckP = ShowPasswordCheck
-        If Not CheckP.Checked Then
+        If Not ShowPasswordCheck.Checked Then
             PasswordBox.UseSystemPasswordChar = True
         Else
             PasswordBox.UseSystemPasswordChar = False

@@ -7,7 +7,7 @@ Friend Class SubstitutionDialog
     ''' Name at load, lowercased with every "@" removed; Config_BotOK treats a match as editing the
     ''' same variable.
     ''' </summary>
-    Private DomPatternOr As String
+    Private _loadedName As String
 
     Public Sub New()
 
@@ -36,7 +36,7 @@ Friend Class SubstitutionDialog
 
     Private Sub P_BD_Var_Subst_N_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
 
-        DomPatternOr = String.Empty
+        _loadedName = String.Empty
 
     End Sub
 
@@ -46,7 +46,7 @@ Friend Class SubstitutionDialog
 
         ' The caller must set VariableNameBox before showing the form, since the original name is
         ' captured here. Example: "@Homem" gives "homem".
-        DomPatternOr = VariableNameBox.Text.ToLower.Replace("@", String.Empty)
+        _loadedName = VariableNameBox.Text.ToLower.Replace("@", String.Empty)
 
         ' Clear any selection so the preset texts are not highlighted and overwritten by the first
         ' keystroke.
@@ -65,19 +65,19 @@ Friend Class SubstitutionDialog
         'Adiciona o caractere | na caixa de texto
 
         On Error Resume Next
-        Dim Iniprivate As Integer
+        Dim caretPosition As Integer
 
         ' F5 inserts "|" at the caret without replacing a selection. Example: "ab" with the caret
         ' at 1 becomes "a|b", and the caret moves to 2.
         If e.KeyCode = Keys.F5 Then
             Dim Texto As New System.Text.StringBuilder
-            Iniprivate = ValuesToReplaceBox.SelectionStart
-            Texto.Append(ValuesToReplaceBox.Text.Substring(0, Iniprivate))
+            caretPosition = ValuesToReplaceBox.SelectionStart
+            Texto.Append(ValuesToReplaceBox.Text.Substring(0, caretPosition))
             Texto.Append("|")
-            Texto.Append(ValuesToReplaceBox.Text.Substring(Iniprivate, ValuesToReplaceBox.TextLength - Iniprivate))
+            Texto.Append(ValuesToReplaceBox.Text.Substring(caretPosition, ValuesToReplaceBox.TextLength - caretPosition))
             ' Assigning Text resets the caret, so it is put back one past the inserted character.
             ValuesToReplaceBox.Text = Texto.ToString
-            ValuesToReplaceBox.SelectionStart = Iniprivate + 1
+            ValuesToReplaceBox.SelectionStart = caretPosition + 1
         End If
 
     End Sub
@@ -117,7 +117,7 @@ Friend Class SubstitutionDialog
 
                 ' An existing name is accepted only if it is the one loaded; any other existing
                 ' name keeps OK disabled.
-                If VariableNameBox.Text.ToLower.Replace("@", String.Empty) = DomPatternOr Then
+                If VariableNameBox.Text.ToLower.Replace("@", String.Empty) = _loadedName Then
                     ' If the name is in DomPatternsAll but is not a NameRecords key, OK keeps its
                     ' previous state.
                     If SharedState.NameRecords.ContainsKey(ListHelpers.EnsureDelimiters(VariableNameBox.Text.ToLower.Replace("@", String.Empty))) Then
