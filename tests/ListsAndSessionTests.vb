@@ -204,7 +204,7 @@ Public Class ListsAndSessionTests
         Assert.Equal("aa", SuffixGenerator.GenerateUniqueSuffix("abc", 97, 99, "", {}))
         ' The serializer's marks: the first free character from 32, never a line break, ",", "'" or "=".
         Assert.Equal("(", SuffixGenerator.GenerateUniqueSuffix(" !""#$%&", 32, 255, "", {10, 13, 44, 39, 61}))
-        ' With reserveLength - 1 excluded, only four characters are added.
+        ' With lowestCode - 1 excluded, only four characters are added.
         Assert.Equal("xaaaa", SuffixGenerator.GenerateUniqueSuffix("xa", 97, 98, "x", {96}))
     End Sub
 
