@@ -2,7 +2,7 @@ Imports System.Drawing.Printing
 Imports System.IO
 Imports System.Reflection
 
-''' <summary>The message editor (J11) and the About box (J12), then the rules they rest on.</summary>
+''' <summary>The message editor and the About box, then the rules they rest on.</summary>
 Public Class EditorTests
     Implements IDisposable
 

@@ -1,6 +1,6 @@
 ''' <summary>
-''' The main window's four lists and their dialogs (J6-J9), and saving the session (J10). The
-''' dialogs are modal: a timer fills the open dialog and presses its button, as a user would.
+''' The main window's four lists and their dialogs, and saving the session. The dialogs are
+''' modal: a timer fills the open dialog and presses its button, as a user would.
 ''' </summary>
 Public Class ListsAndSessionTests
     Implements IDisposable

@@ -28,10 +28,10 @@ Public Class UpdateCheckTests
                     For Each box As Form In Application.OpenForms.Cast(Of Form).ToList()
                         If TypeOf box Is UpdateCheckForm Then checkOpened = True
                         ' Mono's message box keeps its text in this field.
-                        Dim text = box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                        If text Is Nothing OrElse boxes.Contains(box) Then Continue For
+                        Dim textField = box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                        If textField Is Nothing OrElse boxes.Contains(box) Then Continue For
                         boxes.Add(box)
-                        messages.Add(box.Text & ": " & CStr(text.GetValue(box)))
+                        messages.Add(box.Text & ": " & CStr(textField.GetValue(box)))
                         box.BeginInvoke(New MethodInvoker(AddressOf box.Close))
                     Next
                 End Sub
