@@ -269,9 +269,9 @@ Friend NotInheritable Class ChartRenderer
         categories = DirectCast(value, String())
     End Sub
     ''' <summary>
-    ''' The label is picked here, so call SetMaxModeLabel, SetMinModeLabel, SetMeanModeLabel or SetDefaultModeLabel before this.
-    ''' ScaleValues treats 1 as maximum, 2 as minimum, 4 as the sample at each bucket boundary, and
-    ''' any other value as the average.
+    ''' The label is picked here, so call SetMaxModeLabel, SetMinModeLabel, SetMeanModeLabel or
+    ''' SetDefaultModeLabel before this. ScaleValues treats 1 as maximum, 2 as minimum, 4 as the
+    ''' sample at each bucket boundary, and any other value as the average.
     ''' </summary>
     Public Sub SetAggregationMode(ByVal value As Integer)
         aggregationMode = value

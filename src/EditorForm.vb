@@ -1232,8 +1232,8 @@ Friend NotInheritable Class EditorForm
     End Sub
 
     ''' <summary>
-    ''' Setting the title to ResourceStrings.Strings(4) re-runs ApplyLanguage, which then overwrites the
-    ''' title itself.
+    ''' Setting the title to ResourceStrings.Strings(4) re-runs ApplyLanguage, which then overwrites
+    ''' the title itself.
     ''' </summary>
     Private Sub EditorForm_TextChanged(sender As Object, e As EventArgs) Handles Me.TextChanged
         If Text = ResourceStrings.Strings(4) Then ApplyLanguage()

@@ -404,8 +404,8 @@ Partial Friend NotInheritable Class MainForm
         ' Read after ComputeLayout, and this order is kept here.
         _chartLabelCount = myChart.GetLabelCount()
         BoxGraficoLinhas.Image = myChart.GetBitmap()
-        ' Count - 1 >= _chartLabelCount is the same as Count > _chartLabelCount. With 10 labels, 10 values
-        ' disable the mode buttons and 11 enable them. Each setter runs only when the state
+        ' Count - 1 >= _chartLabelCount is the same as Count > _chartLabelCount. With 10 labels, 10
+        ' values disable the mode buttons and 11 enable them. Each setter runs only when the state
         ' actually changes.
         If _valueHistory.Count - 1 >= _chartLabelCount Then
             If Not CheckTipoValMax.Enabled Then

@@ -4,8 +4,8 @@ Partial Friend NotInheritable Class NameRecord
     Private _Repetition As Account
 
     ''' <summary>
-    ''' Holds a substitution variable's name, its values and whether they may repeat. Each value has a getter function and a
-    ''' setter sub of the same name, told apart only by the argument.
+    ''' Holds a substitution variable's name, its values and whether they may repeat. Each value has
+    ''' a getter function and a setter sub of the same name, told apart only by the argument.
     ''' </summary>
     Friend Sub New(ByVal nameText As String, ByVal valuesText As String, ByVal repetition As Account)
         _Name = nameText

@@ -134,7 +134,8 @@ Module SettingsSerializer
             keyParts.Add(attachmentItem.SubItems(1).Text)
 
             ' Rows are matched by a hash of their first two columns, so a row is written only if
-            ' SharedState.Attachments holds that exact pair. Each match adds key and value as two items.
+            ' SharedState.Attachments holds that exact pair. Each match adds key and value as two
+            ' items.
             attachmentKey = ListHelpers.JoinAndHash(keyParts)
 
             If SharedState.Attachments.ContainsKey(attachmentKey) = True Then
@@ -214,9 +215,9 @@ Module SettingsSerializer
         '=============================================
         If AppHost.Forms.MainForm.BoxDestinProcurar.Text <> String.Empty Then
 
-            ' When recipient search text is present, every entry of SharedState.EmailsSalvos is written in
-            ' dictionary enumeration order and the list view is ignored. Each entry adds two
-            ' comma-separated items, key then value.
+            ' When recipient search text is present, every entry of SharedState.EmailsSalvos is
+            ' written in dictionary enumeration order and the list view is ignored. Each entry adds
+            ' two comma-separated items, key then value.
             builder = New Text.StringBuilder
 
             '   Running over all saved recipients
